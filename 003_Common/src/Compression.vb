@@ -25,7 +25,6 @@ Public Class Compression
         Zip = New Ionic.Zip.ZipFile(System.Text.Encoding.GetEncoding(932))
 
         '圧縮レベル設定
-        Zip.ForceNoCompression = False          '無圧縮なしにする
         ' The level comes from the caller; with ForceNoCompression off, this level is the one
         ' applied.
         Zip.CompressionLevel = CompLv           '圧縮レベル

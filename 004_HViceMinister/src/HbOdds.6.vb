@@ -814,15 +814,3 @@ Partial Public Class HbOdds : Implements IDisposable
     End Enum
 
 End Class
-
-''' <summary>
-''' Values are explicit and not in declaration order, so keep the numbers when reordering members.
-''' </summary>
-Public Enum BorderStyle
-    None = 0
-    [Dash] = 2
-    DashDot = 4
-    DashDotDot = 5
-    Dot = 3
-    Solid = 1
-End Enum

@@ -26,5 +26,6 @@ Public NotInheritable Class frmSplashScreen
     End Property
 
     Private Sub SplashScreen_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
     End Sub
 End Class
