@@ -10,6 +10,8 @@ Public Class HbInfo
     ''' </summary>
     ''' <remarks></remarks>
     Public Enum CodeType
+        ''' <summary>未設定</summary>
+        None = 0
         ''' <summary>数値</summary>
         Numeric = 1
         ''' <summary>英数字混在</summary>
@@ -44,7 +46,7 @@ Public Class HbInfo
     Public Shared HbDatabaseName As String          'マスターデータベース名
     Public Shared HbAuthenticationMode As Integer    '認証方法
     ''' <summary>
-    ''' CodeType starts at 1, so these fields hold 0, which matches no member, until assigned.
+    ''' These fields hold None (0) until assigned.
     ''' </summary>
     Public Shared SyohinCodeType As CodeType        '商品コード桁数設定
     Public Shared TokuiCodeType As CodeType         '得意先コード運用設定

@@ -90,8 +90,8 @@ Partial Friend Class frmSettings
             If Me.NumSoukoKeta.Value = 0 Then Me.cmbSoukoKeta.Enabled = False
             If Me.NumTantoKeta.Value = 0 Then Me.cmbTantoKeta.Enabled = False
 
-            ' This group is shown only for the GARBENIX application type.
-            gBoxObterex.Visible = (SettingsMain.Setting.AppType = SettingsMain.ApplicationType.GARBENIX)
+            ' This group is shown only for the Obterex application type.
+            gBoxObterex.Visible = (SettingsMain.Setting.AppType = SettingsMain.ApplicationType.Obterex)
         Catch ex As Exception
             MessageBoxEx.Show(Me, ex.Message, "エラー")
         End Try
@@ -430,6 +430,127 @@ Partial Friend Class frmSettings
                 Exit For
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' キャンセルボタンで閉じられたら True
+    ''' </summary>
+    Public Property IsCancelled() As Boolean
+        Get
+            Return _IsCancelled
+        End Get
+        Set(ByVal value As Boolean)
+            _IsCancelled = value
+        End Set
+    End Property
+
+    Private Sub frmSettings_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        ' コンストラクタで登録した通信イベントを外し、ツールチップなどの部品を破棄する
+        RemoveHandler HtComm.OnConnected, AddressOf HtComm_OnConnected
+        RemoveHandler HtComm.OnDisconnected, AddressOf HtComm_OnDisconnected
+        RemoveHandler HtComm.OnProcedureCompleted, AddressOf HtComm_OnProcedureCompleted
+        RemoveHandler HtComm.OnSearched, AddressOf HtComm_OnSearched
+        If components IsNot Nothing Then components.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' タイトルを選択中のページ名にする
+    ''' </summary>
+    Private Sub TabControl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabControl.SelectedIndexChanged
+        If TabControl.SelectedTab IsNot Nothing Then
+            lblTitle.Text = TabControl.SelectedTab.Text
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 桁数が0の時はコード変換方法を選べなくする
+    ''' </summary>
+    Private Sub NumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim num As NumericUpDown = CType(sender, NumericUpDown)
+        Dim cmb As ComboBox = Nothing
+        Select Case True
+            Case num Is NumSyohinKeta
+                cmb = cmbSyohinKeta
+            Case num Is NumShiireKeta
+                cmb = cmbShiireKeta
+            Case num Is NumTokuiKeta
+                cmb = cmbTokuiKeta
+            Case num Is NumSoukoKeta
+                cmb = cmbSoukoKeta
+            Case num Is NumTantoKeta
+                cmb = cmbTantoKeta
+        End Select
+        If cmb IsNot Nothing Then cmb.Enabled = (num.Value > 0)
+    End Sub
+
+    ''' <summary>
+    ''' 対象選択のチェックで条件欄を、ラジオボタンで選んだ条件の欄だけを入力可にする
+    ''' </summary>
+    Private Sub Checkbox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        pnlSyoLimited.Enabled = chkGetSyoMst.Checked
+        pnlLimit1.Enabled = rbtnSyoKoumoku.Checked
+        pnlLimit2.Enabled = rbtnSyoCode.Checked
+        pnlLimit3.Enabled = rbtnSyoRegex.Checked
+        pnlTokuiLimited.Enabled = chkGetTokuiMst.Checked
+        pnlLimit4.Enabled = rbtnTokuiKoumoku.Checked
+        pnlLimit5.Enabled = rbtnTokuiCode.Checked
+        pnlLimit6.Enabled = rbtnTokuiRegex.Checked
+        Value_Changed(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' パスワードが入力し直されたら、保存時に暗号化して書き込む
+    ''' </summary>
+    Private Sub txtHbPassword_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+        IsChangingPassword = True
+    End Sub
+
+    ''' <summary>
+    ''' 選んだバーコード規格の説明を表示する
+    ''' </summary>
+    Private Sub cmbBarCode_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBarCode.SelectedIndexChanged
+        Select Case cmbBarCode.SelectedIndex
+            Case SettingsMain.Barcode.Code39
+                lblBarCode.Text = "英数字と記号（- . $ / + % 空白）"
+            Case SettingsMain.Barcode.Code128
+                lblBarCode.Text = "ASCII文字すべて"
+            Case SettingsMain.Barcode.NW7
+                lblBarCode.Text = "数字と記号（- $ : / . +）"
+            Case SettingsMain.Barcode.JAN
+                lblBarCode.Text = "数字13桁（チェックデジットを含む）"
+            Case SettingsMain.Barcode.QRCode
+                lblBarCode.Text = "2次元コード"
+        End Select
+        ' 読込んだ値と違う時だけ変更とみなす（AssociateChageEvents に含まれないため）
+        If cmbBarCode.SelectedIndex <> SettingsMain.Setting.BarcodeType Then Value_Changed(sender, e)
+    End Sub
+
+    Private Sub cmbLabelMeisyo_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbLabelMeisyo.SelectedIndexChanged
+        If cmbLabelMeisyo.SelectedIndex <> SettingsMain.Setting.LabelAutoSizing Then Value_Changed(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' 部門コードを付加しない時は部門の入力欄を使えなくする
+    ''' </summary>
+    Private Sub cmbBumonCodeAdd_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbBumonCodeAdd.SelectedIndexChanged
+        txtRegiUriBumon.Enabled = (cmbBumonCodeAdd.SelectedIndex > 0)
+    End Sub
+
+    ''' <summary>
+    ''' 金種名称を送らない時は名称欄を使えなくする
+    ''' </summary>
+    Private Sub cmbCredit_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCredit.SelectedIndexChanged
+        gboxMeisyo.Enabled = (cmbCredit.SelectedIndex > 0)
+        If cmbCredit.SelectedIndex <> SettingsMain.Setting.SendCredit Then Value_Changed(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' 指定ユーザーでログインする時だけユーザー名とパスワードを入力可にする
+    ''' </summary>
+    Private Sub cmbHbLogin_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbHbLogin.SelectedIndexChanged
+        Dim specify As Boolean = (cmbHbLogin.SelectedIndex = SettingsMain.LoginProcess.SpecifyUser)
+        txtHbUserName.Enabled = specify
+        txtHbPassword.Enabled = specify
     End Sub
 
     Private Function DataCheck() As Boolean

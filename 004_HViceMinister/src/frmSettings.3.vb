@@ -1,5 +1,5 @@
 Option Strict On
-Imports HViceMinister.Common
+Imports Common
 Imports HViceMinister.MenuUtil
 Imports CommLib
 Imports System.Text
@@ -212,7 +212,7 @@ Partial Friend Class frmSettings
                     Case 1
                         ' 得意先コード
                         rbtnTokuiCode.Checked = True
-                        txtChkTokui.Text = settings.GetTokuiCodeValue
+                        txtLimitedTokuiCode.Text = settings.GetTokuiCodeValue
                     Case 2
                         ' 正規表現
                         rbtnTokuiRegex.Checked = True
@@ -383,9 +383,9 @@ Partial Friend Class frmSettings
             txtHtBackup.Text = settings.HtBkFolder
             txtHtRecv.Text = settings.HtRecvFolder
             txtHtSend.Text = settings.HtSendFolder
-            ' Only the Posiflex setting type reads the folder from the settings; every other type
+            ' Only the Normal setting type reads the folder from the settings; every other type
             ' shows a fixed path.
-            If CommonValue.ApplicationSettingType = CommonValue.SettingType.Posiflex Then   '標準設定
+            If CommonValue.ApplicationSettingType = CommonValue.SettingType.Normal Then   '標準設定
                 txtRegiDb.Text = settings.PosDbFolder
             Else
                 txtRegiDb.Text = "C:\IMP\@Regi\Database\"
@@ -460,6 +460,288 @@ Partial Friend Class frmSettings
 
 
     End Sub
+
+#End Region
+
+#Region "設定値保存関数"
+
+    ''' <summary>
+    ''' コントロールの値を設定に書き戻して保存する（LoadSettings の逆）
+    ''' </summary>
+    ''' <returns>保存できたら True。値が範囲外なら警告して False</returns>
+    Private Function SaveSettings() As Boolean
+
+        If Not DataCheck() Then
+            MessageBoxEx.Show(Me, "データの削除期間は1～999日の範囲で指定して下さい。", "警告", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            TabControl.SelectedTab = pageBackUp
+            numBackUpDate.Select()
+            Return False
+        End If
+
+        Try
+            Dim settings As SettingsMain = SettingsMain.Setting
+
+            settings.BarcodeType = CType(cmbBarCode.SelectedIndex, SettingsMain.Barcode)
+            settings.LabelAutoSizing = cmbLabelMeisyo.SelectedIndex
+            settings.SearchTitle = cmbSearch.SelectedIndex
+
+            '-- コード桁数タブ --''
+            ' コード種別がない項目は LoadSettings が値を隠しているので保存しない
+            If HbInfo.SyohinCodeType <> HbInfo.CodeType.None Then
+                settings.Digit.Syohin = CInt(NumSyohinKeta.Value)
+                settings.DigitMethod.Syohin = cmbSyohinKeta.SelectedIndex
+            End If
+            If HbInfo.TokuiCodeType <> HbInfo.CodeType.None Then
+                settings.Digit.Tokui = CInt(NumTokuiKeta.Value)
+                settings.DigitMethod.Tokui = cmbTokuiKeta.SelectedIndex
+            End If
+            If HbInfo.ShiireCodeType <> HbInfo.CodeType.None Then
+                settings.Digit.Shiire = CInt(NumShiireKeta.Value)
+                settings.DigitMethod.Shiire = cmbShiireKeta.SelectedIndex
+            End If
+            settings.Digit.Tanto = CInt(NumTantoKeta.Value)
+            settings.Digit.Souko = CInt(NumSoukoKeta.Value)
+            settings.DigitMethod.Tanto = cmbTantoKeta.SelectedIndex
+            settings.DigitMethod.Souko = cmbSoukoKeta.SelectedIndex
+
+            ' マスタ取得
+            settings.CanGetSyoMst = chkSyohin.Checked
+            settings.CanGetSyoBun1Mst = chkSyoBun1.Checked
+            settings.CanGetSyoBun2Mst = chkSyoBun2.Checked
+            settings.CanGetSyoBun3Mst = chkSyoBun3.Checked
+            settings.CanGetSyoBun4Mst = chkSyoBun4.Checked
+            settings.CanGetSyoBun5Mst = chkSyoBun5.Checked
+            settings.CanGetTokuiMst = chkTokui.Checked
+            settings.CanGetTokuiBun1Mst = chkTokuiBun1.Checked
+            settings.CanGetTokuiBun2Mst = chkTokuiBun2.Checked
+            settings.CanGetTokuiBun3Mst = chkTokuiBun3.Checked
+            settings.CanGetTokuiBun4Mst = chkTokuiBun4.Checked
+            settings.CanGetTokuiBun5Mst = chkTokuiBun5.Checked
+            settings.CanGetShiireMst = chkShiire.Checked
+            settings.CanGetShiireBun1Mst = chkShiireBun1.Checked
+            settings.CanGetShiireBun2Mst = chkShiireBun2.Checked
+            settings.CanGetShiireBun3Mst = chkShiireBun3.Checked
+            settings.CanGetShiireBun4Mst = chkShiireBun4.Checked
+            settings.CanGetShiireBun5Mst = chkShiireBun5.Checked
+            settings.CanGetBumon1Mst = chkBumon1.Checked
+            settings.CanGetBumon2Mst = chkBumon2.Checked
+            settings.CanGetBumon3Mst = chkBumon3.Checked
+            settings.CanGetBumon4Mst = chkBumon4.Checked
+            settings.CanGetBumon5Mst = chkBumon5.Checked
+            settings.CanGetSoukoMst = chkSouko.Checked
+            settings.CanGetTantoMst = chkTanto.Checked
+            settings.CanGetTantoBun1Mst = chkTantoBun1.Checked
+            settings.CanGetTankaRirekiMst = chkTankaRireki.Checked
+            settings.CanGetZaikoMst = chkGenZaiko.Checked
+            settings.CanGetNounyusakiMst = chkNounyu.Checked
+
+            '-- 名称マスタ取得タブ --''
+            settings.CodeGetNumeric = chkGetNumeric.Checked
+            settings.ShowMstSyoUseCode = chkShowSyoUseCode.Checked
+            settings.ShowMstSyoCode = chkShowSyoCode.Checked
+            settings.ShowMstSyoKensakuCode = chkShowSyoKensaku.Checked
+            settings.ShowMstSyoBun1 = chkShowSyoBun1.Checked
+            settings.ShowMstSyoBun2 = chkShowSyoBun2.Checked
+            settings.ShowMstSyoName1 = chkShowSyoName1.Checked
+            settings.ShowMstSyoName2 = chkShowSyoName2.Checked
+            settings.ShowMstSyoName3 = chkShowSyoName3.Checked
+            settings.ShowMstSyoName4 = chkShowSyoName4.Checked
+            settings.ShowMstSyoName5 = chkShowSyoName5.Checked
+            settings.ShowMstSyoUseTanka = chkShowSyoUseTanka.Checked
+            settings.ShowMstSyoTanka = chkShowSyoTanka.Checked
+            settings.ShowMstSyoBaika1 = chkShowSyoBaika1.Checked
+            settings.ShowMstSyoBaika2 = chkShowSyoBaika2.Checked
+            settings.ShowMstSyoBaika3 = chkShowSyoBaika3.Checked
+            settings.ShowMstSyoBaika4 = chkShowSyoBaika4.Checked
+            settings.ShowMstSyoBaika5 = chkShowSyoBaika5.Checked
+            settings.ShowMstSyoGenka = chkShowSyoGenka.Checked
+            settings.ShowMstSyoJisseki = chkShowSyoJisseki.Checked
+            settings.ShowMstSyoZei = chkShowSyoZei.Checked
+            settings.ShowMstSyoTani = chkShowSyoTani.Checked
+            settings.ShowMstSyoIrisu = chkShowSyoIrisu.Checked
+            settings.ShowMstSyoHasu = chkShowSyoHasu.Checked
+            settings.ShowMstSyoEditDate = chkShowSyoEditDate.Checked
+
+            ' 商品マスタ対象選択（LoadSettings と同じく、チェック時のみ条件を持つ）
+            settings.GetSyoMstCheck = chkGetSyoMst.Checked
+            If chkGetSyoMst.Checked Then
+                If rbtnSyoKoumoku.Checked Then
+                    settings.GetSyoLimitType1 = 0
+                    settings.GetSyoLimitIndex = cmbSyoKoumoku.SelectedIndex
+                    settings.GetSyoLimitType2 = cmbGetSyoMst1.SelectedIndex
+                    settings.GetSyoLimitType3 = cmbGetSyoMst2.SelectedIndex
+                    settings.GetSyoLimitValue = txtChkSyohin.Text
+                ElseIf rbtnSyoCode.Checked Then
+                    settings.GetSyoLimitType1 = 1
+                    settings.GetSyoCodeValue = txtLimitedSyoCode.Text
+                ElseIf rbtnSyoRegex.Checked Then
+                    settings.GetSyoLimitType1 = 2
+                    settings.GetSyoRegexLimitIndex = cmbRegexSyo.SelectedIndex
+                    settings.GetSyoRegexLimitValue = txtLimitedSyoRegex.Text
+                    settings.GetSyoRegexLimitType1 = cmbRegexSyoMst.SelectedIndex
+                End If
+            End If
+
+            ' 得意先マスタ対象選択
+            settings.GetTokuiMstCheck = chkGetTokuiMst.Checked
+            If chkGetTokuiMst.Checked Then
+                If rbtnTokuiKoumoku.Checked Then
+                    settings.GetTokuiLimitType1 = 0
+                    settings.GetTokuiLimitIndex = cmbTokuiKoumoku.SelectedIndex
+                    settings.GetTokuiLimitType2 = cmbGetTokuiMst1.SelectedIndex
+                    settings.GetTokuiLimitType3 = cmbGetTokuiMst2.SelectedIndex
+                    settings.GetTokuiLimitValue = txtChkTokui.Text
+                ElseIf rbtnTokuiCode.Checked Then
+                    settings.GetTokuiLimitType1 = 1
+                    settings.GetTokuiCodeValue = txtLimitedTokuiCode.Text
+                ElseIf rbtnTokuiRegex.Checked Then
+                    settings.GetTokuiLimitType1 = 2
+                    settings.GetTokuiRegexLimitIndex = cmbRegexTokui.SelectedIndex
+                    settings.GetTokuiRegexLimitValue = txtLimitedTokuiRegex.Text
+                    settings.GetTokuiRegexLimitType1 = cmbRegexTokuiMst.SelectedIndex
+                End If
+            End If
+
+            '-- 登録タブ --''
+            settings.AppType = CType(cmbAppType.SelectedIndex, SettingsMain.ApplicationType)
+            settings.RegiSysDate = cmbRegiSysDate.SelectedIndex
+            settings.RegiActualDate = cmbRegiActualDate.SelectedIndex
+            settings.RegiKana = cmbRegiKana.SelectedIndex
+            settings.UseTanka = cmbUseTank.SelectedIndex
+            settings.ZeroTanka = cmbUseTankZero.SelectedIndex
+            settings.ReplaceSyoCode = cmbSyoCodeRep.SelectedIndex
+            settings.ReplaceShiireCode = cmbShiireCodeRep.SelectedIndex
+            settings.ReplaceTokuiCode = cmbTokuiCodeRep.SelectedIndex
+            ' 倉庫は位置ではなく項目の Id を保存する
+            If cmbSoukoCodeAdd.SelectedItem IsNot Nothing Then
+                settings.SoukoDataAdd = Convert.ToInt32(CType(cmbSoukoCodeAdd.SelectedItem, MyComboBoxItem).Id)
+            End If
+            If cmbGetZaikoSouko.SelectedItem IsNot Nothing Then
+                settings.ZaikoSouko = Convert.ToInt32(CType(cmbGetZaikoSouko.SelectedItem, MyComboBoxItem).Id)
+            End If
+            settings.SendSuryo = cmbSendSuryo.SelectedIndex
+            settings.SendRegiTokui = txtRegiUriTokui.Text
+            If cmbBumonCodeAdd.SelectedIndex >= 0 Then
+                settings.BumonDataAdd = cmbBumonCodeAdd.SelectedIndex
+            End If
+            ' 「送らない」の時は LoadSettings と同じく部門の値に触れない
+            If cmbBumonCodeAdd.SelectedIndex <> 0 Then
+                settings.SendRegiBumon = txtRegiUriBumon.Text
+            End If
+            settings.SuryoMultiply = cmbMultiplier.SelectedIndex
+            settings.UriageGet = CType(cmbGetUriage.SelectedIndex, SettingsMain.DataType)
+            settings.MasterGet = CType(cmbGetMaster.SelectedIndex, SettingsMain.DataType)
+            settings.HasuSyoriKbn = cmbHasuKbn.SelectedIndex
+            settings.RegiReceiptNo = cmbRegiReceiptNo.SelectedIndex
+            settings.SendRegiNo = cmbRegiNo.SelectedIndex
+            settings.UnRegistItemTankDecimalDigit = CInt(numDecimalDigit.Value)
+            If cmbCredit.SelectedIndex >= 0 Then
+                settings.SendCredit = cmbCredit.SelectedIndex
+            End If
+            settings.CreditNm = txtCreditNm.Text
+            settings.SyohinKenNm = txtSyohinkenNm.Text
+            settings.CouponNm = txtCouponNm.Text
+            settings.EMoneyNm = txtEMoneyNm.Text
+            settings.SendRegiMaster.Syohin = txtSyoMst.Text
+            settings.SendRegiMaster.Bunrui = txtSyoBunMst.Text
+            settings.SendRegiMaster.Tokui = txtTokuiMst.Text
+            settings.SendRegiMaster.TokuiBunrui = txtTokuiBunMst.Text
+            settings.SendRegiMaster.Shiire = txtShiireMst.Text
+            settings.SendRegiMaster.Tanto = txtTanto.Text
+            settings.SendRegiMaster.TokuiTank = txtTokuiTankMst.Text
+            settings.SendRegiMaster.GenZaiko = txtGenZaikoMst.Text
+            settings.CreateNyukinData = cmbNyukin.SelectedIndex
+
+            '-- ユーザータブ --''
+            settings.HbLogin = CType(cmbHbLogin.SelectedIndex, SettingsMain.LoginProcess)
+            ' 指定ユーザーの時だけユーザーとパスワードを持つ。パスワードは入力し直した時だけ暗号化して保存する
+            If cmbHbLogin.SelectedIndex = 2 Then
+                SettingsHbUser.Setting.HbLoginUser = txtHbUserName.Text
+                If IsChangingPassword Then
+                    SettingsHbUser.Setting.HbLoginDecryptPassword = txtHbPassword.Text
+                    SettingsHbUser.Setting.HbLoginPassword = SettingsHbUser.EncryptPassword(txtHbPassword.Text)
+                    IsChangingPassword = False
+                End If
+            End If
+            settings.IsStartUpSelectHbData = cmbStartupSelectData.SelectedIndex
+            settings.UseHbTransaction = cmbTransaction.SelectedIndex
+
+            '-- バックアップタブ --''
+            settings.DataDelDate = CInt(numBackUpDate.Value)
+            settings.SendToRecycle = If(rbtnDelete.Checked, FileIO.RecycleOption.DeletePermanently, FileIO.RecycleOption.SendToRecycleBin)
+
+            '-- プリンタ --''
+            settings.LabelPrinterName = cmbLabel.Text
+            settings.ReportPrinterName = cmbReport.Text
+            settings.PrtDialog = chkPrtDialog.Checked
+
+            '-- 一覧表示タブ --''
+            settings.ShowListSyoUseCode = chkListUseCode.Checked
+            settings.ShowListSyoCode = chkListSyoCode.Checked
+            settings.ShowListSyoKensaku = chkListKensaku.Checked
+            settings.ShowListSyoName1 = chkListName1.Checked
+            settings.ShowListSyoName2 = chkListName2.Checked
+            settings.ShowListSyoName3 = chkListName3.Checked
+            settings.ShowListSyoName4 = chkListName4.Checked
+            settings.ShowListSyoName5 = chkListName5.Checked
+            settings.ShowListSyoShiire = chkListShiire.Checked
+            settings.ShowListSyoUseTanka = chkListUseTanka.Checked
+            settings.ShowListSyoEditDate = chkListEditDate.Checked
+
+            '-- フォルダタブ --''
+            settings.DBFolder = txtDbFolder.Text
+            settings.BkFolder = txtDbBkFolder.Text
+            settings.HtBkFolder = txtHtBackup.Text
+            settings.HtRecvFolder = txtHtRecv.Text
+            settings.HtSendFolder = txtHtSend.Text
+            ' 標準設定以外は固定のパスを表示しているだけなので保存しない
+            If CommonValue.ApplicationSettingType = CommonValue.SettingType.Normal Then
+                settings.PosDbFolder = txtRegiDb.Text
+            End If
+            settings.PosDataOutPutFolder = txtRegiTextData.Text
+            settings.PosCsvMasterFolder = txtRegiTextMaster.Text
+
+            '-- ハンディタブ --''
+            If IsNumeric(txtPorNo.Text) Then
+                settings.HtPortNo = Convert.ToInt32(txtPorNo.Text)
+            End If
+            settings.HtSendMaster.SyohinNm = txtSndMstSyohin.Text
+            settings.HtSendMaster.TokuiNm = txtSndMstTokui.Text
+            settings.HtSendMaster.ShiireNm = txtSndMstShiire.Text
+            settings.HtSendMaster.TantoNm = txtSndMstTanto.Text
+            settings.HtSendMaster.SoukoNm = txtSndMstSouko.Text
+            settings.HtRecvFiles.Uri = txtHtRcvUri.Text
+            settings.HtRecvFiles.Shi = txtHtRcvShiire.Text
+            settings.HtRecvFiles.Furi = txtHtRcvFurikae.Text
+            settings.HtRecvFiles.Tana = txtHtRcvTana.Text
+            settings.HtRecvFiles.Itaku = txtHtRcvItaku.Text
+            settings.HtAfterData = cmbHtAfterData.SelectedIndex
+            If cmbHtUriDenSyu.SelectedItem IsNot Nothing Then
+                settings.HtUriDenSyu = Convert.ToInt32(CType(cmbHtUriDenSyu.SelectedItem, MyComboBoxItem).Id)
+            End If
+            If cmbHtShiDenSyu.SelectedItem IsNot Nothing Then
+                settings.HtShiDenSyu = Convert.ToInt32(CType(cmbHtShiDenSyu.SelectedItem, MyComboBoxItem).Id)
+            End If
+            settings.HtInputTankaZero = cmbHtInputTanka.SelectedIndex
+            settings.ItakuNouhinSyoTitle = txtItakuTitle.Text
+            settings.Tanka0ItemEdit = cmbTanka0Mei.SelectedIndex
+            settings.SendHbTankCategory = cmbHbSendTanka.SelectedIndex
+            settings.ItakuHeaderMemo1 = txtItakuHeader1.Text
+            settings.ItakuHeaderMemo2 = txtItakuHeader2.Text
+            settings.ItakuFooterMemo1 = txtItakuFooter1.Text
+
+            SettingsMain.Save()
+            SettingsHbUser.Save()
+            Return True
+
+        Catch ex As Exception
+            MessageBoxEx.Show(Me, "設定を保存できませんでした。" & vbCrLf & ex.Message, "エラー", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Return False
+        End Try
+
+    End Function
 
 #End Region
 
@@ -554,7 +836,7 @@ Partial Friend Class frmSettings
         AddHandler txtRegiDb.TextChanged, AddressOf Value_Changed
         AddHandler txtRegiTextData.TextChanged, AddressOf Value_Changed
         AddHandler txtPorNo.TextChanged, AddressOf Value_Changed
-        AddHandler txtDenNo.TextAlignChanged, AddressOf Value_Changed
+        AddHandler txtDenNo.TextChanged, AddressOf Value_Changed
         AddHandler cmbAppType.SelectedValueChanged, AddressOf Value_Changed
         AddHandler cmbRegiSysDate.SelectedValueChanged, AddressOf Value_Changed
         AddHandler cmbRegiActualDate.SelectedValueChanged, AddressOf Value_Changed

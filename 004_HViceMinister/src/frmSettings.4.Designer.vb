@@ -516,7 +516,7 @@ Partial Class frmSettings
         '
         'txtDenNo
         '
-        Me.txtDenNo.AllowInput = CommLib.NET3._5.TextBoxEx.InputType.NumericOnly
+        Me.txtDenNo.AllowInput = HViceMinister.TextBoxEx.InputType.NumericOnly
         Me.txtDenNo.BorderWidth = 0
         Me.txtDenNo.FocusedBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtDenNo.FocusedMessage = Nothing
@@ -532,7 +532,7 @@ Partial Class frmSettings
         '
         'txtPorNo
         '
-        Me.txtPorNo.AllowInput = CommLib.NET3._5.TextBoxEx.InputType.NumericOnly
+        Me.txtPorNo.AllowInput = HViceMinister.TextBoxEx.InputType.NumericOnly
         Me.txtPorNo.BorderWidth = 0
         Me.txtPorNo.FocusedBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtPorNo.FocusedMessage = Nothing

@@ -10,11 +10,11 @@ Partial Class frmSettings
     Friend WithEvents numBackUpDate As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lbl71 As System.Windows.Forms.Label
-    Friend WithEvents cmbReport As HControl.ComboboxEx
+    Friend WithEvents cmbReport As HViceMinister.ComboboxEx
     Friend WithEvents lbl70 As System.Windows.Forms.Label
-    Friend WithEvents cmbLabel As HControl.ComboboxEx
+    Friend WithEvents cmbLabel As HViceMinister.ComboboxEx
     Friend WithEvents TreeViewMenu As System.Windows.Forms.TreeView
-    Friend WithEvents lblTitle As HControl.GradationLabel
+    Friend WithEvents lblTitle As HViceMinister.GradationLabel
     Friend WithEvents pagePrint As System.Windows.Forms.TabPage
     Friend WithEvents pageBackUp As System.Windows.Forms.TabPage
     Friend WithEvents rbtnDelete As System.Windows.Forms.RadioButton
@@ -26,19 +26,19 @@ Partial Class frmSettings
     Friend WithEvents lbl80 As System.Windows.Forms.Label
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents TextBox1 As HControl.TextBoxEx
+    Friend WithEvents TextBox1 As HViceMinister.TextBoxEx
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents TextBox2 As HControl.TextBoxEx
+    Friend WithEvents TextBox2 As HViceMinister.TextBoxEx
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents TextBox3 As HControl.TextBoxEx
+    Friend WithEvents TextBox3 As HViceMinister.TextBoxEx
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents TextBox4 As HControl.TextBoxEx
+    Friend WithEvents TextBox4 As HViceMinister.TextBoxEx
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents TextBox5 As HControl.TextBoxEx
+    Friend WithEvents TextBox5 As HViceMinister.TextBoxEx
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Private WithEvents TabControl As System.Windows.Forms.TabControl
     Private WithEvents pageDir As System.Windows.Forms.TabPage
@@ -53,16 +53,16 @@ Partial Class frmSettings
     Private WithEvents btnPortSearch As System.Windows.Forms.Button
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents txtPorNo As HControl.TextBoxEx
+    Friend WithEvents txtPorNo As HViceMinister.TextBoxEx
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Private WithEvents btnSendDen As System.Windows.Forms.Button
-    Friend WithEvents txtDenNo As HControl.TextBoxEx
-    Friend WithEvents txtHtBackup As HControl.TextBoxEx
-    Friend WithEvents txtHtSend As HControl.TextBoxEx
-    Friend WithEvents txtHtRecv As HControl.TextBoxEx
-    Friend WithEvents txtDbBkFolder As HControl.TextBoxEx
-    Friend WithEvents txtDbFolder As HControl.TextBoxEx
-    Friend WithEvents txtRegiDb As HControl.TextBoxEx
+    Friend WithEvents txtDenNo As HViceMinister.TextBoxEx
+    Friend WithEvents txtHtBackup As HViceMinister.TextBoxEx
+    Friend WithEvents txtHtSend As HViceMinister.TextBoxEx
+    Friend WithEvents txtHtRecv As HViceMinister.TextBoxEx
+    Friend WithEvents txtDbBkFolder As HViceMinister.TextBoxEx
+    Friend WithEvents txtDbFolder As HViceMinister.TextBoxEx
+    Friend WithEvents txtRegiDb As HViceMinister.TextBoxEx
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents pageGetMaster As System.Windows.Forms.TabPage
     Friend WithEvents pageAcquisitionLimit As System.Windows.Forms.TabPage

@@ -25,45 +25,45 @@ Partial Class frmSettings
     Friend WithEvents chkShiireBun1 As System.Windows.Forms.CheckBox
     Friend WithEvents chkShiireBun2 As System.Windows.Forms.CheckBox
     Friend WithEvents pnlTokuiLimited As System.Windows.Forms.Panel
-    Friend WithEvents cmbTokuiKoumoku As HControls.ComboboxEx
-    Friend WithEvents cmbGetTokuiMst2 As HControls.ComboboxEx
-    Friend WithEvents cmbGetTokuiMst1 As HControls.ComboboxEx
-    Friend WithEvents txtChkTokui As HControls.TextBoxEx
-    Friend WithEvents txtLimitedTokuiCode As HControls.TextBoxEx
+    Friend WithEvents cmbTokuiKoumoku As HViceMinister.ComboboxEx
+    Friend WithEvents cmbGetTokuiMst2 As HViceMinister.ComboboxEx
+    Friend WithEvents cmbGetTokuiMst1 As HViceMinister.ComboboxEx
+    Friend WithEvents txtChkTokui As HViceMinister.TextBoxEx
+    Friend WithEvents txtLimitedTokuiCode As HViceMinister.TextBoxEx
     Friend WithEvents Label45 As System.Windows.Forms.Label
     Friend WithEvents rbtnTokuiCode As System.Windows.Forms.RadioButton
     Friend WithEvents rbtnTokuiKoumoku As System.Windows.Forms.RadioButton
     Friend WithEvents chkGetTokuiMst As System.Windows.Forms.CheckBox
     Friend WithEvents chkGetSyoMst As System.Windows.Forms.CheckBox
     Friend WithEvents pnlSyoLimited As System.Windows.Forms.Panel
-    Friend WithEvents txtLimitedSyoCode As HControls.TextBoxEx
+    Friend WithEvents txtLimitedSyoCode As HViceMinister.TextBoxEx
     Friend WithEvents Label38 As System.Windows.Forms.Label
-    Friend WithEvents cmbSyoKoumoku As HControls.ComboboxEx
+    Friend WithEvents cmbSyoKoumoku As HViceMinister.ComboboxEx
     Friend WithEvents rbtnSyoKoumoku As System.Windows.Forms.RadioButton
     Friend WithEvents rbtnSyoCode As System.Windows.Forms.RadioButton
-    Friend WithEvents txtChkSyohin As HControls.TextBoxEx
-    Friend WithEvents cmbGetSyoMst2 As HControls.ComboboxEx
-    Friend WithEvents cmbGetSyoMst1 As HControls.ComboboxEx
-    Friend WithEvents txtLimitedSyoRegex As HControls.TextBoxEx
+    Friend WithEvents txtChkSyohin As HViceMinister.TextBoxEx
+    Friend WithEvents cmbGetSyoMst2 As HViceMinister.ComboboxEx
+    Friend WithEvents cmbGetSyoMst1 As HViceMinister.ComboboxEx
+    Friend WithEvents txtLimitedSyoRegex As HViceMinister.TextBoxEx
     Friend WithEvents rbtnSyoRegex As System.Windows.Forms.RadioButton
-    Friend WithEvents txtLimitedTokuiRegex As HControls.TextBoxEx
+    Friend WithEvents txtLimitedTokuiRegex As HViceMinister.TextBoxEx
     Friend WithEvents rbtnTokuiRegex As System.Windows.Forms.RadioButton
-    Friend WithEvents cmbRegexTokui As HControls.ComboboxEx
-    Friend WithEvents cmbRegexSyo As HControls.ComboboxEx
+    Friend WithEvents cmbRegexTokui As HViceMinister.ComboboxEx
+    Friend WithEvents cmbRegexSyo As HViceMinister.ComboboxEx
     Friend WithEvents GBox10 As System.Windows.Forms.GroupBox
-    Friend WithEvents cmbTantoKeta As HControls.ComboboxEx
+    Friend WithEvents cmbTantoKeta As HViceMinister.ComboboxEx
     Friend WithEvents lbl36 As System.Windows.Forms.Label
     Friend WithEvents NumTantoKeta As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cmbSoukoKeta As HControls.ComboboxEx
+    Friend WithEvents cmbSoukoKeta As HViceMinister.ComboboxEx
     Friend WithEvents lbl35 As System.Windows.Forms.Label
     Friend WithEvents NumSoukoKeta As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cmbTokuiKeta As HControls.ComboboxEx
+    Friend WithEvents cmbTokuiKeta As HViceMinister.ComboboxEx
     Friend WithEvents lbl34 As System.Windows.Forms.Label
     Friend WithEvents NumTokuiKeta As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cmbShiireKeta As HControls.ComboboxEx
+    Friend WithEvents cmbShiireKeta As HViceMinister.ComboboxEx
     Friend WithEvents lbl33 As System.Windows.Forms.Label
     Friend WithEvents NumShiireKeta As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cmbSyohinKeta As HControls.ComboboxEx
+    Friend WithEvents cmbSyohinKeta As HViceMinister.ComboboxEx
     Friend WithEvents lbl32 As System.Windows.Forms.Label
     Friend WithEvents NumSyohinKeta As System.Windows.Forms.NumericUpDown
     Friend WithEvents lbl30 As System.Windows.Forms.Label
@@ -72,8 +72,8 @@ Partial Class frmSettings
     Friend WithEvents lbl28 As System.Windows.Forms.Label
     Friend WithEvents lbl27 As System.Windows.Forms.Label
     Friend WithEvents pageRegiHb1 As System.Windows.Forms.TabPage
-    Friend WithEvents cmbUseTankZero As HControls.ComboboxEx
-    Friend WithEvents cmbUseTank As HControls.ComboboxEx
-    Friend WithEvents cmbRegiKana As HControls.ComboboxEx
-    Friend WithEvents cmbRegiSysDate As HControls.ComboboxEx
+    Friend WithEvents cmbUseTankZero As HViceMinister.ComboboxEx
+    Friend WithEvents cmbUseTank As HViceMinister.ComboboxEx
+    Friend WithEvents cmbRegiKana As HViceMinister.ComboboxEx
+    Friend WithEvents cmbRegiSysDate As HViceMinister.ComboboxEx
 End Class

@@ -6,65 +6,65 @@ Partial Class frmSettings
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents cmbSoukoCodeAdd As Privafen.ComboboxEx
-    Friend WithEvents cmbSyoCodeRep As Privafen.ComboboxEx
+    Friend WithEvents cmbSoukoCodeAdd As HViceMinister.ComboboxEx
+    Friend WithEvents cmbSyoCodeRep As HViceMinister.ComboboxEx
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents txtRegiUriTokui As Privafen.TextBoxEx
+    Friend WithEvents txtRegiUriTokui As HViceMinister.TextBoxEx
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents cmbGetMaster As Privafen.ComboboxEx
-    Friend WithEvents cmbGetUriage As Privafen.ComboboxEx
+    Friend WithEvents cmbGetMaster As HViceMinister.ComboboxEx
+    Friend WithEvents cmbGetUriage As HViceMinister.ComboboxEx
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents Label27 As System.Windows.Forms.Label
-    Friend WithEvents cmbMultiplier As Privafen.ComboboxEx
+    Friend WithEvents cmbMultiplier As HViceMinister.ComboboxEx
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents cmbGetZaikoSouko As Privafen.ComboboxEx
+    Friend WithEvents cmbGetZaikoSouko As HViceMinister.ComboboxEx
     Friend WithEvents Label29 As System.Windows.Forms.Label
-    Friend WithEvents cmbRegexTokuiMst As Privafen.ComboboxEx
-    Friend WithEvents cmbRegexSyoMst As Privafen.ComboboxEx
+    Friend WithEvents cmbRegexTokuiMst As HViceMinister.ComboboxEx
+    Friend WithEvents cmbRegexSyoMst As HViceMinister.ComboboxEx
     Friend WithEvents btnRegiDb As System.Windows.Forms.Button
-    Friend WithEvents txtRegiTextData As Privafen.TextBoxEx
+    Friend WithEvents txtRegiTextData As HViceMinister.TextBoxEx
     Friend WithEvents btnRegiTextData As System.Windows.Forms.Button
     Friend WithEvents Label40 As System.Windows.Forms.Label
-    Friend WithEvents cmbAppType As Privafen.ComboboxEx
+    Friend WithEvents cmbAppType As HViceMinister.ComboboxEx
 
     Friend WithEvents Label41 As System.Windows.Forms.Label
-    Friend WithEvents cmbTransaction As Privafen.ComboboxEx
+    Friend WithEvents cmbTransaction As HViceMinister.ComboboxEx
     Friend WithEvents Label42 As System.Windows.Forms.Label
-    Friend WithEvents cmbHasuKbn As Privafen.ComboboxEx
+    Friend WithEvents cmbHasuKbn As HViceMinister.ComboboxEx
     Friend WithEvents Label30 As System.Windows.Forms.Label
     Friend WithEvents pageRegiHb2 As System.Windows.Forms.TabPage
-    Friend WithEvents cmbCredit As Privafen.ComboboxEx
+    Friend WithEvents cmbCredit As HViceMinister.ComboboxEx
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtTokuiMst As Privafen.TextBoxEx
+    Friend WithEvents txtTokuiMst As HViceMinister.TextBoxEx
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents Label32 As System.Windows.Forms.Label
-    Friend WithEvents txtSyoMst As Privafen.TextBoxEx
+    Friend WithEvents txtSyoMst As HViceMinister.TextBoxEx
     Friend WithEvents Label33 As System.Windows.Forms.Label
-    Friend WithEvents txtSyoBunMst As Privafen.TextBoxEx
+    Friend WithEvents txtSyoBunMst As HViceMinister.TextBoxEx
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents Label35 As System.Windows.Forms.Label
-    Friend WithEvents txtTokuiBunMst As Privafen.TextBoxEx
+    Friend WithEvents txtTokuiBunMst As HViceMinister.TextBoxEx
     Friend WithEvents Label36 As System.Windows.Forms.Label
-    Friend WithEvents txtTanto As Privafen.TextBoxEx
+    Friend WithEvents txtTanto As HViceMinister.TextBoxEx
     Friend WithEvents Label37 As System.Windows.Forms.Label
-    Friend WithEvents txtShiireMst As Privafen.TextBoxEx
-    Friend WithEvents txtGenZaikoMst As Privafen.TextBoxEx
-    Friend WithEvents txtTokuiTankMst As Privafen.TextBoxEx
+    Friend WithEvents txtShiireMst As HViceMinister.TextBoxEx
+    Friend WithEvents txtGenZaikoMst As HViceMinister.TextBoxEx
+    Friend WithEvents txtTokuiTankMst As HViceMinister.TextBoxEx
     Friend WithEvents gboxMeisyo As System.Windows.Forms.GroupBox
     Friend WithEvents lbl18 As System.Windows.Forms.Label
-    Friend WithEvents txtEMoneyNm As Privafen.TextBoxEx
+    Friend WithEvents txtEMoneyNm As HViceMinister.TextBoxEx
     Friend WithEvents lbl17 As System.Windows.Forms.Label
-    Friend WithEvents txtCouponNm As Privafen.TextBoxEx
+    Friend WithEvents txtCouponNm As HViceMinister.TextBoxEx
     Friend WithEvents lbl16 As System.Windows.Forms.Label
-    Friend WithEvents txtSyohinkenNm As Privafen.TextBoxEx
+    Friend WithEvents txtSyohinkenNm As HViceMinister.TextBoxEx
     Friend WithEvents lbl15 As System.Windows.Forms.Label
-    Friend WithEvents txtCreditNm As Privafen.TextBoxEx
-    Friend WithEvents cmbRegiActualDate As Privafen.ComboboxEx
+    Friend WithEvents txtCreditNm As HViceMinister.TextBoxEx
+    Friend WithEvents cmbRegiActualDate As HViceMinister.ComboboxEx
     Friend WithEvents Label43 As System.Windows.Forms.Label
-    Friend WithEvents cmbRegiReceiptNo As Privafen.ComboboxEx
+    Friend WithEvents cmbRegiReceiptNo As HViceMinister.ComboboxEx
     Friend WithEvents Label44 As System.Windows.Forms.Label
     Friend WithEvents pnlLimit5 As System.Windows.Forms.Panel
     Friend WithEvents pnlLimit4 As System.Windows.Forms.Panel
@@ -73,9 +73,9 @@ Partial Class frmSettings
     Friend WithEvents pnlLimit3 As System.Windows.Forms.Panel
     Friend WithEvents pnlLimit2 As System.Windows.Forms.Panel
     Friend WithEvents GBox6 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtSndMstSouko As Privafen.TextBoxEx
-    Friend WithEvents txtSndMstTanto As Privafen.TextBoxEx
-    Friend WithEvents txtSndMstTokui As Privafen.TextBoxEx
-    Friend WithEvents txtSndMstShiire As Privafen.TextBoxEx
-    Friend WithEvents txtSndMstSyohin As Privafen.TextBoxEx
+    Friend WithEvents txtSndMstSouko As HViceMinister.TextBoxEx
+    Friend WithEvents txtSndMstTanto As HViceMinister.TextBoxEx
+    Friend WithEvents txtSndMstTokui As HViceMinister.TextBoxEx
+    Friend WithEvents txtSndMstShiire As HViceMinister.TextBoxEx
+    Friend WithEvents txtSndMstSyohin As HViceMinister.TextBoxEx
 End Class

@@ -228,7 +228,7 @@ Partial Class frmSettings
         Me.lbl16 = New System.Windows.Forms.Label
         Me.lbl15 = New System.Windows.Forms.Label
         Me.pageOther = New System.Windows.Forms.TabPage
-        Me.gBoxAlboruzu = New System.Windows.Forms.GroupBox
+        Me.gBoxObterex = New System.Windows.Forms.GroupBox
         Me.Label60 = New System.Windows.Forms.Label
         Me.Label59 = New System.Windows.Forms.Label
         Me.Label68 = New System.Windows.Forms.Label
@@ -393,7 +393,7 @@ Partial Class frmSettings
         Me.pageRegiHb2.SuspendLayout()
         Me.gboxMeisyo.SuspendLayout()
         Me.pageOther.SuspendLayout()
-        Me.gBoxAlboruzu.SuspendLayout()
+        Me.gBoxObterex.SuspendLayout()
         Me.pageHosyu.SuspendLayout()
         Me.GroupBox10.SuspendLayout()
         Me.SuspendLayout()
