@@ -657,7 +657,7 @@ Partial Friend Class frmSettings
         ' Controls are disabled before the search starts, so nothing can be changed while the
         ' search runs.
         ControlEnabled(False)
-        HtComm.SearchHT(Search_type.KEYENCE_PORT)
+        HtComm.SearchHT(Search_type.SEARCH_CRADLE_COM_ALL)
 
         ' 通信中表示
         StatusToolStrip("ハンディ端末を検索中です....", True, Me.ParentForm, False)

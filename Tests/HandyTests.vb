@@ -1,0 +1,77 @@
+Imports System.IO
+Imports System.Threading
+Imports CommLib
+
+''' <summary>
+''' KeyenceHandy against the terminal stand-in (stubs/htcomm): the terminal is the folder named
+''' by HT_TERMINAL_DIR, answering on the port HT_TERMINAL_PORT.
+''' </summary>
+Public Class HandyTests
+
+    Private Shared Function NewTerminal(port As Integer, present As Boolean) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "HvmTests", Guid.NewGuid().ToString("N"), "Terminal")
+        If present Then Directory.CreateDirectory(folder)
+        Environment.SetEnvironmentVariable("HT_TERMINAL_DIR", folder)
+        Environment.SetEnvironmentVariable("HT_TERMINAL_PORT", port.ToString())
+        Return folder
+    End Function
+
+    <Fact>
+    Public Sub SearchConnectPutFileAndDisconnectRaiseTheirEventsInOrder()
+        Dim st As SettingsMain = TestEnv.NewSettings()
+        Dim terminal As String = NewTerminal(5, True)
+        File.WriteAllText(st.HtSendFolder & "denpyo.txt", "12   " & vbCrLf)
+        Dim events As New List(Of String)
+        Dim done As New ManualResetEventSlim()
+        Dim ht As New KeyenceHandy With {.SendFolder = st.HtSendFolder}
+        AddHandler ht.OnSearched, Sub(s, e)
+                                      events.Add("Searched " & e.result.ToString() & " " & e.num)
+                                      st.HtPortNo = e.num
+                                      ht.Connect = True
+                                  End Sub
+        AddHandler ht.OnConnected, Sub(s, e)
+                                       events.Add("Connected " & e.result.ToString())
+                                       ht.PutFile("denpyo.txt", "1:denpyo.txt")
+                                   End Sub
+        AddHandler ht.OnProcedureCompleted, Sub(s, e)
+                                                events.Add("ProcedureCompleted " & e.result.ToString())
+                                                ht.Connect = False
+                                            End Sub
+        AddHandler ht.OnDisconnected, Sub(s, e)
+                                          events.Add("Disconnected " & e.result.ToString())
+                                          done.Set()
+                                      End Sub
+
+        ht.SearchHT(Search_type.SEARCH_CRADLE_COM_ALL)
+
+        Assert.True(done.Wait(10000))
+        Assert.Equal({"Searched OK 5", "Connected OK", "ProcedureCompleted OK", "Disconnected OK"}, events)
+        Assert.Equal("12   " & vbCrLf, File.ReadAllText(Path.Combine(terminal, "denpyo.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub MissingTerminalIsNotFoundAndCannotBeConnected()
+        Dim st As SettingsMain = TestEnv.NewSettings()
+        NewTerminal(5, False)
+        st.HtPortNo = 5
+        Dim searched As CommNumEventArgs = Nothing
+        Dim connected As CommEventArgs = Nothing
+        Dim done As New ManualResetEventSlim()
+        Dim ht As New KeyenceHandy
+        AddHandler ht.OnSearched, Sub(s, e)
+                                      searched = e
+                                      ht.Connect = True
+                                  End Sub
+        AddHandler ht.OnConnected, Sub(s, e)
+                                       connected = e
+                                       done.Set()
+                                   End Sub
+
+        ht.SearchHT(Search_type.SEARCH_CRADLE_COM_ALL)
+
+        Assert.True(done.Wait(10000))
+        Assert.NotEqual(BTCOMM_RESULT.OK, searched.result)
+        Assert.NotEqual(BTCOMM_RESULT.OK, connected.result)
+    End Sub
+
+End Class
