@@ -20,6 +20,14 @@ Public Class WaitDisplay
 
     Dim timer As Timer
 
+    ''' <summary>
+    ''' 起床中画面で覆うフォームを渡す
+    ''' </summary>
+    Public Sub New(ByVal form As Form)
+        _form = form
+        timer = New Timer
+    End Sub
+
     Private _ShowMessageAndWaitObject As Boolean
     Public Property ShowMessageAndWaitObject() As Boolean
         Get
@@ -229,7 +237,7 @@ Public Class WaitDisplay
     End Sub
 
     ''' <summary>
-    ''' _form and timer must already be set, because CreateWaitForm uses both.
+    ''' Covers the form given to New, which CreateWaitForm captures.
     ''' </summary>
     Public Function Start() As Boolean
         CreateWaitForm()

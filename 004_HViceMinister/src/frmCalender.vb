@@ -189,6 +189,7 @@ Public Class frmCalender
 
     Private Sub DayButtonEnabled(enabled As Boolean, buttonIndex As Integer)
         DateButtons(buttonIndex).Visible = enabled
+        DateButtons(buttonIndex).Enabled = enabled
     End Sub
 
     Private Sub DateButton_CheckedChanged(sender As Object, e As EventArgs)
