@@ -20,6 +20,8 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuTool = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuCalendar = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.lblStatus = New System.Windows.Forms.ToolStripStatusLabel
         Me.MenuStrip1.SuspendLayout()
@@ -41,6 +43,18 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "終了(&X)"
+        '
+        'mnuTool
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuTool)
+        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCalendar})
+        Me.mnuTool.Name = "mnuTool"
+        Me.mnuTool.Text = "ツール(&T)"
+        '
+        'mnuCalendar
+        '
+        Me.mnuCalendar.Name = "mnuCalendar"
+        Me.mnuCalendar.Text = "カレンダー(&C)"
         '
         'StatusStrip1
         '
@@ -76,6 +90,8 @@ Partial Class frmMain
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCalendar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
 End Class
