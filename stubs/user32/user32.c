@@ -2,7 +2,8 @@
  * Stand-in for Windows' user32.dll on Linux under Mono: only PrintWindow, which WaitDisplay
  * calls to take a picture of the form it covers. It is not the Windows library. It copies what
  * the X server shows of the window (hwnd: Mono's X window id) into the GDI+ graphics behind
- * hdcBlt (under Mono, Graphics.GetHdc hands out libgdiplus' own graphics pointer), at (0, 0).
+ * hdcBlt (under Mono, Graphics.GetHdc hands out libgdiplus' own graphics pointer, which can't be
+ * drawn on while its DC is out: it is handed back for the drawing and taken again), at (0, 0).
  * Returns 0 when the window can't be read. Built as libuser32.so, which Mono finds for
  * DllImport("user32") beside the assembly.
  */
@@ -15,6 +16,8 @@ typedef void GpImage;
 extern int GdipCreateBitmapFromScan0(int width, int height, int stride, int format, unsigned char *scan0, GpImage **bitmap);
 extern int GdipDrawImageRectI(GpGraphics *graphics, GpImage *image, int x, int y, int width, int height);
 extern int GdipDisposeImage(GpImage *image);
+extern int GdipReleaseDC(GpGraphics *graphics, void *hdc);
+extern int GdipGetDC(GpGraphics *graphics, void **hdc);
 #define PixelFormat32bppRGB 0x00022009
 
 static int failed;
@@ -43,7 +46,10 @@ int PrintWindow(void *hwnd, void *hdcBlt, unsigned int nFlags)
             GpImage *bmp = NULL;
             if (GdipCreateBitmapFromScan0(img->width, img->height, img->bytes_per_line, PixelFormat32bppRGB,
                                           (unsigned char *)img->data, &bmp) == 0) {
+                void *dc;
+                GdipReleaseDC(hdcBlt, hdcBlt);
                 ok = GdipDrawImageRectI(hdcBlt, bmp, x0 - x, y0 - y, img->width, img->height) == 0;
+                GdipGetDC(hdcBlt, &dc);
                 GdipDisposeImage(bmp);
             }
         }
