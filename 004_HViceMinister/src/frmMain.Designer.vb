@@ -22,6 +22,8 @@ Partial Class frmMain
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuTool = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuCalendar = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSettingsOpen = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.lblStatus = New System.Windows.Forms.ToolStripStatusLabel
         Me.lblManager = New System.Windows.Forms.ToolStripStatusLabel
@@ -56,6 +58,18 @@ Partial Class frmMain
         '
         Me.mnuCalendar.Name = "mnuCalendar"
         Me.mnuCalendar.Text = "カレンダー(&C)"
+        '
+        'mnuSettings
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuSettings)
+        Me.mnuSettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSettingsOpen})
+        Me.mnuSettings.Name = "mnuSettings"
+        Me.mnuSettings.Text = "設定(&S)"
+        '
+        'mnuSettingsOpen
+        '
+        Me.mnuSettingsOpen.Name = "mnuSettingsOpen"
+        Me.mnuSettingsOpen.Text = "環境設定(&E)..."
         '
         'StatusStrip1
         '
@@ -97,6 +111,8 @@ Partial Class frmMain
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCalendar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblManager As System.Windows.Forms.ToolStripStatusLabel

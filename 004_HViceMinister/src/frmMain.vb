@@ -37,4 +37,13 @@ Public Class frmMain
         End Using
     End Sub
 
+    ''' <summary>
+    ''' 環境設定画面をMDI子画面として開く（MenuUtil がこの画面のステータスバーに書けるように）
+    ''' </summary>
+    Private Sub mnuSettingsOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSettingsOpen.Click
+        Dim frm As New frmSettings
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
 End Class

@@ -690,17 +690,20 @@ Partial Friend Class frmSettings
             settings.ShowListSyoEditDate = chkListEditDate.Checked
 
             '-- フォルダタブ --''
-            settings.DBFolder = txtDbFolder.Text
-            settings.BkFolder = txtDbBkFolder.Text
-            settings.HtBkFolder = txtHtBackup.Text
-            settings.HtRecvFolder = txtHtRecv.Text
-            settings.HtSendFolder = txtHtSend.Text
+            ' フォルダにはファイル名をそのまま続けるので、参照ボタンが返す末尾の区切りのないパスには区切りを付ける
+            Dim folder As Func(Of String, String) = Function(path As String) _
+                If(path = "" OrElse path.EndsWith("\") OrElse path.EndsWith("/"), path, path & System.IO.Path.DirectorySeparatorChar)
+            settings.DBFolder = folder(txtDbFolder.Text)
+            settings.BkFolder = folder(txtDbBkFolder.Text)
+            settings.HtBkFolder = folder(txtHtBackup.Text)
+            settings.HtRecvFolder = folder(txtHtRecv.Text)
+            settings.HtSendFolder = folder(txtHtSend.Text)
             ' 標準設定以外は固定のパスを表示しているだけなので保存しない
             If CommonValue.ApplicationSettingType = CommonValue.SettingType.Normal Then
-                settings.PosDbFolder = txtRegiDb.Text
+                settings.PosDbFolder = folder(txtRegiDb.Text)
             End If
-            settings.PosDataOutPutFolder = txtRegiTextData.Text
-            settings.PosCsvMasterFolder = txtRegiTextMaster.Text
+            settings.PosDataOutPutFolder = folder(txtRegiTextData.Text)
+            settings.PosCsvMasterFolder = folder(txtRegiTextMaster.Text)
 
             '-- ハンディタブ --''
             If IsNumeric(txtPorNo.Text) Then
@@ -889,6 +892,7 @@ Partial Friend Class frmSettings
             Me.btnApply.Enabled = True
         End If
     End Sub
+
 #End Region
 
     Private Sub btnReportExe_Click(ByVal sender As System.Object, _
@@ -1057,6 +1061,29 @@ Partial Friend Class frmSettings
                         MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Select
     End Sub
+
+    Private Sub HtComm_OnSearched(sender As Object, e As CommLib.CommNumEventArgs)
+        ' 検索の終わり：操作を戻し、見つかったポート番号を表示する
+        Me.Cursor = Cursors.Default
+        ControlEnabled(True)
+        StatusToolStrip("", False, Me.ParentForm, False)
+        If e.result = CommLib.BTCOMM_RESULT.OK Then
+            txtPorNo.Text = Convert.ToString(e.num)
+        Else
+            MessageBoxEx.Show(Me, HtComm.ErrResult(e), "ハンディ通信エラー", _
+                    MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 画面のポート番号で接続する（KeyenceHandy.Connect は SettingsMain.HtPortNo に接続する）
+    ''' </summary>
+    Private Sub RecvKEYENCE()
+        If IsNumeric(txtPorNo.Text) Then
+            SettingsMain.Setting.HtPortNo = Convert.ToInt32(txtPorNo.Text)
+        End If
+    End Sub
+
 #End Region
 
 End Class
