@@ -37,14 +37,17 @@ Public Module SqlTranslator
 
     Private registered As Boolean = False
 
+    ''' <summary>下の関数を登録する（登録後に開いた SQLite 接続で使える）</summary>
+    Friend Sub RegisterFunctions()
+        If registered Then Return
+        For Each t As Type In {GetType(CdblFunction), GetType(StrConvFunction), GetType(JetLeftFunction), GetType(JetFormatFunction)}
+            SqliteFunction.RegisterFunction(t)
+        Next
+        registered = True
+    End Sub
+
     ''' <summary>規則を順に当てた SQL を返す</summary>
     Public Function Translate(ByVal sql As String, ByVal conn As StandInConnection) As String
-        If Not registered Then
-            For Each t As Type In {GetType(CdblFunction), GetType(StrConvFunction), GetType(JetLeftFunction), GetType(JetFormatFunction)}
-                SqliteFunction.RegisterFunction(t)
-            Next
-            registered = True
-        End If
         For Each r As Rule In Rules
             sql = r.Pattern.Replace(sql, Function(m) r.Replace(m, conn))
         Next

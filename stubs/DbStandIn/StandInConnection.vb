@@ -69,6 +69,7 @@ Public Class StandInConnection
     Public Overrides Sub Open()
         Dim file As String = FilePath
         StandInSettings.EnsureFile(file)
+        SqlTranslator.RegisterFunctions()
         Inner = New SqliteConnection("Data Source=" & file & ";Version=3;")
         Inner.Open()
     End Sub
