@@ -244,14 +244,12 @@ Public Class Regi
                 ' slips read above.
                 sql = "SELECT [T_売上伝票明細].* FROM [" & PosDataBasePath & "PcUri.dat].[T_売上伝票] INNER JOIN [" & PosDataBasePath & "PcUri.dat].[T_売上伝票明細] " & "ON T_売上伝票.登録番号 = T_売上伝票明細.売上伝票登録番号 WHERE システム日付=#" & sysDate & "# AND レジ番号=" & regiNo & ";"
                 dtUriageMei = DbConn.GetDataTable(sql)
-                If dtUriage Is Nothing Then
+                If dtUriageMei Is Nothing Then
                     Throw New System.Exception("売上伝票明細の取込処理に失敗しました。(DBCopy)")
                 End If
 
                 RegiDataImport(dtUriage, dtUriageMei)
-                ' Nothing converted to Boolean is False. Completion is signalled by returning
-                ' without an exception.
-                Return Nothing
+                Return True
             Catch ex As Exception
                 Throw
             End Try
@@ -574,7 +572,7 @@ Public Class Regi
                         ' inserted during the loop are not added to it, so the insert-or-update
                         ' choice only knows what existed at this point.
                         dt = dbPos.GetDataTable("SELECT * FROM T_商品マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ商品マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -758,7 +756,7 @@ Public Class Regi
 
                         fp.StatusText = "仕入先をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_仕入先マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ仕入先マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -870,7 +868,7 @@ Public Class Regi
 
                         fp.StatusText = "得意先をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_得意先マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ得意先マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -986,7 +984,7 @@ Public Class Regi
 
                         fp.StatusText = "担当者をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_担当者マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ担当者マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -1085,7 +1083,7 @@ Public Class Regi
 
                         fp.StatusText = "商品分類1をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_部門マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ部門マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -1181,7 +1179,7 @@ Public Class Regi
 
                         fp.StatusText = "得意先分類1をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_得意先区分マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ得意先区分マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -1283,7 +1281,7 @@ Public Class Regi
 
                         fp.StatusText = "単価履歴をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_得意先別商品別単価マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ得意先別商品別単価マスタを展開時にエラーが発生しました。")
                         End If
 
@@ -1405,7 +1403,7 @@ Public Class Regi
 
                         fp.StatusText = "現在庫をレジへ転送中です...."
                         dt = dbPos.GetDataTable("SELECT * FROM T_現在庫マスタ;")
-                        If dbPos Is Nothing Then
+                        If dt Is Nothing Then
                             Throw New System.Exception("レジ現在庫マスタを展開時にエラーが発生しました。")
                         End If
 

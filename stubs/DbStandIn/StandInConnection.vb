@@ -71,6 +71,11 @@ Public Class StandInConnection
         StandInSettings.EnsureFile(file)
         Inner = New SqliteConnection("Data Source=" & file & ";Version=3;")
         Inner.Open()
+        '削除の連鎖など、Jet のリレーションシップのとおりにする
+        Using cmd As SqliteCommand = Inner.CreateCommand()
+            cmd.CommandText = "PRAGMA foreign_keys = ON"
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Public Overrides Sub Close()
