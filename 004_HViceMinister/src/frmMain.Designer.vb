@@ -23,6 +23,10 @@ Partial Class frmMain
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.lblStatus = New System.Windows.Forms.ToolStripStatusLabel
         Me.lblManager = New System.Windows.Forms.ToolStripStatusLabel
+        Me.mnuRegi = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRegiSysDate = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRegiImport = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRegiSend = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -42,6 +46,19 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "終了(&X)"
+        '
+        'mnuRegi
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuRegi)
+        Me.mnuRegi.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuRegiSysDate, Me.mnuRegiImport, Me.mnuRegiSend})
+        Me.mnuRegi.Name = "mnuRegi"
+        Me.mnuRegi.Text = "レジ(&R)"
+        Me.mnuRegiSysDate.Name = "mnuRegiSysDate"
+        Me.mnuRegiSysDate.Text = "精算一覧(&L)"
+        Me.mnuRegiImport.Name = "mnuRegiImport"
+        Me.mnuRegiImport.Text = "売上取込(&I)"
+        Me.mnuRegiSend.Name = "mnuRegiSend"
+        Me.mnuRegiSend.Text = "マスタ送信(&M)"
         '
         'StatusStrip1
         '
@@ -84,4 +101,8 @@ Partial Class frmMain
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblManager As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuRegi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegiSysDate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegiImport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegiSend As System.Windows.Forms.ToolStripMenuItem
 End Class
