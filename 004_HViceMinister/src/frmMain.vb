@@ -66,10 +66,12 @@ Public Class frmMain
                 frmRegiList = New Form
                 frmRegiList.Text = "レジ精算一覧"
                 frmRegiList.MdiParent = Me
+                frmRegiList.WindowState = FormWindowState.Maximized
                 frmRegiList.Controls.Add(dgvRegi)
                 frmRegiList.Show()
             End If
             dgvRegi.DataSource = dt
+            dgvRegi.AutoResizeColumns()
             frmRegiList.Activate()
         Catch ex As System.Exception
             RegiMessage(ex.Message, MessageBoxIcon.Exclamation)
