@@ -130,15 +130,15 @@ Partial Public Class HbOdds
         ' The enum is compared as an Integer. A master with no matching Case writes no date.
         Dim masetArgs As Integer = master
         Select Case masetArgs
-            Case MasterType.SYO
+            Case MasterType.Syohin
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoMstLastDate = DateTime.Now
-            Case MasterType.SHI
+            Case MasterType.Shiire
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiMstLastDate = DateTime.Now
-            Case MasterType.TOK
+            Case MasterType.Tokui
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokMstLastDate = DateTime.Now
@@ -146,71 +146,71 @@ Partial Public Class HbOdds
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SoukoMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SoukoMstLastDate = DateTime.Now
-            Case MasterType.Tan
+            Case MasterType.Tanto
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TanMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TanMstLastDate = DateTime.Now
-            Case MasterType.TanBun1
+            Case MasterType.TantoBun1
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TanBun1LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TanBun1LastDate = DateTime.Now
-            Case MasterType.SyoBun1
+            Case MasterType.SyohinBun1
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoBun1LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoBun1LastDate = DateTime.Now
-            Case MasterType.SyoBun2
+            Case MasterType.SyohinBun2
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoBun2LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoBun2LastDate = DateTime.Now
-            Case MasterType.SyoBun3
+            Case MasterType.SyohinBun3
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoBun3LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoBun3LastDate = DateTime.Now
-            Case MasterType.SyoBun4
+            Case MasterType.SyohinBun4
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoBun4LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoBun4LastDate = DateTime.Now
-            Case MasterType.SyoBun5
+            Case MasterType.SyohinBun5
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoBun5LastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.SyoBun5LastDate = DateTime.Now
-            Case MasterType.TokBun1
+            Case MasterType.TokuiBun1
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokBun1MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokBun1MstLastDate = DateTime.Now
-            Case MasterType.TokBun2
+            Case MasterType.TokuiBun2
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokBun2MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokBun2MstLastDate = DateTime.Now
-            Case MasterType.TokBun3
+            Case MasterType.TokuiBun3
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokBun3MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokBun3MstLastDate = DateTime.Now
-            Case MasterType.TokBun4
+            Case MasterType.TokuiBun4
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokBun4MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokBun4MstLastDate = DateTime.Now
-            Case MasterType.TokBun5
+            Case MasterType.TokuiBun5
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("TokBun5MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.TokBun5MstLastDate = DateTime.Now
-            Case MasterType.ShiBun1
+            Case MasterType.ShiireBun1
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiBun1MstLasDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiBun1MstLasDate = DateTime.Now
-            Case MasterType.ShiBun2
+            Case MasterType.ShiireBun2
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiBun2MstLasDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiBun2MstLasDate = DateTime.Now
-            Case MasterType.ShiBun3
+            Case MasterType.ShiireBun3
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiBun3MstLasDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiBun3MstLasDate = DateTime.Now
-            Case MasterType.ShiBun4
+            Case MasterType.ShiireBun4
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiBun4MstLasDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiBun4MstLasDate = DateTime.Now
-            Case MasterType.ShiBun5
+            Case MasterType.ShiireBun5
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("ShiBun5MstLasDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.ShiBun5MstLasDate = DateTime.Now
@@ -234,9 +234,9 @@ Partial Public Class HbOdds
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("Bumon5MstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.Bumon5MstLastDate = DateTime.Now
-            Case MasterType.Nou
+            Case MasterType.Nonyu
                 'マスター最終更新日時を書き込む
-                Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoMstLastDate", DateTime.Now.ToString("s"))
+                Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("NouMstLastDate", DateTime.Now.ToString("s"))
                 HbMstLastDate.Setting.NouMstLastDate = DateTime.Now
             Case MasterType.TankRireki
                 'マスター最終更新日時を書き込む
@@ -259,67 +259,67 @@ Partial Public Class HbOdds
         Dim masetArgs As Integer = master
         ' A master with no matching Case reads nothing.
         Select Case masetArgs
-            Case MasterType.SYO
+            Case MasterType.Syohin
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")
-            Case MasterType.SHI
+            Case MasterType.Shiire
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiMstLastDate")
-            Case MasterType.TOK
+            Case MasterType.Tokui
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokMstLastDate")
             Case MasterType.Souko
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")
-            Case MasterType.Tan
+            Case MasterType.Tanto
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TanMstLastDate")
-            Case MasterType.TanBun1
+            Case MasterType.TantoBun1
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TanBun1LastDate")
-            Case MasterType.SyoBun1
+            Case MasterType.SyohinBun1
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoBun1LastDate")
-            Case MasterType.SyoBun2
+            Case MasterType.SyohinBun2
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoBun2LastDate")
-            Case MasterType.SyoBun3
+            Case MasterType.SyohinBun3
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoBun3LastDate")
-            Case MasterType.SyoBun4
+            Case MasterType.SyohinBun4
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoBun4LastDate")
-            Case MasterType.SyoBun5
+            Case MasterType.SyohinBun5
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoBun5LastDate")
-            Case MasterType.TokBun1
+            Case MasterType.TokuiBun1
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokBun1MstLastDate")
-            Case MasterType.TokBun2
+            Case MasterType.TokuiBun2
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokBun2MstLastDate")
-            Case MasterType.TokBun3
+            Case MasterType.TokuiBun3
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokBun3MstLastDate")
-            Case MasterType.TokBun4
+            Case MasterType.TokuiBun4
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokBun4MstLastDate")
-            Case MasterType.TokBun5
+            Case MasterType.TokuiBun5
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokBun5MstLastDate")
-            Case MasterType.ShiBun1
+            Case MasterType.ShiireBun1
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiBun1MstLasDate")
-            Case MasterType.ShiBun2
+            Case MasterType.ShiireBun2
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiBun2MstLasDate")
-            Case MasterType.ShiBun3
+            Case MasterType.ShiireBun3
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiBun3MstLasDate")
-            Case MasterType.ShiBun4
+            Case MasterType.ShiireBun4
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiBun4MstLasDate")
-            Case MasterType.ShiBun5
+            Case MasterType.ShiireBun5
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("ShiBun5MstLasDate")
             Case MasterType.Bumon1
@@ -337,7 +337,7 @@ Partial Public Class HbOdds
             Case MasterType.Bumon5
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("Bumon5MstLastDate")
-            Case MasterType.Nou
+            Case MasterType.Nonyu
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")
             Case MasterType.TankRireki

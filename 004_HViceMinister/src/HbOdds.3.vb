@@ -567,7 +567,7 @@ Partial Public Class HbOdds
                         Case 0
                             ' The same Type2 and Type3 rules apply as for products. Equality
                             ' widths are 15 for CODE, 50 for NM1, 30 for NM2, 5 for KCODE, 40
-                            ' for ADD1 and ADD2, and 18 for TEL.
+                            ' for ADD1 and ADD2, and 18 for TEL and FAX.
                             If Stg.GetTokuiLimitType2 = 0 Then
                                 If Stg.GetTokuiLimitType3 = 0 Then
                                     sqlWhere += "TOKUI.CODE LIKE '%" & tokuiLimitValue & "%'"
@@ -668,15 +668,15 @@ Partial Public Class HbOdds
                         Case 7
                             If Stg.GetTokuiLimitType2 = 0 Then
                                 If Stg.GetTokuiLimitType3 = 0 Then
-                                    sqlWhere += "TOKUI.TEL LIKE '%" & tokuiLimitValue & "%'"
+                                    sqlWhere += "TOKUI.FAX LIKE '%" & tokuiLimitValue & "%'"
                                 Else
-                                    sqlWhere += "TOKUI.TEL NOT LIKE '%" & tokuiLimitValue & "%'"
+                                    sqlWhere += "TOKUI.FAX NOT LIKE '%" & tokuiLimitValue & "%'"
                                 End If
                             Else
                                 If Stg.GetTokuiLimitType3 = 0 Then
-                                    sqlWhere += "TOKUI.TEL ='" & tokuiLimitValue.PadRight(18, " ") & "'"
+                                    sqlWhere += "TOKUI.FAX ='" & tokuiLimitValue.PadRight(18, " ") & "'"
                                 Else
-                                    sqlWhere += "TOKUI.TEL <>'" & tokuiLimitValue.PadRight(18, " ") & "'"
+                                    sqlWhere += "TOKUI.FAX <>'" & tokuiLimitValue.PadRight(18, " ") & "'"
                                 End If
                             End If
                         Case 8

@@ -71,7 +71,7 @@ Partial Public Class HbOdds : Implements IDisposable
                     & " ORDER BY CODE;"
             ' Customers go through GetHbSQLCondition as well as the date condition, and both are
             ' appended after TOKUI.ICODE>0.
-            Case MasterType.Tokuisaki
+            Case MasterType.Tokui
                 '得意先
                 dateCondition = If(isAllUpdate, "", " AND TOKUI.DATETIME2>'" _
                                 & HbMstLastDate.Setting.TokMstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
@@ -87,7 +87,7 @@ Partial Public Class HbOdds : Implements IDisposable
                     & " ORDER BY CODE;"
             ' The simple masters are read with SELECT *, so their columns follow the table layout.
             ' An unqualified DATETIME2 is enough because only one table is read.
-            Case MasterType.Soko
+            Case MasterType.Souko
                 '倉庫
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.SoukoMstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
@@ -99,97 +99,97 @@ Partial Public Class HbOdds : Implements IDisposable
                                    & HbMstLastDate.Setting.TanMstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TANTOU WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Tanbun1
+            Case MasterType.TantoBun1
                 '担当分類１
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.TanBun1LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TANBUN WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Syobun1
+            Case MasterType.SyohinBun1
                 '商品分類１
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.SyoBun1LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHOBUN1 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Syobun2
+            Case MasterType.SyohinBun2
                 '商品分類2
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.SyoBun2LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHOBUN2 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Syobun3
+            Case MasterType.SyohinBun3
                 '商品分類3
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                 & HbMstLastDate.Setting.SyoBun3LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHOBUN3 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Syobun4
+            Case MasterType.SyohinBun4
                 '商品分類4
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.SyoBun4LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHOBUN4 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Syobun5
+            Case MasterType.SyohinBun5
                 '商品分類5
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.SyoBun5LastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHOBUN5 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Tokubun1
+            Case MasterType.TokuiBun1
                 '得意先分類1
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.TokBun1MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TOKBUN1 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Tokubun2
+            Case MasterType.TokuiBun2
                 '得意先分類2
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.TokBun2MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TOKBUN2 WHERE ICODE>0 " _
                         & dateCondition & ";"
-            Case MasterType.Tokubun3
+            Case MasterType.TokuiBun3
                 '得意先分類3
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                         & HbMstLastDate.Setting.TokBun3MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TOKBUN3 WHERE ICODE>0 " _
                         & dateCondition & ";"
-            Case MasterType.Tokubun4
+            Case MasterType.TokuiBun4
                 '得意先分類4
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                     & HbMstLastDate.Setting.TokBun4MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TOKBUN4 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Tokubun5
+            Case MasterType.TokuiBun5
                 '得意先分類5
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.TokBun5MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM TOKBUN5 WHERE ICODE>0 " _
                         & dateCondition & ";"
-            Case MasterType.Shiirebun1
+            Case MasterType.ShiireBun1
                 '仕入先分類1
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.ShiBun1MstLasDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHIBUN1 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Shiirebun2
+            Case MasterType.ShiireBun2
                 '仕入先分類2
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.ShiBun2MstLasDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHIBUN2 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Shiirebun3
+            Case MasterType.ShiireBun3
                 '仕入先分類3
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.ShiBun3MstLasDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHIBUN3 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Shiirebun4
+            Case MasterType.ShiireBun4
                 '仕入先分類4
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.ShiBun4MstLasDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM SHIBUN4 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Shiirebun5
+            Case MasterType.ShiireBun5
                 '仕入先分類5
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                                    & HbMstLastDate.Setting.ShiBun5MstLasDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
@@ -225,7 +225,7 @@ Partial Public Class HbOdds : Implements IDisposable
                                    & HbMstLastDate.Setting.Bumon5MstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
                 comStr = "SELECT * FROM BUMON5 WHERE ICODE>0 " _
                     & dateCondition & ";"
-            Case MasterType.Nounyu
+            Case MasterType.Nonyu
                 '納入
                 dateCondition = If(isAllUpdate, "", " AND DATETIME2>'" _
                    & HbMstLastDate.Setting.NouMstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")
@@ -233,7 +233,7 @@ Partial Public Class HbOdds : Implements IDisposable
                     & dateCondition & ";"
             ' Price history has no DATETIME2 column in this query, so its delta test uses
             ' URIRIREKI.DATE. Only rows with BARACASEKBN=1 and ID=1 are read.
-            Case MasterType.TankaRireki
+            Case MasterType.TankRireki
                 '単価履歴
                 dateCondition = If(isAllUpdate, "", " AND DATE>'" _
                                    & HbMstLastDate.Setting.TankRirekiMstLastDate.ToString("yyyy/MM/dd HH:mm:ss") & "'")

@@ -72,11 +72,11 @@ Partial Public Class HbOdds
 
         Using jet As New JetDbAccess(SettingsMain.Setting.strConnectLink)
             Select Case master
-                Case CommonValue.MasterType.Syohin0
+                Case CommonValue.MasterType.Syohin
                     '対象にするコード作成()
                     code = RTrim(Convert.ToString(row("CODE"))).Replace("'", "''").Replace(",", "")
 
-                    If HbInfo.SyohinCodeType = HbInfo.CodeType.Kana OrElse Not SettingsMain.Setting.CodeGetNumeric Then
+                    If HbInfo.SyohinCodeType = HbInfo.CodeType.Ank OrElse Not SettingsMain.Setting.CodeGetNumeric Then
                         hbCode = GetSyohinUseCode(RTrim(Convert.ToString(row("CODE"))), row).Replace("'", "''").Replace(",", "")
                     Else
                         hbCode = Convert.ToDecimal(GetSyohinUseCode(RTrim(Convert.ToString(row("CODE"))), row)).ToString()
@@ -171,7 +171,7 @@ Partial Public Class HbOdds
                     Else
                         strSQL = "UPDATE MST_SYOHIN "
                         strSQL &= "SET コード ='" & hbCode & "', 商品コード ='" & code & "', 検索コード ='" & kensaku & _
-                            "', 商品分類１コード =" & bu1 & ", 商品分類2コード =" & bu2 & _
+                            "', 商品分類1コード =" & bu1 & ", 商品分類2コード =" & bu2 & _
                             ", 仕入先コード ='" & shii & "'" & _
                             ", 名称1 ='" & nm1 & "', 名称2 ='" & nm2 & "', 名称3 ='" & nm3 & "', 名称4 ='" & nm4 & "', 名称5 ='" & nm5 & _
                             "', 使用単価 =" & utanka & ", 標準単価 =" & syotan & ", 売価1 =" & baika1 & ", 売価2 =" & baika2 & ", 売価3 =" & baika3 & _
@@ -183,11 +183,11 @@ Partial Public Class HbOdds
                             " WHERE コード ='" & hbCode & "';"
                     End If
 
-                Case CommonValue.MasterType.Shiire0
+                Case CommonValue.MasterType.Shiire
                     '仕入先コードの作成()
                     code = RTrim(Convert.ToString(row("CODE"))).Replace("'", "''").Replace(",", "")
 
-                    If HbInfo.ShiireCodeType = HbInfo.CodeType.Kana OrElse Not SettingsMain.Setting.CodeGetNumeric Then
+                    If HbInfo.ShiireCodeType = HbInfo.CodeType.Ank OrElse Not SettingsMain.Setting.CodeGetNumeric Then
                         hbCode = GetShiireUseCode(RTrim(Convert.ToString(row("CODE"))), row).Replace("'", "''").Replace(",", "")
                     Else
                         hbCode = Convert.ToDecimal(GetShiireUseCode(RTrim(Convert.ToString(row("CODE"))), row)).ToString()
@@ -271,11 +271,11 @@ Partial Public Class HbOdds
                         strSQL &= "WHERE 仕入先コード ='" & code & "';"
                     End If
 
-                Case CommonValue.MasterType.Tokui0
+                Case CommonValue.MasterType.Tokui
                     '得意先コード作成()
                     code = RTrim(Convert.ToString(row("CODE"))).Replace("'", "''").Replace(",", "")
 
-                    If HbInfo.TokuiCodeType = HbInfo.CodeType.Kana OrElse Not SettingsMain.Setting.CodeGetNumeric Then
+                    If HbInfo.TokuiCodeType = HbInfo.CodeType.Ank OrElse Not SettingsMain.Setting.CodeGetNumeric Then
                         hbCode = GetTokuiUseCode(RTrim(Convert.ToString(row("CODE"))), row).Replace("'", "''").Replace(",", "")
                     Else
                         hbCode = Convert.ToDecimal(GetTokuiUseCode(RTrim(Convert.ToString(row("CODE"))), row)).ToString()
@@ -367,7 +367,7 @@ Partial Public Class HbOdds
                         strSQL &= "WHERE 得意先コード ='" & code & "';"
                     End If
 
-                Case CommonValue.MasterType.Souko0
+                Case CommonValue.MasterType.Souko
                     Select Case SettingsMain.Setting.DigitMethod.Souko
                         Case 0 : hbCode = RTrim(Convert.ToString(row("CODE"))).PadLeft(SettingsMain.Setting.Digit.Souko, "0"c)
                         Case 1 : hbCode = RTrim(Convert.ToString(row("CODE"))).Remove(0, SettingsMain.Setting.Digit.Souko)
@@ -396,7 +396,7 @@ Partial Public Class HbOdds
                         strSQL &= "SET 検索コード ='" & kensaku & "', 名称 ='" & nm1 & "', 更新日 =#" & pdate & "# WHERE 倉庫コード ='" & code & "';"
                     End If
 
-                Case CommonValue.MasterType.Tanto0
+                Case CommonValue.MasterType.Tanto
                     '担当者コード作成()
                     Select Case SettingsMain.Setting.DigitMethod.Tanto
                         Case 0 : hbCode = RTrim(Convert.ToString(row("CODE"))).PadLeft(SettingsMain.Setting.Digit.Tanto, "0"c)
@@ -438,7 +438,7 @@ Partial Public Class HbOdds
                     End If
 
 
-                Case CommonValue.MasterType.Tantobumon0
+                Case CommonValue.MasterType.TantoBun1
                     '担当者分類マスタ
                     bunrui = Convert.ToInt32(RTrim(RTrim(row("CODE").ToString)))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
@@ -452,13 +452,13 @@ Partial Public Class HbOdds
                         strSQL &= "WHERE コード=" & CStr(bunrui) & ";"
                     End If
 
-                Case CommonValue.MasterType.Syobunrui0, CommonValue.MasterType.Syobunrui1, CommonValue.MasterType.Syobunrui2, CommonValue.MasterType.Syobunrui3, CommonValue.MasterType.Syobunrui4
+                Case CommonValue.MasterType.SyohinBun1, CommonValue.MasterType.SyohinBun2, CommonValue.MasterType.SyohinBun3, CommonValue.MasterType.SyohinBun4, CommonValue.MasterType.SyohinBun5
                     '商品分類マスタ
-                    Dim id = If(master = CommonValue.MasterType.Syobunrui0, 1,
-                                If(master = CommonValue.MasterType.Syobunrui1, 2,
-                                If(master = CommonValue.MasterType.Syobunrui2, 3,
-                                If(master = CommonValue.MasterType.Syobunrui3, 4,
-                                If(master = CommonValue.MasterType.Syobunrui4, 5, 0)))))
+                    Dim id = If(master = CommonValue.MasterType.SyohinBun1, 1,
+                                If(master = CommonValue.MasterType.SyohinBun2, 2,
+                                If(master = CommonValue.MasterType.SyohinBun3, 3,
+                                If(master = CommonValue.MasterType.SyohinBun4, 4,
+                                If(master = CommonValue.MasterType.SyohinBun5, 5, 0)))))
 
                     bunrui = CInt(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
@@ -479,12 +479,12 @@ Partial Public Class HbOdds
                     End If
 
 
-                Case CommonValue.MasterType.Tokuibunrui0, CommonValue.MasterType.Tokuibunrui1, CommonValue.MasterType.Tokuibunrui2, CommonValue.MasterType.Tokuibunrui3, CommonValue.MasterType.Tokuibunrui4
-                    Dim id = If(master = CommonValue.MasterType.Tokuibunrui0, 1,
-                                If(master = CommonValue.MasterType.Tokuibunrui1, 2,
-                                   If(master = CommonValue.MasterType.Tokuibunrui2, 3,
-                                      If(master = CommonValue.MasterType.Tokuibunrui3, 4,
-                                         If(master = CommonValue.MasterType.Tokuibunrui4, 5, 0)))))
+                Case CommonValue.MasterType.TokuiBun1, CommonValue.MasterType.TokuiBun2, CommonValue.MasterType.TokuiBun3, CommonValue.MasterType.TokuiBun4, CommonValue.MasterType.TokuiBun5
+                    Dim id = If(master = CommonValue.MasterType.TokuiBun1, 1,
+                                If(master = CommonValue.MasterType.TokuiBun2, 2,
+                                   If(master = CommonValue.MasterType.TokuiBun3, 3,
+                                      If(master = CommonValue.MasterType.TokuiBun4, 4,
+                                         If(master = CommonValue.MasterType.TokuiBun5, 5, 0)))))
 
                     '得意先分類マスタ
                     bunrui = CInt(RTrim(row("CODE").ToString))
@@ -506,12 +506,12 @@ Partial Public Class HbOdds
                     End If
 
 
-                Case CommonValue.MasterType.Shiirebunrui0
-                    Dim id = If(master = CommonValue.MasterType.Shiirebunrui0, 1,
-                                If(master = CommonValue.MasterType.Shiirebunrui1, 2,
-                                   If(master = CommonValue.MasterType.Shiirebunrui2, 3,
-                                      If(master = CommonValue.MasterType.Shiirebunrui3, 4,
-                                         If(master = CommonValue.MasterType.Shiirebunrui4, 5, 0)))))
+                Case CommonValue.MasterType.ShiireBun1, CommonValue.MasterType.ShiireBun2, CommonValue.MasterType.ShiireBun3, CommonValue.MasterType.ShiireBun4, CommonValue.MasterType.ShiireBun5
+                    Dim id = If(master = CommonValue.MasterType.ShiireBun1, 1,
+                                If(master = CommonValue.MasterType.ShiireBun2, 2,
+                                   If(master = CommonValue.MasterType.ShiireBun3, 3,
+                                      If(master = CommonValue.MasterType.ShiireBun4, 4,
+                                         If(master = CommonValue.MasterType.ShiireBun5, 5, 0)))))
 
                     bunrui = CInt(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
@@ -525,14 +525,12 @@ Partial Public Class HbOdds
                         strSQL &= "WHERE コード=" & CStr(bunrui) & ";"
                     End If
 
-                Case CommonValue.MasterType.Shiirebunrui1, CommonValue.MasterType.Shiirebunrui2, CommonValue.MasterType.Shiirebunrui3, CommonValue.MasterType.Shiirebunrui4
-
-                Case CommonValue.MasterType.Bumon0, CommonValue.MasterType.Bumon1, CommonValue.MasterType.Bumon2, CommonValue.MasterType.Bumon3, CommonValue.MasterType.Bumon4
-                    Dim id = If(master = CommonValue.MasterType.Bumon0, 1,
-                                 If(master = CommonValue.MasterType.Bumon1, 2,
-                                    If(master = CommonValue.MasterType.Bumon2, 3,
-                                       If(master = CommonValue.MasterType.Bumon3, 4,
-                                          If(master = CommonValue.MasterType.Bumon4, 5, 0)))))
+                Case CommonValue.MasterType.Bumon1, CommonValue.MasterType.Bumon2, CommonValue.MasterType.Bumon3, CommonValue.MasterType.Bumon4, CommonValue.MasterType.Bumon5
+                    Dim id = If(master = CommonValue.MasterType.Bumon1, 1,
+                                 If(master = CommonValue.MasterType.Bumon2, 2,
+                                    If(master = CommonValue.MasterType.Bumon3, 3,
+                                       If(master = CommonValue.MasterType.Bumon4, 4,
+                                          If(master = CommonValue.MasterType.Bumon5, 5, 0)))))
 
                     bunrui = Convert.ToInt32(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
@@ -547,7 +545,7 @@ Partial Public Class HbOdds
                     End If
 
 
-                Case CommonValue.MasterType.Nounyu0
+                Case CommonValue.MasterType.Nonyu
                     '納入先コード作成()
                     code = RTrim(Convert.ToString(row("CODE")))
                     kensaku = RTrim(Convert.ToString(row("KCODE")))
@@ -581,7 +579,7 @@ Partial Public Class HbOdds
                             "', 更新日 =#" & pdate & "#, 転送フラグ=" & Snh & " WHERE コード ='" & code & "';"
                     End If
 
-                Case CommonValue.MasterType.HanbaikaKakuRireki
+                Case CommonValue.MasterType.TankRireki
                     '販売価格履歴
                     code = RTrim(Convert.ToString(row("SHOCODE")))
                     hbCode = GetSyohinUseCode(code, row)
@@ -618,7 +616,7 @@ Partial Public Class HbOdds
                              " WHERE 商品コード ='" & code & "' AND 得意先コード='" & tokuiName & "';"
                     End If
 
-                Case CommonValue.MasterType.GenZaiKo1
+                Case CommonValue.MasterType.Zaiko
 
                     code = RTrim(Convert.ToString(row("コード")))
                     hbCode = GetSyohinUseCode(code, row)

@@ -62,7 +62,7 @@ Partial Public Class HbOdds : Implements IDisposable
         End If
 
         '桁揃え処理
-        If HbInfo.SyohinCodeType = HbInfo.CodeType.number Then
+        If HbInfo.SyohinCodeType = HbInfo.CodeType.Numeric Then
             Select Case SettingsMain.Setting.DigitMethod.Syohin
                 Case 0 '0埋め
                     ' PadLeft only lengthens. With Digit 6, "123" becomes "000123", and a
@@ -119,7 +119,7 @@ Partial Public Class HbOdds : Implements IDisposable
         End If
 
         '桁揃え処理
-        If HbInfo.TokuiCodeType = HbInfo.CodeType.number Then
+        If HbInfo.TokuiCodeType = HbInfo.CodeType.Numeric Then
             Select Case SettingsMain.Setting.DigitMethod.Tokui
                 Case 0 '0埋め
                     GetTokuiUseCode = Convert.ToString(tempCd).PadLeft(SettingsMain.Setting.Digit.Tokui, "0"c)
@@ -174,7 +174,7 @@ Partial Public Class HbOdds : Implements IDisposable
         End If
 
         '桁揃え処理
-        If HbInfo.ShiireCodeType = HbInfo.CodeType.number Then
+        If HbInfo.ShiireCodeType = HbInfo.CodeType.Numeric Then
             Select Case SettingsMain.Setting.DigitMethod.Shiire
                 Case 0 '0埋め
                     GetShiireUseCode = Convert.ToString(tempCd).PadLeft(SettingsMain.Setting.Digit.Shiire, "0"c)
@@ -378,7 +378,7 @@ Partial Public Class HbOdds : Implements IDisposable
                             Else
                                 'レジデータに大臣コードが未登録の場合
                                 '入力されたコードを変更していない場合
-                                If Common.HbInfo.SyohinCodeType = HbInfo.CodeType.number Then
+                                If Common.HbInfo.SyohinCodeType = HbInfo.CodeType.Numeric Then
                                     ' The Decimal round trip drops leading zeros, e.g. "000123"
                                     ' becomes "123".
                                     strHbShohinCode = Convert.ToDecimal(CommonUtil.NumConv(strShohinCode)).ToString
@@ -576,9 +576,9 @@ Partial Public Class HbOdds : Implements IDisposable
                 .ClearBuffer()
                 .SetJokenKbn(3)
                 Select Case delItem
-                    Case CommonValue.DeleteConditionItem.TorihikiKubun
+                    Case CommonValue.DeleteConditionItem.Densyu
                         .SetJokenDshu(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
-                    Case CommonValue.DeleteConditionItem.DenpyoNo
+                    Case CommonValue.DeleteConditionItem.Tokui
                         .SetJokenTokShi(Convert.ToString(CommonUtil.Nz(CommonUtil.NumConv(value))))
                     Case CommonValue.DeleteConditionItem.Tanto
                         .SetJokenTan(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
@@ -590,12 +590,12 @@ Partial Public Class HbOdds : Implements IDisposable
                         .SetJokenBmn3(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
                     Case CommonValue.DeleteConditionItem.Souko
                         .SetJokenSouko(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
-                    Case CommonValue.DeleteConditionItem.TekiyouMei
+                    Case CommonValue.DeleteConditionItem.Tekiyo
                         .SetJokenTek(value, 1)
-                    Case CommonValue.DeleteConditionItem.Yobi1
+                    Case CommonValue.DeleteConditionItem.YobiSu
                         ' The same value is passed as both arguments.
                         .SetJokenDumKg(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))), Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
-                    Case CommonValue.DeleteConditionItem.Yobi2
+                    Case CommonValue.DeleteConditionItem.YobiTeki
                         .SetJokenDumBuf(value, 1)
                 End Select
 
@@ -678,12 +678,12 @@ Partial Public Class HbOdds : Implements IDisposable
 
                 .ClearBuffer()
                 .SetJokenKbn(3)
-                ' Items with no case here, such as TorihikiKubun, Souko and Yobi1, add no
+                ' Items with no case here, such as Densyu, Souko and YobiSu, add no
                 ' condition, so only the date range and the kind set above limit the slips
                 ' deleted.
                 Select Case delItem
                     'case 0はコード取引先の為、却下
-                    Case CommonValue.DeleteConditionItem.DenpyoNo
+                    Case CommonValue.DeleteConditionItem.Tokui
                         .SetJokenTokShi(Convert.ToString(CommonUtil.Nz(CommonUtil.NumConv(value))))
                     Case CommonValue.DeleteConditionItem.Tanto
                         .SetJokenTan(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
@@ -693,9 +693,9 @@ Partial Public Class HbOdds : Implements IDisposable
                         .SetJokenBmn2(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
                     Case CommonValue.DeleteConditionItem.Bumon3
                         .SetJokenBmn3(Convert.ToInt32(CommonUtil.Nz(CommonUtil.NumConv(value))))
-                    Case CommonValue.DeleteConditionItem.TekiyouMei
+                    Case CommonValue.DeleteConditionItem.Tekiyo
                         .SetJokenTek(value, 1)
-                    Case CommonValue.DeleteConditionItem.Yobi2
+                    Case CommonValue.DeleteConditionItem.YobiTeki
                         .SetJokenDumBuf(value, 1)
                 End Select
 

@@ -115,9 +115,9 @@ Partial Public Class HbOdds
             If String.IsNullOrEmpty(CommonValue.HbLoginUserNameTmp) AndAlso String.IsNullOrEmpty(CommonValue.HbLoginUserPasswordTmp) Then
                 If HbObj.lAuthenticationMode = 1 Then
                     Select Case SettingsMain.Setting().HbLogin
-                        Case SettingsMain.LoginProcess.WindowsApp
+                        Case SettingsMain.LoginProcess.LastSelectUser
                             HbObj.lUseCurrentUserLogin = 1
-                        Case SettingsMain.LoginProcess.InputApp
+                        Case SettingsMain.LoginProcess.InputUser
                             Using f As New frmHbLogin
                                 f.ShowDialog()
                                 If f.DialogResult = DialogResult.OK Then
@@ -131,7 +131,7 @@ Partial Public Class HbOdds
                                     Return 0
                                 End If
                             End Using
-                        Case SettingsMain.LoginProcess.AppSetting
+                        Case SettingsMain.LoginProcess.SpecifyUser
                             HbObj.SetLoginInfo(SettingsHbUser.Setting().HbLoginUser, SettingsHbUser.Setting().HbLoginDecryptPassword)
                     End Select
                 End If
@@ -490,35 +490,35 @@ Partial Public Class HbOdds
         Dim ret As New Dictionary(Of CommonValue.MasterType, String)
         Dim settings As SettingsHb = SettingsHb.Setting()
 
-        ret.Add(CommonValue.MasterType.HbShohin, "商品")
-        ret.Add(CommonValue.MasterType.HbTokuisaki, "得意先")
-        ret.Add(CommonValue.MasterType.HbShiiresaki, "仕入先")
-        ret.Add(CommonValue.MasterType.HbSyoBun1, settings.SyohinBun1Nm)
-        ret.Add(CommonValue.MasterType.HbSyoBun2, settings.SyohinBun2Nm)
-        ret.Add(CommonValue.MasterType.HbSyoBun3, settings.SyohinBun3Nm)
-        ret.Add(CommonValue.MasterType.HbSyoBun4, settings.SyohinBun4Nm)
-        ret.Add(CommonValue.MasterType.HbSyoBun5, settings.SyohinBun5Nm)
-        ret.Add(CommonValue.MasterType.HbTokuiBun1, settings.TokuiBun1Nm)
-        ret.Add(CommonValue.MasterType.HbTokuiBun2, settings.TokuiBun2Nm)
-        ret.Add(CommonValue.MasterType.HbTokuiBun3, settings.TokuiBun3Nm)
-        ret.Add(CommonValue.MasterType.HbTokuiBun4, settings.TokuiBun4Nm)
-        ret.Add(CommonValue.MasterType.HbTokuiBun5, settings.TokuiBun5Nm)
-        ret.Add(CommonValue.MasterType.HbShiireBun1, settings.ShiireBun1Nm)
-        ret.Add(CommonValue.MasterType.HbShiireBun2, settings.ShiireBun2Nm)
-        ret.Add(CommonValue.MasterType.HbShiireBun3, settings.ShiireBun3Nm)
-        ret.Add(CommonValue.MasterType.HbShiireBun4, settings.ShiireBun4Nm)
-        ret.Add(CommonValue.MasterType.HbShiireBun5, settings.ShiireBun5Nm)
-        ret.Add(CommonValue.MasterType.HbBumon1, settings.Bumon1Nm)
-        ret.Add(CommonValue.MasterType.HbBumon2, settings.Bumon2Nm)
-        ret.Add(CommonValue.MasterType.HbBumon3, settings.Bumon3Nm)
-        ret.Add(CommonValue.MasterType.HbBumon4, settings.Bumon4Nm)
-        ret.Add(CommonValue.MasterType.HbBumon5, settings.Bumon5Nm)
-        ret.Add(CommonValue.MasterType.HbTanto, settings.TantoNm)
-        ret.Add(CommonValue.MasterType.HbTantoBun, settings.TantoBun1Nm)
-        ret.Add(CommonValue.MasterType.HbNounyuSaki, settings.NounyuNm)
-        ret.Add(CommonValue.MasterType.HbSouko, settings.SoukoNm)
-        ret.Add(CommonValue.MasterType.HbZaiko, "現在庫")
-        ret.Add(CommonValue.MasterType.HbTanka, "単価履歴")
+        ret.Add(CommonValue.MasterType.Syohin, "商品")
+        ret.Add(CommonValue.MasterType.Tokui, "得意先")
+        ret.Add(CommonValue.MasterType.Shiire, "仕入先")
+        ret.Add(CommonValue.MasterType.SyohinBun1, settings.SyohinBun1Nm)
+        ret.Add(CommonValue.MasterType.SyohinBun2, settings.SyohinBun2Nm)
+        ret.Add(CommonValue.MasterType.SyohinBun3, settings.SyohinBun3Nm)
+        ret.Add(CommonValue.MasterType.SyohinBun4, settings.SyohinBun4Nm)
+        ret.Add(CommonValue.MasterType.SyohinBun5, settings.SyohinBun5Nm)
+        ret.Add(CommonValue.MasterType.TokuiBun1, settings.TokuiBun1Nm)
+        ret.Add(CommonValue.MasterType.TokuiBun2, settings.TokuiBun2Nm)
+        ret.Add(CommonValue.MasterType.TokuiBun3, settings.TokuiBun3Nm)
+        ret.Add(CommonValue.MasterType.TokuiBun4, settings.TokuiBun4Nm)
+        ret.Add(CommonValue.MasterType.TokuiBun5, settings.TokuiBun5Nm)
+        ret.Add(CommonValue.MasterType.ShiireBun1, settings.ShiireBun1Nm)
+        ret.Add(CommonValue.MasterType.ShiireBun2, settings.ShiireBun2Nm)
+        ret.Add(CommonValue.MasterType.ShiireBun3, settings.ShiireBun3Nm)
+        ret.Add(CommonValue.MasterType.ShiireBun4, settings.ShiireBun4Nm)
+        ret.Add(CommonValue.MasterType.ShiireBun5, settings.ShiireBun5Nm)
+        ret.Add(CommonValue.MasterType.Bumon1, settings.Bumon1Nm)
+        ret.Add(CommonValue.MasterType.Bumon2, settings.Bumon2Nm)
+        ret.Add(CommonValue.MasterType.Bumon3, settings.Bumon3Nm)
+        ret.Add(CommonValue.MasterType.Bumon4, settings.Bumon4Nm)
+        ret.Add(CommonValue.MasterType.Bumon5, settings.Bumon5Nm)
+        ret.Add(CommonValue.MasterType.Tanto, settings.TantoNm)
+        ret.Add(CommonValue.MasterType.TantoBun1, settings.TantoBun1Nm)
+        ret.Add(CommonValue.MasterType.Nonyu, settings.NounyuNm)
+        ret.Add(CommonValue.MasterType.Souko, settings.SoukoNm)
+        ret.Add(CommonValue.MasterType.Zaiko, "現在庫")
+        ret.Add(CommonValue.MasterType.TankRireki, "単価履歴")
 
         settings = Nothing
 
