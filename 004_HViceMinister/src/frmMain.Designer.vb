@@ -20,6 +20,11 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHb = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHbConnect = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHbMaster = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHbRegiCheck = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHbDeleteDen = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
         Me.lblStatus = New System.Windows.Forms.ToolStripStatusLabel
         Me.MenuStrip1.SuspendLayout()
@@ -41,6 +46,21 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "終了(&X)"
+        '
+        'mnuHb
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuHb)
+        Me.mnuHb.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHbConnect, Me.mnuHbMaster, Me.mnuHbRegiCheck, Me.mnuHbDeleteDen})
+        Me.mnuHb.Name = "mnuHb"
+        Me.mnuHb.Text = "会計(&H)"
+        Me.mnuHbConnect.Name = "mnuHbConnect"
+        Me.mnuHbConnect.Text = "会計データに接続(&C)"
+        Me.mnuHbMaster.Name = "mnuHbMaster"
+        Me.mnuHbMaster.Text = "マスタ取得(&M)"
+        Me.mnuHbRegiCheck.Name = "mnuHbRegiCheck"
+        Me.mnuHbRegiCheck.Text = "レジ売上のマスタ確認(&R)"
+        Me.mnuHbDeleteDen.Name = "mnuHbDeleteDen"
+        Me.mnuHbDeleteDen.Text = "売上・入金伝票の削除(&D)"
         '
         'StatusStrip1
         '
@@ -76,6 +96,11 @@ Partial Class frmMain
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHbConnect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHbMaster As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHbRegiCheck As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHbDeleteDen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
 End Class
