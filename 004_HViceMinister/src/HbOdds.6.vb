@@ -268,6 +268,40 @@ Partial Public Class HbOdds : Implements IDisposable
     End Function
 
     ''' <summary>
+    ''' 得意先データの有無を確認する（会計データから取り込んだ LINK.dat の得意先マスタ）
+    ''' </summary>
+    ''' <param name="strTCode">得意先コード（取込時の使用コード）</param>
+    ''' <returns> 存在する：True  存在しない：False</returns>
+    Public Function ExistTokuiData(ByVal strTCode As String) As Boolean
+        Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TOKUI WHERE コード = ?", strTCode)
+    End Function
+
+    ''' <summary>
+    ''' 担当者データの有無を確認する（会計データから取り込んだ LINK.dat の担当者マスタ）
+    ''' </summary>
+    ''' <param name="intTCode">担当者コード</param>
+    ''' <returns> 存在する：True  存在しない：False</returns>
+    Public Function ExistTantoData(ByVal intTCode As Integer) As Boolean
+        Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TANTO WHERE 担当者コード = ?", CStr(intTCode))
+    End Function
+
+    ''' <summary>
+    ''' 得意先分類１の有無を確認する（LINK.dat に取り込み済みの得意先分類１マスタ）
+    ''' </summary>
+    ''' <param name="intBunCode">得意先分類１コード</param>
+    ''' <returns> 存在する：True  存在しない：False</returns>
+    Public Function ExistTokuiBun1(ByVal intBunCode As Integer) As Boolean
+        Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TOKUIBUN1 WHERE コード = ?", intBunCode)
+    End Function
+
+    Private Function ExistLinkMaster(ByVal sql As String, ByVal code As Object) As Boolean
+        Using jet As New JetDbAccess(SettingsMain.Setting.strConnectLink)
+            jet.Parameters.Add("@code", If(TypeOf code Is Integer, OleDb.OleDbType.Integer, OleDb.OleDbType.VarWChar)).Value = code
+            Return Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(sql), 0)) > 0
+        End Using
+    End Function
+
+    ''' <summary>
     ''' 入数を取得する
     ''' </summary>
     ''' <param name="strSCode">商品コード</param>

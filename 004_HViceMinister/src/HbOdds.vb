@@ -424,6 +424,10 @@ Partial Public Class HbOdds
             settings.UridenSuuti5 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=112"), "TITLE")))
             settings.UridenSuuti6 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=113"), "TITLE")))
 
+            ' The three lists are filled anew on every connect (saved settings already hold them).
+            settings.HbUridenCredit.Clear()
+            settings.HbSyoLimitKomoku.Clear()
+            settings.HbTokuiLimitKomoku.Clear()
             ' The "送らない" entry always maps to an empty label, so choosing it sends nothing.
             settings.HbUridenCredit.Add("送らない", "")
             settings.HbUridenCredit.Add("摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=27"), "TITLE"))))
