@@ -12,7 +12,7 @@ Public Class HbOddsTests
     ''' <summary>新しい設定フォルダ・カタログで接続した HbOdds</summary>
     Private Function Connected() As HbOdds
         Dim st As SettingsMain = TestEnv.NewSettings()
-        HBODDSLib.HostSettings.CatalogFolder = st.DBFolder
+        DbStandIn.StandInSettings.SqlServerFolder = st.DBFolder
         HBODDSLib.HostSettings.DataPath = st.DBFolder & "Sample.HB1"
         HbInfo.SyohinCodeType = Nothing
         HbMstLastDate.Save()
@@ -51,7 +51,7 @@ Public Class HbOddsTests
             Catalog("UPDATE SHOHIN SET NM1='のど飴' WHERE CODE='101'")
             Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.Syohin, True))
             Assert.Equal("のど飴", Link("SELECT 名称1 FROM MST_SYOHIN WHERE コード='101'"))
-            Assert.Equal(3, Convert.ToInt32(Link("SELECT COUNT(*) FROM MST_SYOHIN")))
+            Assert.Equal("101,102,201", Link("SELECT GROUP_CONCAT(コード) FROM MST_SYOHIN"))
             Assert.True(HbMstLastDate.Setting.SyoMstLastDate > Now.AddMinutes(-1))
         End Using
     End Sub
@@ -86,6 +86,7 @@ Public Class HbOddsTests
             Dim ret As String = hb.RegiToHbMasterCheck(ds)
 
             Assert.Equal("【販売大臣上で登録が見つからなかったデータ】" & vbCrLf & "[商品]" & vbCrLf & "999,謎の品", ret)
+            HbInfo.SyohinCodeType = Nothing
         End Using
     End Sub
 
@@ -127,27 +128,33 @@ Public Class HbOddsTests
     Public Sub SqlConditionByNameCodeListAndRange()
         Dim st As SettingsMain = TestEnv.NewSettings()
         Dim hb As New HbOdds
-        st.GetSyoMstCheck = True
-        st.GetSyoLimitType1 = 0
-        st.GetSyoLimitIndex = 1
-        st.GetSyoLimitType2 = 0
-        st.GetSyoLimitType3 = 1
-        st.GetSyoLimitValue = "O's"
-        Assert.Equal(" AND SHOHIN.NM1 NOT LIKE '%O''s%'", CallPrivate(hb, "GetHbSQLCondition", CommonValue.MasterType.Syohin))
+        Try
+            st.GetSyoMstCheck = True
+            st.GetSyoLimitType1 = 0
+            st.GetSyoLimitIndex = 1
+            st.GetSyoLimitType2 = 0
+            st.GetSyoLimitType3 = 1
+            st.GetSyoLimitValue = "O's"
+            Assert.Equal(" AND SHOHIN.NM1 NOT LIKE '%O''s%'", CallPrivate(hb, "GetHbSQLCondition", CommonValue.MasterType.Syohin))
 
-        st.GetSyoLimitType1 = 1
-        HbInfo.HbSyohinDigit = 4
-        st.GetSyoCodeValue = "12,-15,100-200"
-        Assert.Equal(" AND SHOHIN.CODE ='0012           ' OR SHOHIN.CODE <>'0015           ' AND (CAST(SHOHIN.CODE AS numeric) Between '100' AND '200') ",
-                     CallPrivate(hb, "GetHbSQLCondition", CommonValue.MasterType.Syohin))
+            st.GetSyoLimitType1 = 1
+            HbInfo.HbSyohinDigit = 4
+            st.GetSyoCodeValue = "12,-15,100-200"
+            Assert.Equal(" AND SHOHIN.CODE ='0012           ' OR SHOHIN.CODE <>'0015           ' AND (CAST(SHOHIN.CODE AS numeric) Between '100' AND '200') ",
+                         CallPrivate(hb, "GetHbSQLCondition", CommonValue.MasterType.Syohin))
 
-        st.GetTokuiMstCheck = True
-        st.GetTokuiLimitType1 = 0
-        st.GetTokuiLimitIndex = 7
-        st.GetTokuiLimitType2 = 1
-        st.GetTokuiLimitType3 = 0
-        st.GetTokuiLimitValue = "076"
-        Assert.Equal(" AND TOKUI.FAX ='076               '", CallPrivate(hb, "GetHbSQLCondition", 1))
+            st.GetTokuiMstCheck = True
+            st.GetTokuiLimitType1 = 0
+            st.GetTokuiLimitIndex = 7
+            st.GetTokuiLimitType2 = 1
+            st.GetTokuiLimitType3 = 0
+            st.GetTokuiLimitValue = "076"
+            Assert.Equal(" AND TOKUI.FAX ='076               '", CallPrivate(hb, "GetHbSQLCondition", 1))
+        Finally
+            st.GetSyoMstCheck = False
+            st.GetTokuiMstCheck = False
+            HbInfo.HbSyohinDigit = 0
+        End Try
     End Sub
 
     <Fact>
@@ -157,19 +164,26 @@ Public Class HbOddsTests
         Dim dt As New DataTable
         dt.Columns.Add("商品摘要")
         Dim row As DataRow = dt.Rows.Add("1234")
-        HbInfo.SyohinCodeType = HbInfo.CodeType.Numeric
-        st.Digit = New SettingsMain.MasterDigit With {.Syohin = 6}
-        st.DigitMethod = New SettingsMain.MasterDigitMethod With {.Syohin = 0}
+        Try
+            HbInfo.SyohinCodeType = HbInfo.CodeType.Numeric
+            st.Digit = New SettingsMain.MasterDigit With {.Syohin = 6}
+            st.DigitMethod = New SettingsMain.MasterDigitMethod With {.Syohin = 0}
 
-        st.ReplaceSyoCode = 0
-        Assert.Equal("000077", CallPrivate(hb, "GetSyohinUseCode", "77", row))
-        st.ReplaceSyoCode = 1
-        Assert.Equal("001234", CallPrivate(hb, "GetSyohinUseCode", "77", row))
-        row("商品摘要") = "abc"
-        Assert.Equal("000077", CallPrivate(hb, "GetSyohinUseCode", "77", row))
-        st.DigitMethod = New SettingsMain.MasterDigitMethod With {.Syohin = 1}
-        st.Digit = New SettingsMain.MasterDigit With {.Syohin = 2}
-        Assert.Equal("1234", CallPrivate(hb, "GetSyohinUseCode", "001234", row))
+            st.ReplaceSyoCode = 0
+            Assert.Equal("000077", CallPrivate(hb, "GetSyohinUseCode", "77", row))
+            st.ReplaceSyoCode = 1
+            Assert.Equal("001234", CallPrivate(hb, "GetSyohinUseCode", "77", row))
+            row("商品摘要") = "abc"
+            Assert.Equal("000077", CallPrivate(hb, "GetSyohinUseCode", "77", row))
+            st.DigitMethod = New SettingsMain.MasterDigitMethod With {.Syohin = 1}
+            st.Digit = New SettingsMain.MasterDigit With {.Syohin = 2}
+            Assert.Equal("1234", CallPrivate(hb, "GetSyohinUseCode", "001234", row))
+        Finally
+            HbInfo.SyohinCodeType = Nothing
+            st.ReplaceSyoCode = 0
+            st.Digit = New SettingsMain().Digit
+            st.DigitMethod = New SettingsMain().DigitMethod
+        End Try
     End Sub
 
 End Class

@@ -31,7 +31,8 @@ Public Module SqlTranslator
         New Rule("WITH\s*\(\s*NOLOCK\s*\)", ""),                                                                ' T-SQL
         New Rule("\bCOUNTER\b(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT"),                         ' Jet DDL オートナンバー
         New Rule("\bLEFT\s*\(", "JETLEFT("),                                                                    ' LEFT(s, n)（SQLite では LEFT は予約語）
-        New Rule("\bFormat\s*\(", "JETFORMAT(")                                                                 ' Jet Format(値, 書式)
+        New Rule("\bFormat\s*\(", "JETFORMAT("),                                                                ' Jet Format(値, 書式)
+        New Rule("\bORDER BY\s+(\w+)(?=\s*;?\s*$)", Function(m, c) OrderByOutputColumn(m))                      ' T-SQL ORDER BY 選択リストの列名
     }
     ' Cdbl(x), STRCONV(s, 8) はそのままの名前で下の関数が受ける。True/False は SQLite が解する。
 
@@ -49,6 +50,16 @@ Public Module SqlTranslator
             sql = r.Pattern.Replace(sql, Function(m) r.Replace(m, conn))
         Next
         Return sql
+    End Function
+
+    ''' <summary>
+    ''' T-SQL の ORDER BY の列名は選択リストの列（別名のない 表.列）を指す。SQLite ではどの表の列か
+    ''' 曖昧になるので表名を付ける（例：SELECT SHOHIN.CODE, SHOBUN1.CODE AS BUN1 ... ORDER BY CODE）
+    ''' </summary>
+    Private Function OrderByOutputColumn(ByVal m As Match) As String
+        Dim col As Match = Regex.Match(m.Result("$_"), "^\s*SELECT\s.*?\b(\w+)\." & m.Groups(1).Value & "\s*(?:,|\bFROM\b)",
+                                       RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        Return If(col.Success, "ORDER BY " & col.Groups(1).Value & "." & m.Groups(1).Value, m.Value)
     End Function
 
     ''' <summary>現在のカルチャ（だめなら不変カルチャ）で読んだ日付を保存形式にする</summary>

@@ -1,7 +1,7 @@
 ' Stand-in for the accounting package's COM application object (HBODDSLib.Application). The
 ' package is a host program that can't run here; this plain class holds only the members HbOdds
-' calls and works on the same SQLite catalog file as the SQL Server stand-in. Its settings come
-' from the running program's appSettings (HostSettings).
+' calls and works on the same SQLite catalog file as the SQL Server stand-in (stubs/DbStandIn).
+' Its settings come from the running program's appSettings (HostSettings).
 Imports System.Configuration
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -13,16 +13,15 @@ Namespace HBODDSLib
     ''' </summary>
     Public NotInheritable Class HostSettings
         ''' <summary>Data path SelectData hands back; empty means the user cancels the selection.</summary>
-        Public Shared DataPath As String = ConfigurationManager.AppSettings("HbStandIn.DataPath")
+        Public Shared DataPath As String = Environment.ExpandEnvironmentVariables(If(ConfigurationManager.AppSettings("HbStandIn.DataPath"), ""))
         Public Shared ServerName As String = If(ConfigurationManager.AppSettings("HbStandIn.ServerName"), "localhost")
         Public Shared AuthenticationMode As Integer = CInt(If(ConfigurationManager.AppSettings("HbStandIn.AuthenticationMode"), "0"))
-        ''' <summary>Folder of the catalog files (one SQLite file per catalog), as for the SQL stand-in.</summary>
-        Public Shared CatalogFolder As String = If(ConfigurationManager.AppSettings("SqlStandIn.CatalogFolder"), Path.GetTempPath())
-
-        ''' <summary>The catalog file of a data path: "HB" + file name + "_" + extension, as the package names its catalogs.</summary>
+        ''' <summary>
+        ''' The catalog file of a data path, where the SQL Server stand-in keeps that catalog: the package
+        ''' names its catalog "HB" + file name + "_" + extension.
+        ''' </summary>
         Public Shared Function CatalogFile(ByVal dataPath As String) As String
-            Dim name As String = "HB" & Path.GetFileNameWithoutExtension(dataPath) & "_" & Path.GetExtension(dataPath).Replace(".", "")
-            Return Path.Combine(CatalogFolder, name & ".db")
+            Return DbStandIn.StandInSettings.CatalogPath("HB" & Path.GetFileNameWithoutExtension(dataPath) & "_" & Path.GetExtension(dataPath).Replace(".", ""))
         End Function
     End Class
 
