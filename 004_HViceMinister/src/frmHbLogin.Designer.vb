@@ -87,7 +87,7 @@ Partial Class frmHbLogin
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmHbLogin"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "ログイン"
         Me.ResumeLayout(False)
         Me.PerformLayout()
