@@ -442,13 +442,13 @@ Partial Public Class HbOdds
                     '担当者分類マスタ
                     bunrui = Convert.ToInt32(RTrim(RTrim(row("CODE").ToString)))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
-                    strSQL = "SELECT COUNT(*) FROM MST_TANTOBUN WHERE コード ='" & hbCode & "'"
+                    strSQL = "SELECT COUNT(*) FROM MST_TANTOBUN WHERE コード =" & bunrui
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
-                        strSQL = "INSERT INTO MST_TANTOBUN" & CStr(bunrui)
+                        strSQL = "INSERT INTO MST_TANTOBUN"
                         strSQL &= "(コード, 名称) "
                         strSQL &= "VALUES(" & CStr(bunrui) & ", '" & nm1 & "');"
                     Else
-                        strSQL = "UPDATE MST_TANTOBUN" & CStr(bunrui) & " SET コード=" & CStr(bunrui) & ", 名称='" & nm1 & "' "
+                        strSQL = "UPDATE MST_TANTOBUN SET コード=" & CStr(bunrui) & ", 名称='" & nm1 & "' "
                         strSQL &= "WHERE コード=" & CStr(bunrui) & ";"
                     End If
 
