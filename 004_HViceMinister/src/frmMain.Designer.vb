@@ -20,6 +20,10 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuTool = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuCalendar = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSettingsOpen = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHb = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHbConnect = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHbMaster = New System.Windows.Forms.ToolStripMenuItem
@@ -48,6 +52,29 @@ Partial Class frmMain
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "終了(&X)"
         '
+        'mnuTool
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuTool)
+        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCalendar})
+        Me.mnuTool.Name = "mnuTool"
+        Me.mnuTool.Text = "ツール(&T)"
+        '
+        'mnuCalendar
+        '
+        Me.mnuCalendar.Name = "mnuCalendar"
+        Me.mnuCalendar.Text = "カレンダー(&C)"
+        '
+        'mnuSettings
+        '
+        Me.MenuStrip1.Items.Add(Me.mnuSettings)
+        Me.mnuSettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSettingsOpen})
+        Me.mnuSettings.Name = "mnuSettings"
+        Me.mnuSettings.Text = "設定(&S)"
+        '
+        'mnuSettingsOpen
+        '
+        Me.mnuSettingsOpen.Name = "mnuSettingsOpen"
+        Me.mnuSettingsOpen.Text = "環境設定(&E)..."
         'mnuHb
         '
         Me.MenuStrip1.Items.Add(Me.mnuHb)
@@ -101,6 +128,10 @@ Partial Class frmMain
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCalendar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSettingsOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHb As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHbConnect As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHbMaster As System.Windows.Forms.ToolStripMenuItem
