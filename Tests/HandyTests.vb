@@ -74,4 +74,43 @@ Public Class HandyTests
         Assert.NotEqual(BTCOMM_RESULT.OK, connected.result)
     End Sub
 
+    <Fact>
+    Public Sub SettingsHandyPageSendsTheSlipNumberFileOnThePortShown()
+        TestEnv.NewSettings()
+        Dim terminal As String = NewTerminal(7, True)
+        Using frm As New HViceMinister.frmSettings
+            frm.Show()
+            Application.DoEvents()
+            frm.txtPorNo.Text = "7"
+            frm.txtDenNo.Text = "123"
+            Dim btnSendDen As Button = CType(frm.Controls.Find("btnSendDen", True)(0), Button)
+            ' ハンディのページを開く
+            Dim page As Control = btnSendDen
+            Do Until TypeOf page Is TabPage
+                page = page.Parent
+            Loop
+            CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
+            ' エラーのメッセージボックスは表題を記録して閉じる（開いたままではテストが止まる）
+            Dim messages As New List(Of String)
+            Using closer As New Windows.Forms.Timer With {.Interval = 200}
+                AddHandler closer.Tick, Sub()
+                                            For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+                                                messages.Add(box.Text)
+                                                box.Close()
+                                            Next
+                                        End Sub
+                closer.Start()
+                btnSendDen.PerformClick()
+                Dim limit As Date = Now.AddSeconds(10)
+                Do While CommonValue.IsHandySendingAndReceiving AndAlso Now < limit
+                    Application.DoEvents()
+                    Thread.Sleep(10)
+                Loop
+            End Using
+            Assert.Empty(messages)
+            Assert.True(btnSendDen.Enabled)
+        End Using
+        Assert.Equal("123  " & vbCrLf, File.ReadAllText(Path.Combine(terminal, "denpyo.txt")))
+    End Sub
+
 End Class

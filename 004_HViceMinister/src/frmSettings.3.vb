@@ -1046,6 +1046,8 @@ Partial Friend Class frmSettings
         ' ControlEnabled(True).
         Me.Cursor = Cursors.Default
         ControlEnabled(True)
+        ' 送信開始時のステータス表示（待機カーソル）を戻す
+        StatusToolStrip("", False, Me.ParentForm, False)
     End Sub
 
     Private Sub HtComm_OnProcedureCompleted(sender As Object, e As CommLib.CommEventArgs)
