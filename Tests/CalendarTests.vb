@@ -103,31 +103,4 @@ Public Class CalendarTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MainMenuCalendarShowsThePickedDatesInTheStatusStrip()
-        TestEnv.NewSettings()
-        Using main As New frmMain
-            main.Show()
-            Application.DoEvents()
-            ' 開いたカレンダーで今月の1日と2日を選んで閉じる
-            Dim picker As New Timer With {.Interval = 50}
-            AddHandler picker.Tick,
-                Sub()
-                    Dim cal As frmCalender = Application.OpenForms.OfType(Of frmCalender)().FirstOrDefault()
-                    If cal Is Nothing OrElse Not cal.Visible Then Return
-                    picker.Stop()
-                    Dim first As Integer = Weekday(New Date(Now.Year, Now.Month, 1)) - 1
-                    Click(CType(cal.tblLayoutPanel.Controls("DateButton" & (first + 2)), CheckBox))
-                    Click(CType(cal.tblLayoutPanel.Controls("DateButton" & (first + 1)), CheckBox))
-                    cal.btnClose.PerformClick()
-                End Sub
-            picker.Start()
-            main.mnuCalendar.PerformClick()
-            picker.Dispose()
-            Dim day1 As New Date(Now.Year, Now.Month, 1)
-            Assert.Equal("選択日: " & day1.ToString("yyyy/MM/dd") & ", " & day1.AddDays(1).ToString("yyyy/MM/dd"), main.lblStatus.Text)
-            main.Close()
-        End Using
-    End Sub
-
 End Class

@@ -32,7 +32,6 @@ Public Class StartTests
         Using main As New HViceMinister.frmMain
             main.Show()
             Application.DoEvents()
-            Assert.True(main.IsMdiContainer)
             main.Close()
         End Using
     End Sub

@@ -25,8 +25,7 @@ Public Class Compression
         Zip = New Ionic.Zip.ZipFile(System.Text.Encoding.GetEncoding(932))
 
         '圧縮レベル設定
-        ' The level comes from the caller; with ForceNoCompression off, this level is the one
-        ' applied.
+        ' The level comes from the caller.
         Zip.CompressionLevel = CompLv           '圧縮レベル
 
     End Sub

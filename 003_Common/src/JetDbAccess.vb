@@ -24,9 +24,6 @@ Public Class JetDbAccess
 
     Public Sub New(ByVal path As String)
         Dim cs As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("Jet")
-        If cs Is Nothing Then
-            cs = New ConnectionStringSettings("Jet", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0}", "System.Data.OleDb")
-        End If
         factory = DbProviderFactories.GetFactory(cs.ProviderName)
         conn = factory.CreateConnection()
         conn.ConnectionString = String.Format(cs.ConnectionString, path)

@@ -17,7 +17,7 @@ Public Class SqlDbAccess
 
     Public Sub New(ByVal connectionString As String)
         Dim cs As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("SqlServer")
-        factory = DbProviderFactories.GetFactory(If(cs Is Nothing, "System.Data.SqlClient", cs.ProviderName))
+        factory = DbProviderFactories.GetFactory(cs.ProviderName)
         conn = factory.CreateConnection()
         conn.ConnectionString = connectionString
     End Sub

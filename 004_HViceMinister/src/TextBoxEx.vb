@@ -1,5 +1,5 @@
 ''' <summary>
-''' フォーカス時の背景色・メッセージ表示、数字のみの入力制限、空欄時のガイド表示、枠線の太さを持つテキストボックス
+''' フォーカス時の背景色と数字のみの入力制限を持つテキストボックス
 ''' </summary>
 Public Class TextBoxEx
     Inherits TextBox
@@ -12,50 +12,27 @@ Public Class TextBoxEx
         NumericOnly
     End Enum
 
-    Private Const WM_PAINT As Integer = &HF
-    Private _BorderWidth As Integer = 0
-    Private _Guide As String = ""
     Private _BackColorBeforeFocus As Color
 
     Public Property AllowInput As InputType = InputType.All
     Public Property FocusedBackColor As Color = Color.White
-    ''' <summary>フォーカス中に FocusedMessageControl に表示する文字列</summary>
+    ''' <summary>フォーカス中に FocusedMessageControl に表示する文字列（画面では未使用）</summary>
     Public Property FocusedMessage As String
-    ''' <summary>FocusedMessage を表示するコントロール（ラベル、ステータス欄など）</summary>
+    ''' <summary>FocusedMessage を表示するコントロール（画面では未使用）</summary>
     Public Property FocusedMessageControl As Control
-
-    ''' <summary>枠線の太さ（0 は標準の枠のみ）</summary>
+    ''' <summary>枠線の太さ（画面では 0：標準の枠のみ）</summary>
     Public Property BorderWidth As Integer
-        Get
-            Return _BorderWidth
-        End Get
-        Set(ByVal value As Integer)
-            _BorderWidth = value
-            Me.Invalidate()
-        End Set
-    End Property
-
-    ''' <summary>空欄でフォーカスがない時に薄く表示する案内文</summary>
-    Public Property Guide As String
-        Get
-            Return _Guide
-        End Get
-        Set(ByVal value As String)
-            _Guide = value
-            Me.Invalidate()
-        End Set
-    End Property
+    ''' <summary>空欄時の案内文（画面では未使用）</summary>
+    Public Property Guide As String = ""
 
     Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
         _BackColorBeforeFocus = Me.BackColor
         If Me.Enabled AndAlso Not Me.ReadOnly Then Me.BackColor = Me.FocusedBackColor
-        If Me.FocusedMessageControl IsNot Nothing Then Me.FocusedMessageControl.Text = Me.FocusedMessage
         MyBase.OnGotFocus(e)
     End Sub
 
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
         If Not _BackColorBeforeFocus.IsEmpty Then Me.BackColor = _BackColorBeforeFocus
-        If Me.FocusedMessageControl IsNot Nothing Then Me.FocusedMessageControl.Text = ""
         MyBase.OnLostFocus(e)
     End Sub
 
@@ -65,24 +42,6 @@ Public Class TextBoxEx
             e.Handled = True
         End If
         MyBase.OnKeyPress(e)
-    End Sub
-
-    Protected Overrides Sub WndProc(ByRef m As Message)
-        MyBase.WndProc(m)
-        If m.Msg <> WM_PAINT Then Return
-        Dim showGuide As Boolean = Me.TextLength = 0 AndAlso Not Me.Focused AndAlso Not String.IsNullOrEmpty(_Guide)
-        If Not showGuide AndAlso _BorderWidth <= 0 Then Return
-        Using g As Graphics = Graphics.FromHwnd(Me.Handle)
-            If showGuide Then
-                TextRenderer.DrawText(g, _Guide, Me.Font, Me.ClientRectangle, SystemColors.GrayText, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
-            End If
-            If _BorderWidth > 0 Then
-                Using pen As New Pen(Me.ForeColor, _BorderWidth)
-                    pen.Alignment = Drawing2D.PenAlignment.Inset
-                    g.DrawRectangle(pen, 0, 0, Me.ClientSize.Width - 1, Me.ClientSize.Height - 1)
-                End Using
-            End If
-        End Using
     End Sub
 
 End Class

@@ -20,8 +20,6 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuTool = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCalendar = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSettingsOpen = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHb = New System.Windows.Forms.ToolStripMenuItem
@@ -55,18 +53,6 @@ Partial Class frmMain
         '
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "終了(&X)"
-        '
-        'mnuTool
-        '
-        Me.MenuStrip1.Items.Add(Me.mnuTool)
-        Me.mnuTool.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCalendar})
-        Me.mnuTool.Name = "mnuTool"
-        Me.mnuTool.Text = "ツール(&T)"
-        '
-        'mnuCalendar
-        '
-        Me.mnuCalendar.Name = "mnuCalendar"
-        Me.mnuCalendar.Text = "カレンダー(&C)"
         '
         'mnuSettings
         '
@@ -144,8 +130,6 @@ Partial Class frmMain
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuTool As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuCalendar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSettingsOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHb As System.Windows.Forms.ToolStripMenuItem

@@ -27,17 +27,6 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' カレンダーで選んだ日付をステータスバーに表示する
-    ''' </summary>
-    Private Sub mnuCalendar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCalendar.Click
-        Using cal As New frmCalender(Me)
-            cal.MultiSelect = True
-            cal.ShowDialog()
-            lblStatus.Text = "選択日: " & String.Join(", ", cal.SelectDate.OrderBy(Function(d) d).Select(Function(d) d.ToString("yyyy/MM/dd")))
-        End Using
-    End Sub
-
-    ''' <summary>
     ''' 環境設定画面をMDI子画面として開く（MenuUtil がこの画面のステータスバーに書けるように）
     ''' </summary>
     Private Sub mnuSettingsOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSettingsOpen.Click

@@ -892,7 +892,6 @@ Partial Friend Class frmSettings
             Me.btnApply.Enabled = True
         End If
     End Sub
-
 #End Region
 
     Private Sub btnReportExe_Click(ByVal sender As System.Object, _

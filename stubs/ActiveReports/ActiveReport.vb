@@ -16,8 +16,8 @@ Public Class ActiveReport
         Run(True)
     End Sub
 
-    ''' <summary>Makes the pages of Document (the flag of the real renderer changes nothing here).</summary>
-    Public Sub Run(ByVal syncDocument As Boolean)
+    ''' <summary>Makes the pages of Document; the flag changes nothing here.</summary>
+    Public Sub Run(ByVal flag As Boolean)
         Document.Pages.Clear()
         _CurrentPage = Nothing
         Dim table As DataTable = TryCast(DataSource, DataTable)

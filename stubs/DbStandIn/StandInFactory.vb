@@ -16,10 +16,6 @@ Public NotInheritable Class StandInFactory
         Return New StandInConnection
     End Function
 
-    Public Overrides Function CreateCommand() As DbCommand
-        Return New StandInCommand
-    End Function
-
     Public Overrides Function CreateParameter() As DbParameter
         Return New SqliteParameter
     End Function
@@ -40,8 +36,12 @@ End Class
 ''' </summary>
 Public NotInheritable Class StandInSettings
 
-    ''' <summary>スキーマスクリプト（&lt;ファイル名またはカタログ名&gt;.sql）のフォルダ。既定はプログラムのフォルダ</summary>
-    Public Shared Property SchemaFolder As String = If(ConfigurationManager.AppSettings("DbStandIn.SchemaFolder"), AppDomain.CurrentDomain.BaseDirectory)
+    ''' <summary>スキーマスクリプト（&lt;ファイル名またはカタログ名&gt;.sql）のフォルダ：プログラムのフォルダ</summary>
+    Public Shared ReadOnly SchemaFolder As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>ネットワーク共有（\\サーバー\共有\...）の代わりにこのマシンで使うフォルダ</summary>
+    Public Shared Property ShareFolder As String = Environment.ExpandEnvironmentVariables(
+        If(ConfigurationManager.AppSettings("DbStandIn.ShareFolder"), Path.Combine(Path.GetTempPath(), "DbStandIn", "Shares")))
 
     ''' <summary>SQL Server のカタログ（1カタログ1ファイル）を置くフォルダ</summary>
     Public Shared Property SqlServerFolder As String = Environment.ExpandEnvironmentVariables(
@@ -52,9 +52,13 @@ Public NotInheritable Class StandInSettings
         Return Path.Combine(SqlServerFolder, catalog & ".sqlite")
     End Function
 
-    ''' <summary>Windows 形式のパス（\ 区切り）をこのマシンの形式にする</summary>
+    ''' <summary>
+    ''' Windows 形式のパス（\ 区切り）をこのマシンの形式にする。共有（\\サーバー\共有\...）は ShareFolder の下のフォルダになる
+    ''' </summary>
     Public Shared Function LocalPath(ByVal p As String) As String
-        Return p.Trim().Replace("\"c, Path.DirectorySeparatorChar)
+        p = p.Trim()
+        If p.StartsWith("\\") Then p = Path.Combine(ShareFolder, p.TrimStart("\"c))
+        Return p.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
     ''' <summary>

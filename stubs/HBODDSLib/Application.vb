@@ -32,6 +32,7 @@ Namespace HBODDSLib
         Public lDaijinMode As Integer
         Private _user As String
         Friend Db As Catalog
+        Public Zichi, Zai, Sho, Uriden, Nyuden As Object
 
         Public Sub SetLoginInfo(ByVal user As String, ByVal password As String)
             _user = user
@@ -48,6 +49,12 @@ Namespace HBODDSLib
         Public Sub SetCurrentData(ByVal path As String)
             If Db IsNot Nothing Then Db.Close()
             Db = New Catalog(HostSettings.CatalogFile(path))
+            ' One object of each kind per data set, as HbOdds reads a lookup's result through the same property.
+            Zichi = New HBZICHILib.Zichi(Db)
+            Zai = New HBZAILib.Zaiko(Db)
+            Sho = New HBSHOLib.Shohin(Db)
+            Uriden = New HBDENLib.Denpyo(Db)
+            Nyuden = New HBNHDENLib.Nhden(Db)
         End Sub
 
         Public Sub BeginTransaction()
@@ -62,35 +69,6 @@ Namespace HBODDSLib
             Db.Rollback()
         End Sub
 
-        Public ReadOnly Property Zichi As Object
-            Get
-                Return New HBZICHILib.Zichi(Db)
-            End Get
-        End Property
-
-        Public ReadOnly Property Zai As Object
-            Get
-                Return New HBZAILib.Zaiko(Db)
-            End Get
-        End Property
-
-        Public ReadOnly Property Sho As Object
-            Get
-                Return New HBSHOLib.Shohin(Db)
-            End Get
-        End Property
-
-        Public ReadOnly Property Uriden As Object
-            Get
-                Return New HBDENLib.Denpyo(Db)
-            End Get
-        End Property
-
-        Public ReadOnly Property Nyuden As Object
-            Get
-                Return New HBNHDENLib.Nhden(Db)
-            End Get
-        End Property
     End Class
 
     ''' <summary>One open catalog file with its transaction; every object of the application works through it.</summary>
