@@ -52,7 +52,13 @@ Public Class frmMain
             hb = Nothing
         End If
         Dim wait As New WaitDisplay(Me)
+        wait.IsAllCovered = True
+        wait.ShowMessageAndWaitObject = True
+        wait.WaitString = "会計データに接続しています..."
+        wait.BallSize = 8
+        wait.CircleSize = 60
         wait.Start()
+        Application.DoEvents()
         Try
             Dim h As New HbOdds
             h.ProgressBaseForm = Me
