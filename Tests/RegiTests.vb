@@ -145,6 +145,8 @@ Public Class RegiTests
         Using rg As New HViceMinister.Regi
             rg.PosCsvPath = st.PosCsvMasterFolder
             Assert.True(rg.SendRegiTokuiToText(False))
+            ' 得意先分類1が空なら、その名のマスタが無いと知らせる
+            Assert.Equal("転送を行う得意先分類1マスタが１件もありません。", Assert.Throws(Of NothingDataException)(Function() rg.SendRegiTokuiBun1ToText()).Message)
         End Using
 
         Using p As New FileIO.TextFieldParser(st.PosCsvMasterFolder & st.SendRegiMaster.Tokui, Sjis)

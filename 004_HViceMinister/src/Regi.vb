@@ -1607,7 +1607,7 @@ Public Class Regi
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
         '開始
-        Console.WriteLine("仕入先マスタレジ転送")
+        Console.WriteLine("得意先マスタレジ転送")
         Try
             Dim dt As DataTable
             Dim sql As String
@@ -1745,10 +1745,10 @@ Public Class Regi
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
                 dt = dbHachi.GetDataTable(sql)
                 If dt Is Nothing Then
-                    Throw New System.Exception("商品分類1マスタを展開時にエラーが発生しました。")
+                    Throw New System.Exception("得意先分類1マスタを展開時にエラーが発生しました。")
                 End If
                 If dt.Rows.Count <= 0 Then
-                    Throw New NothingDataException("転送を行う商品分類1マスタが１件もありません。")
+                    Throw New NothingDataException("転送を行う得意先分類1マスタが１件もありません。")
                 End If
                 '書込み
                 Using csv As New ToCsv(Me.PosCsvPath & SettingsMain.Setting.SendRegiMaster.TokuiBunrui)
