@@ -54,6 +54,32 @@ Public Class RegiTests
     End Sub
 
     <Fact>
+    Public Sub FoldersSavedInTheSettingsDialogAreUsedWithoutRestart()
+        Dim st As SettingsMain = NewEnv()
+        Dim pos As String = st.PosDbFolder & "New" & Path.DirectorySeparatorChar
+        Dim data As String = st.DBFolder & "New" & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(pos)
+        Directory.CreateDirectory(data)
+        Exec(pos & "PcSys.dat", "INSERT INTO T_システム日付 (システム日付, レジ番号, 精算フラグ) VALUES (?,?,?)", Now.Date, 1, 1)
+        Exec(data & CommonValue.DbLinkName, "INSERT INTO MST_TANTO (コード, 担当者コード, 名称) VALUES (?,?,?)", "7", "7", "山田")
+
+        Using frm As New HViceMinister.frmSettings
+            frm.Show()
+            Application.DoEvents()
+            frm.txtRegiDb.Text = pos
+            frm.txtDbFolder.Text = data
+            frm.btnApply.PerformClick()
+            Assert.False(frm.btnApply.Enabled)
+        End Using
+
+        Using rg As New HViceMinister.Regi
+            Assert.Equal(1, rg.GetSysDateFromDb(True).Rows.Count)
+            Assert.True(rg.SendRegiTantoToDb())
+        End Using
+        Assert.Equal("山田", Table(pos & "PcMst.dat", "SELECT 担当者名 FROM T_担当者マスタ WHERE 担当者コード=7").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub ImportFromDbTwiceReplacesTheSettlement()
         Dim st As SettingsMain = NewEnv()
         Dim uri As String = st.PosDbFolder & "PcUri.dat"

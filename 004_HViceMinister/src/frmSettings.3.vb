@@ -736,6 +736,8 @@ Partial Friend Class frmSettings
 
             SettingsMain.Save()
             SettingsHbUser.Save()
+            ' 接続先（strConnectPos など）を保存したフォルダに合わせる
+            My.MyApplication.SetConnections()
             Return True
 
         Catch ex As Exception

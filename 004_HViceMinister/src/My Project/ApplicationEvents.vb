@@ -29,7 +29,14 @@ Namespace My
                                                       st.PosDataOutPutFolder, st.PosDataBkFolder, st.PosCsvMasterFolder}
                 Directory.CreateDirectory(folder)
             Next
+            SetConnections()
+        End Sub
 
+        ''' <summary>
+        ''' 接続先を設定のフォルダに合わせる（起動時と、環境設定の保存時）
+        ''' </summary>
+        Friend Shared Sub SetConnections()
+            Dim st As SettingsMain = SettingsMain.Setting
             st.strConnectLink = st.DBFolder & CommonValue.DbLinkName
             st.strConnectMaster = st.DBFolder & CommonValue.DbMstName
             st.strConnectData = st.DBFolder & CommonValue.DbDataName
