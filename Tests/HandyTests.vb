@@ -74,6 +74,38 @@ Public Class HandyTests
         Assert.NotEqual(BTCOMM_RESULT.OK, connected.result)
     End Sub
 
+    ''' <summary>
+    ''' 環境設定のハンディのページで 送信 を押し、通信が終わるまで待つ。出たメッセージボックスは
+    ''' 表題を記録して閉じる（開いたままではテストが止まる）
+    ''' </summary>
+    Private Shared Function SendSlipNumber(ByVal frm As HViceMinister.frmSettings) As List(Of String)
+        Dim btnSendDen As Button = CType(frm.Controls.Find("btnSendDen", True)(0), Button)
+        ' ハンディのページを開く
+        Dim page As Control = btnSendDen
+        Do Until TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
+        Dim messages As New List(Of String)
+        Using closer As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
+                                            messages.Add(box.Text)
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            btnSendDen.PerformClick()
+            Dim limit As Date = Now.AddSeconds(10)
+            Do While CommonValue.IsHandySendingAndReceiving AndAlso Now < limit
+                Application.DoEvents()
+                Thread.Sleep(10)
+            Loop
+        End Using
+        Assert.True(btnSendDen.Enabled)
+        Return messages
+    End Function
+
     <Fact>
     Public Sub SettingsHandyPageSendsTheSlipNumberFileOnThePortShown()
         TestEnv.NewSettings()
@@ -83,34 +115,33 @@ Public Class HandyTests
             Application.DoEvents()
             frm.txtPorNo.Text = "7"
             frm.txtDenNo.Text = "123"
-            Dim btnSendDen As Button = CType(frm.Controls.Find("btnSendDen", True)(0), Button)
-            ' ハンディのページを開く
-            Dim page As Control = btnSendDen
-            Do Until TypeOf page Is TabPage
-                page = page.Parent
-            Loop
-            CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
-            ' エラーのメッセージボックスは表題を記録して閉じる（開いたままではテストが止まる）
-            Dim messages As New List(Of String)
-            Using closer As New Windows.Forms.Timer With {.Interval = 200}
-                AddHandler closer.Tick, Sub()
-                                            For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
-                                                messages.Add(box.Text)
-                                                box.Close()
-                                            Next
-                                        End Sub
-                closer.Start()
-                btnSendDen.PerformClick()
-                Dim limit As Date = Now.AddSeconds(10)
-                Do While CommonValue.IsHandySendingAndReceiving AndAlso Now < limit
-                    Application.DoEvents()
-                    Thread.Sleep(10)
-                Loop
-            End Using
-            Assert.Empty(messages)
-            Assert.True(btnSendDen.Enabled)
+            Assert.Empty(SendSlipNumber(frm))
         End Using
         Assert.Equal("123  " & vbCrLf, File.ReadAllText(Path.Combine(terminal, "denpyo.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub RefusedFileEndsTheSessionAndCancelKeepsTheSavedPort()
+        Dim saved As Integer = TestEnv.NewSettings().HtPortNo
+        Dim terminal As String = NewTerminal(7, True)
+        ' 同名のフォルダがあると端末はファイルを受け付けない
+        Directory.CreateDirectory(Path.Combine(terminal, "denpyo.txt"))
+        Using frm As New HViceMinister.frmSettings
+            frm.Show()
+            Application.DoEvents()
+            frm.txtPorNo.Text = "7"
+            frm.txtDenNo.Text = "123"
+            Assert.Equal({"ハンディ通信エラー"}, SendSlipNumber(frm))
+            Assert.True(frm.btnCancel.Enabled)
+            Assert.Equal(Cursors.Default, frm.Cursor)
+
+            Directory.Delete(Path.Combine(terminal, "denpyo.txt"))
+            Assert.Empty(SendSlipNumber(frm))
+            Assert.Equal("123  " & vbCrLf, File.ReadAllText(Path.Combine(terminal, "denpyo.txt")))
+            ' 送信に使った画面のポートは、キャンセルでは設定に残らない
+            frm.btnCancel.PerformClick()
+        End Using
+        Assert.Equal(saved, SettingsMain.Setting.HtPortNo)
     End Sub
 
 End Class

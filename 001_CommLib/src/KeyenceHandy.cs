@@ -50,8 +50,11 @@ namespace CommLib
             HtSearch((int)type, handler);
         }
 
+        /// <summary>接続するポート番号（null なら設定の SettingsMain.HtPortNo）</summary>
+        public int? PortNo { get; set; }
+
         /// <summary>
-        /// True で設定のポート番号（SettingsMain.HtPortNo）に接続を開始し、False で切断する。
+        /// True で PortNo のポート番号に接続を開始し、False で切断する。
         /// 結果は OnConnected / OnDisconnected で通知する。
         /// </summary>
         public bool Connect
@@ -59,7 +62,7 @@ namespace CommLib
             set
             {
                 if (value)
-                    HtConnect(SettingsMain.Setting().HtPortNo, handler);
+                    HtConnect(PortNo ?? SettingsMain.Setting().HtPortNo, handler);
                 else
                     HtDisconnect(handler);
             }

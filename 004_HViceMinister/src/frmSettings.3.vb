@@ -1002,7 +1002,7 @@ Partial Friend Class frmSettings
             ' This cast throws if HtComm is not a CommTerm.
             CType(HtComm, CommTerm).SendFolder = SettingsMain.Setting.HtSendFolder
             ' Setting Connect starts the send sequence: OnConnected puts the file,
-            ' OnProcedureCompleted asks to disconnect on success, and OnDisconnected restores the
+            ' OnProcedureCompleted asks to disconnect, and OnDisconnected restores the
             ' cursor and the controls.
             HtComm.Connect = True
         Else
@@ -1057,9 +1057,9 @@ Partial Friend Class frmSettings
             Case CommLib.BTCOMM_RESULT.OK
                 ' 切断する
                 HtComm.Connect = False
-            ' No disconnect is requested on failure, so the controls stay disabled until
-            ' OnDisconnected runs.
             Case Else
+                ' 失敗でも切断し、OnDisconnected で操作を戻す
+                HtComm.Connect = False
                 MessageBoxEx.Show(Me, HtComm.ErrResult(e), "ハンディ通信エラー", _
                         MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Select
@@ -1079,11 +1079,11 @@ Partial Friend Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' 画面のポート番号で接続する（KeyenceHandy.Connect は SettingsMain.HtPortNo に接続する）
+    ''' 画面のポート番号で接続する（設定のポート番号は OK・適用の時だけ変わる）
     ''' </summary>
     Private Sub RecvKEYENCE()
         If IsNumeric(txtPorNo.Text) Then
-            SettingsMain.Setting.HtPortNo = Convert.ToInt32(txtPorNo.Text)
+            HtComm.PortNo = Convert.ToInt32(txtPorNo.Text)
         End If
     End Sub
 
