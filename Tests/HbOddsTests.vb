@@ -74,7 +74,7 @@ Public Class HbOddsTests
     End Sub
 
     <Fact>
-    Public Sub RegisterSalesCheckReportsOnlyTheUnknownProduct()
+    Public Sub RegisterSalesCheckReportsOnlyCodesMissingFromTheAccountingData()
         Using hb = Connected()
             HbInfo.SyohinCodeType = HbInfo.CodeType.Numeric
             Dim ds As New DataSet
@@ -83,12 +83,25 @@ Public Class HbOddsTests
             sho.Columns.Add("商品名")
             sho.Rows.Add("101", "飴")
             sho.Rows.Add("999", "謎の品")
-            ds.Tables.Add("Tokui").Columns.Add("得意先コード")
-            ds.Tables.Add("Tanto").Columns.Add("担当者コード")
+            ' マスタ取得の後に会計データから消えた得意先・担当者は、LINK.dat に残っていても見つからない
+            Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.Tokui, True))
+            Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.Tanto, True))
+            Catalog("DELETE FROM TOKUI WHERE CODE=@p0", "1002")
+            Catalog("DELETE FROM TANTOU WHERE CODE=@p0", "2")
+            Dim tok = ds.Tables.Add("Tokui")
+            tok.Columns.Add("得意先コード")
+            For Each code As String In {"1001", "1002"}
+                tok.Rows.Add(code)
+            Next
+            Dim tan = ds.Tables.Add("Tanto")
+            tan.Columns.Add("担当者コード")
+            For Each code As String In {"1", "2"}
+                tan.Rows.Add(code)
+            Next
 
             Dim ret As String = hb.RegiToHbMasterCheck(ds)
 
-            Assert.EndsWith("[商品]" & vbCrLf & "999,謎の品", ret)
+            Assert.EndsWith("[商品]" & vbCrLf & "999,謎の品" & vbCrLf & "[得意先]" & vbCrLf & "1002" & vbCrLf & "[担当者]" & vbCrLf & "2", ret)
             HbInfo.SyohinCodeType = Nothing
         End Using
     End Sub

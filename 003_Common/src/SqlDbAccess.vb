@@ -15,6 +15,9 @@ Public Class SqlDbAccess
     ''' <summary>最後のエラー内容（正常時は空文字）</summary>
     Public Property myError As String = ""
 
+    ''' <summary>@名前 のパラメータと値（以後のすべてのコマンドに渡る）</summary>
+    Public ReadOnly Property Parameters As New Dictionary(Of String, Object)
+
     Public Sub New(ByVal connectionString As String)
         Dim cs As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("SqlServer")
         factory = DbProviderFactories.GetFactory(cs.ProviderName)
@@ -29,6 +32,12 @@ Public Class SqlDbAccess
             If conn.State <> ConnectionState.Open Then conn.Open()
             Using cmd As DbCommand = conn.CreateCommand()
                 cmd.CommandText = sql
+                For Each p As KeyValuePair(Of String, Object) In Parameters
+                    Dim dp As DbParameter = factory.CreateParameter()
+                    dp.ParameterName = p.Key
+                    dp.Value = p.Value
+                    cmd.Parameters.Add(dp)
+                Next
                 Using da As DbDataAdapter = factory.CreateDataAdapter()
                     da.SelectCommand = cmd
                     Dim dt As New DataTable(tableName)

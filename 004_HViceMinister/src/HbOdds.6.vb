@@ -268,21 +268,33 @@ Partial Public Class HbOdds : Implements IDisposable
     End Function
 
     ''' <summary>
-    ''' 得意先データの有無を確認する（会計データから取り込んだ LINK.dat の得意先マスタ）
+    ''' 得意先データの有無を確認する（会計データの得意先マスタ）
     ''' </summary>
     ''' <param name="strTCode">得意先コード（取込時の使用コード）</param>
     ''' <returns> 存在する：True  存在しない：False</returns>
     Public Function ExistTokuiData(ByVal strTCode As String) As Boolean
-        Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TOKUI WHERE コード = ?", strTCode)
+        Return ExistHbMaster("SELECT COUNT(*) FROM TOKUI WHERE CODE = @code;", strTCode)
     End Function
 
     ''' <summary>
-    ''' 担当者データの有無を確認する（会計データから取り込んだ LINK.dat の担当者マスタ）
+    ''' 担当者データの有無を確認する（会計データの担当者マスタ）
     ''' </summary>
     ''' <param name="intTCode">担当者コード</param>
     ''' <returns> 存在する：True  存在しない：False</returns>
     Public Function ExistTantoData(ByVal intTCode As Integer) As Boolean
-        Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TANTO WHERE 担当者コード = ?", CStr(intTCode))
+        Return ExistHbMaster("SELECT COUNT(*) FROM TANTOU WHERE CODE = @code;", CStr(intTCode))
+    End Function
+
+    ''' <summary>
+    ''' 会計データのマスタにコードがあるか。コードはマスタ取得の SQL と同じく 15 桁まで空白で埋める。
+    ''' ExistShohinData と同じく、調べられない時も「無い」とする
+    ''' </summary>
+    Private Function ExistHbMaster(ByVal sql As String, ByVal code As String) As Boolean
+        Using sdb As New SqlDbAccess(Me.HbSqlServerConnectionString)
+            sdb.Parameters.Add("@code", code.PadRight(15, " "c))
+            Dim dt As DataTable = sdb.GetDataTable(sql, "")
+            Return dt IsNot Nothing AndAlso Convert.ToInt32(dt.Rows(0)(0)) > 0
+        End Using
     End Function
 
     ''' <summary>

@@ -1,8 +1,9 @@
 ' Stand-in (not the real product): command of the Jet / SQL Server stand-in. Translates the SQL
-' (SqlTranslator), binds the ? parameters in order and runs it on SQLite.
+' (SqlTranslator), binds the ? parameters in order (T-SQL @name ones by name) and runs it on SQLite.
 Imports System.Data.Common
 Imports System.Globalization
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Public Class StandInCommand
@@ -47,6 +48,10 @@ Public Class StandInCommand
             Else
                 sb.Append(c)
             End If
+        Next
+        ' T-SQL の @名前 のパラメータは、SQL に現れるものを名前のまま渡す
+        For Each p As SqliteParameter In params
+            If Regex.IsMatch(sql, Regex.Escape(p.ParameterName) & "(?!\w)") Then cmd.Parameters.Add(New SqliteParameter(p.ParameterName, ToStored(p.Value)))
         Next
         cmd.CommandText = sb.ToString()
         Return cmd
