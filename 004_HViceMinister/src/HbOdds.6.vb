@@ -306,9 +306,9 @@ Partial Public Class HbOdds : Implements IDisposable
         Return ExistLinkMaster("SELECT COUNT(*) FROM MST_TOKUIBUN1 WHERE コード = ?", intBunCode)
     End Function
 
-    Private Function ExistLinkMaster(ByVal sql As String, ByVal code As Object) As Boolean
+    Private Function ExistLinkMaster(ByVal sql As String, ByVal code As Integer) As Boolean
         Using jet As New JetDbAccess(SettingsMain.Setting.strConnectLink)
-            jet.Parameters.Add("@code", If(TypeOf code Is Integer, OleDb.OleDbType.Integer, OleDb.OleDbType.VarWChar)).Value = code
+            jet.Parameters.Add("@code", OleDb.OleDbType.Integer).Value = code
             Return Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(sql), 0)) > 0
         End Using
     End Function
