@@ -114,4 +114,18 @@ Public Class DataAccessTests
         Assert.Equal("ABC", CommonUtil.ByteCutString("ABC", 30))
     End Sub
 
+    <Fact>
+    Public Sub CompZipSavesTheArchiveAndSaysSo()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "HvmTests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "a.txt"), "abc")
+        Dim savePath As String = Path.Combine(folder, "out")
+        Using zip As New Common.Compression(Ionic.Zlib.CompressionLevel.Default)
+            zip.AddFile(Path.Combine(folder, "a.txt"))
+            Assert.True(zip.CompZip(savePath))
+        End Using
+        Assert.Equal(Path.Combine(folder, "out.zip"), savePath)
+        Assert.True(File.Exists(savePath))
+    End Sub
+
 End Class

@@ -60,7 +60,7 @@ Public Class Compression
 
 
         Zip.Save(SavePath)
-
+        Return True
 
     End Function
 
@@ -73,6 +73,7 @@ Public Class Compression
         If Not Me.disposedValue Then
             If disposing Then
 
+                Zip.Dispose()
                 Zip = Nothing
 
             End If
