@@ -54,6 +54,40 @@ Public Class RegiTests
     End Sub
 
     <Fact>
+    Public Sub GridKeysOfAnEditableListStayInsideTheGrid()
+        ' 精算一覧の表（DataGridViewEx）を編集できる状態にして、Enter・↑ で動かす
+        Using frm As New Form
+            Dim grid As New HViceMinister.DataGridViewEx
+            grid.AllowUserToAddRows = False
+            frm.Controls.Add(grid)
+            For Each name As String In {"A", "B", "C"}
+                grid.Columns.Add(name, name)
+            Next
+            frm.Show()
+            Application.DoEvents()
+            ' 行が無ければ現在のセルも無い
+            grid.ProcessTabKey(Keys.Enter)
+            grid.ProcessTabKey(Keys.Up)
+
+            grid.Rows.Add(2)
+            grid.Columns("A").ReadOnly = True
+            grid.Columns("C").ReadOnly = True
+            ' 編集できる最初の列より左から ↑
+            grid.CurrentCell = grid(0, 1)
+            Assert.True(grid.ProcessTabKey(Keys.Up))
+            Assert.Equal(0, grid.CurrentCell.ColumnIndex)
+            ' 先頭行の編集できる最初の列で ↑
+            grid.CurrentCell = grid(1, 0)
+            Assert.True(grid.ProcessTabKey(Keys.Up))
+            Assert.Equal(0, grid.CurrentCell.RowIndex)
+            ' 右に編集できるセルが無い所で Enter
+            grid.CurrentCell = grid(1, 0)
+            grid.ProcessTabKey(Keys.Enter)
+            Assert.NotNull(grid.CurrentCell)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FoldersSavedInTheSettingsDialogAreUsedWithoutRestart()
         Dim st As SettingsMain = NewEnv()
         Dim pos As String = st.PosDbFolder & "New" & Path.DirectorySeparatorChar
@@ -200,11 +234,13 @@ Public Class RegiTests
                                               End Sub
             Using rg As New HViceMinister.Regi
                 rg.ProgressBaseForm = main
-                Assert.Throws(Of CancelException)(Function() rg.SendRegiShiireToDb(True))
+                Assert.Throws(Of CancelException)(Function() rg.SendRegiShiireToDb(False))
             End Using
         End Using
 
         Assert.Equal(0, Table(st.strConnectPos & "PcMst.dat", "SELECT * FROM T_仕入先マスタ").Rows.Count)
+        ' 送られなかった仕入先は転送フラグが残り、次の送信で送られる
+        Assert.Equal(2, Table(st.strConnectLink, "SELECT * FROM MST_SHIIRE WHERE 転送フラグ=1").Rows.Count)
     End Sub
 
 End Class

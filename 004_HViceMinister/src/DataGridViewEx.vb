@@ -141,7 +141,7 @@ Public Class DataGridViewEx
     End Function
     'ProcessDialogKeyから呼び出し
     Public Function ProcessTabKey(ByVal keyData As Keys) As Boolean
-        If Not Me.ReadOnly Then
+        If Not Me.ReadOnly AndAlso CurrentCell IsNot Nothing Then
             Dim findcol As New Nullable(Of Integer)
 
             If (keyData And Keys.KeyCode) = Keys.Enter _
@@ -201,10 +201,10 @@ Public Class DataGridViewEx
                 End If
                 ' Tests the column one ahead of col2. findcol is the column just before the next
                 ' editable, visible cell, so CurrentCell stops there before the
-                ' MyBase.ProcessTabKey call at the end runs.
+                ' MyBase.ProcessTabKey call at the end runs. The last column has none ahead.
                 Dim col2 As Integer
                 '最終行以外最終桁以外の判定
-                For col2 = CurrentCell.ColumnIndex To ColumnCount - 1
+                For col2 = CurrentCell.ColumnIndex To ColumnCount - 2
                     '変更
                     '8/8中央データグリ処理外を許可(Delete)
                     If Me(Columns(col2).Index + 1, CurrentCell.RowIndex).ReadOnly = False _
@@ -246,6 +246,8 @@ Public Class DataGridViewEx
                 If firstEditCol.HasValue Then
 
                     If Convert.ToInt32(firstEditCol) = CurrentCell.ColumnIndex Then
+                        ' The first row has no previous row to go to.
+                        If CurrentCell.RowIndex = 0 Then Return True
 
                         Dim col2 As Integer
                         For col2 = ColumnCount - 1 To 0 Step -1
@@ -266,9 +268,13 @@ Public Class DataGridViewEx
 
                     Else
 
-                        CurrentCell = _
-                         Rows(CurrentCell.RowIndex).Cells( _
-                              Convert.ToInt32(CurrentCell.ColumnIndex - 1))
+                        ' A hidden column, or none, to the left leaves the cell where it is.
+                        Try
+                            CurrentCell = _
+                             Rows(CurrentCell.RowIndex).Cells( _
+                                  Convert.ToInt32(CurrentCell.ColumnIndex - 1))
+                        Catch
+                        End Try
                     End If
                 End If
                 ' Up is always consumed, even when no editable column was found.

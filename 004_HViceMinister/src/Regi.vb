@@ -578,6 +578,7 @@ Public Class Regi
 
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
+                        dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
                             '商品コードを読み込む
                             hinCode = dt2.Rows(i)("コード").ToString
@@ -667,8 +668,8 @@ Public Class Regi
 
                             '転送フラグの状態をPC-HACHIに反映する
                             sql = "UPDATE MST_SYOHIN SET 転送フラグ=0 WHERE コード=?;"
-                            ' The flag reset runs on dbHachi, which is not part of the transaction
-                            ' begun on dbPos. The Catch rolls back only dbPos.
+                            ' The flag reset runs in dbHachi's own transaction, committed after
+                            ' dbPos's, and the Catch rolls back both.
                             dbHachi.Parameters.Clear()
                             dbHachi.Parameters.Add("@コード", OleDbType.VarChar).Value = dt2.Rows(i)("コード").ToString
                             If dbHachi.Execute(sql) < 0 Then
@@ -685,17 +686,20 @@ Public Class Regi
                             'キャンセルされてないか確認する
                             If fp.Canceled Then
                                 ' Cancel is checked after the current row is written and its flag
-                                ' reset. Cancelling goes to the Catch, and the dbPos rollback
-                                ' there discards this run's register changes.
+                                ' reset. Cancelling goes to the Catch, and the rollbacks there
+                                ' discard this run's register changes and flag resets.
                                 Throw New CancelException("キャンセルされました。")
                             End If
                         Next
 
-                        ' Register changes take effect only here, after every row has succeeded.
+                        ' Register changes and flag resets take effect only here, after every row
+                        ' has succeeded.
                         dbPos.CommitTransaction()
+                        dbHachi.CommitTransaction()
                         Return True
                     Catch ex As System.Exception
                         dbPos.RollbackTransaction()
+                        dbHachi.RollbackTransaction()
                         Throw ex
                     Finally
                         ' Elapsed time comes from TickCount: 2500 ms prints 2500ミリ秒(2.5秒). The
@@ -762,6 +766,7 @@ Public Class Regi
 
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
+                        dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
                             SiireCode = Convert.ToDouble(dt2.Rows(i)("コード"))
                             dv = New DataView(dt)
@@ -807,9 +812,11 @@ Public Class Regi
                         Next
 
                         dbPos.CommitTransaction()
+                        dbHachi.CommitTransaction()
                         Return True
                     Catch ex As System.Exception
                         dbPos.RollbackTransaction()
+                        dbHachi.RollbackTransaction()
                         Throw ex
                     Finally
                         Console.WriteLine("処理時間：" & (System.Environment.TickCount - _utime).ToString & "ミリ秒(" & (System.Environment.TickCount - _utime).ToString / 1000 & "秒)" & vbCrLf & "仕入先マスタレジ転送終了" & vbCrLf)
@@ -874,6 +881,7 @@ Public Class Regi
 
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
+                        dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
                             tokuiCode = Convert.ToDouble(dt2.Rows(i)("コード"))
                             dv = New DataView(dt)
@@ -930,9 +938,11 @@ Public Class Regi
                         Next
 
                         dbPos.CommitTransaction()
+                        dbHachi.CommitTransaction()
                         Return True
                     Catch ex As System.Exception
                         dbPos.RollbackTransaction()
+                        dbHachi.RollbackTransaction()
                         Throw ex
                     Finally
                         Console.WriteLine("処理時間：" & (System.Environment.TickCount - _utime).ToString & "ミリ秒(" & (System.Environment.TickCount - _utime).ToString / 1000 & "秒)" & vbCrLf & "得意先マスタレジ転送終了" & vbCrLf)
@@ -1287,6 +1297,7 @@ Public Class Regi
 
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
+                        dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
 
                             '商品コードを読み込む
@@ -1342,9 +1353,11 @@ Public Class Regi
                         Next
 
                         dbPos.CommitTransaction()
+                        dbHachi.CommitTransaction()
                         Return True
                     Catch ex As System.Exception
                         dbPos.RollbackTransaction()
+                        dbHachi.RollbackTransaction()
                         Throw ex
                     Finally
                         Console.WriteLine("処理時間：" & (System.Environment.TickCount - _utime).ToString & "ミリ秒(" & (System.Environment.TickCount - _utime).ToString / 1000 & "秒)" & vbCrLf & "単価履歴マスタレジ転送終了" & vbCrLf)
@@ -1409,6 +1422,7 @@ Public Class Regi
 
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
+                        dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
                             'コードを読み込む
                             soukoCode = Convert.ToString(dt2.Rows(i)("コード"))
@@ -1457,9 +1471,11 @@ Public Class Regi
                         Next
 
                         dbPos.CommitTransaction()
+                        dbHachi.CommitTransaction()
                         Return True
                     Catch ex As System.Exception
                         dbPos.RollbackTransaction()
+                        dbHachi.RollbackTransaction()
                         Throw ex
                     Finally
                         Console.WriteLine("処理時間：" & (System.Environment.TickCount - _utime).ToString & "ミリ秒(" & (System.Environment.TickCount - _utime).ToString / 1000 & "秒)" & vbCrLf & "現在庫マスタレジ転送終了" & vbCrLf)
