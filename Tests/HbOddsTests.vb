@@ -1,6 +1,7 @@
 Imports HViceMinister
 Imports System.IO
 Imports System.Reflection
+Imports System.Xml.Linq
 Imports Mono.Data.Sqlite
 
 ''' <summary>
@@ -56,6 +57,18 @@ Public Class HbOddsTests
             Assert.Equal("のど飴", Link("SELECT 名称1 FROM MST_SYOHIN WHERE コード='101'"))
             Assert.Equal("101,102,201", Link("SELECT GROUP_CONCAT(コード) FROM MST_SYOHIN"))
             Assert.True(HbMstLastDate.Setting.SyoMstLastDate > Now.AddMinutes(-1))
+
+            ' 納入先の取得日は納入先の項目に書かれ、商品の取得日は変わらない
+            Dim syoDate As String = XDocument.Load(HbMstLastDate.GetSettingFilePath()).Root.Element("SyoMstLastDate").Value
+            Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.Nonyu, True))
+            Dim dates As XElement = XDocument.Load(HbMstLastDate.GetSettingFilePath()).Root
+            Assert.StartsWith(Now.ToString("yyyy-MM-dd"), dates.Element("NouMstLastDate").Value)
+            Assert.Equal(syoDate, dates.Element("SyoMstLastDate").Value)
+            ' 担当者分類は二度目の取得で行が増えない
+            For i As Integer = 1 To 2
+                Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.TantoBun1, True))
+            Next
+            Assert.Equal(1, Convert.ToInt32(Link("SELECT COUNT(*) FROM MST_TANTOBUN")))
         End Using
     End Sub
 
@@ -70,6 +83,16 @@ Public Class HbOddsTests
             Assert.Equal("2", Link("SELECT 担当者コード FROM MST_TANTO"))
             Assert.Equal(1, Convert.ToInt32(Link("SELECT COUNT(*) FROM MST_TANTO")))
             Assert.Contains("<TanMstLastDate>" & Now.ToString("yyyy-MM-dd"), File.ReadAllText(HbMstLastDate.GetSettingFilePath()))
+
+            ' 倉庫指定の在庫差分（15以降）：期間に動いた商品が無くても取得できる
+            SettingsHbVer.Setting.HbVersion = 15
+            SettingsMain.Setting.ZaikoSouko = 1
+            HbMstLastDate.Setting.ZaikoMstLastDate = Now
+            Try
+                Assert.Equal(1, hb.GetHbMaster(CommonValue.MasterType.Zaiko, False))
+            Finally
+                SettingsMain.Setting.ZaikoSouko = 0
+            End Try
         End Using
     End Sub
 
@@ -90,7 +113,8 @@ Public Class HbOddsTests
             Catalog("DELETE FROM TANTOU WHERE CODE=@p0", "2")
             Dim tok = ds.Tables.Add("Tokui")
             tok.Columns.Add("得意先コード")
-            For Each code As String In {"1001", "1002"}
+            ' 得意先 0（指定なし）の行の後の得意先も確かめる
+            For Each code As String In {"0", "1001", "1002"}
                 tok.Rows.Add(code)
             Next
             Dim tan = ds.Tables.Add("Tanto")
@@ -137,6 +161,11 @@ Public Class HbOddsTests
             Assert.Equal("商品区分", SettingsHb.Setting.SyohinBun1Nm)
             Assert.Equal("保管場所", SettingsHb.Setting.SoukoNm)
             Assert.Equal("商品コード", SettingsHb.Setting.HbSyoLimitKomoku("商品コード"))
+
+            Catalog("INSERT INTO ADMIT VALUES (@p0,@p1,@p2),(@p3,@p4,@p5)", 3, 8, "商品摘要", 3, 14, "商品予備摘要")
+            hb.GetHbSettings()
+            Assert.Equal("商品摘要", SettingsHb.Setting.HbSyoLimitKomoku("摘要"))
+            Assert.Equal("商品予備摘要", SettingsHb.Setting.HbSyoLimitKomoku("予備摘要"))
         End Using
     End Sub
 
@@ -156,8 +185,16 @@ Public Class HbOddsTests
             st.GetSyoLimitType1 = 1
             HbInfo.HbSyohinDigit = 4
             st.GetSyoCodeValue = "12,-15,100-200"
-            Assert.Equal(" AND SHOHIN.CODE ='0012           ' OR SHOHIN.CODE <>'0015           ' AND (CAST(SHOHIN.CODE AS numeric) Between '100' AND '200') ",
+            Assert.Equal(" AND (SHOHIN.CODE ='0012           ' OR (CAST(SHOHIN.CODE AS numeric) Between '100' AND '200')) AND SHOHIN.CODE <>'0015           ' ",
                          CallPrivate(hb, "GetHbSQLCondition", CommonValue.MasterType.Syohin))
+
+            ' 得意先コードの並びも OR の項を括弧にまとめ、除外はその後に AND で付ける
+            st.GetTokuiMstCheck = True
+            st.GetTokuiLimitType1 = 1
+            HbInfo.HbTokuiDigit = 4
+            st.GetTokuiCodeValue = "-7,1001,1002"
+            Assert.Equal(" AND (TOKUI.CODE ='1001           ' OR TOKUI.CODE ='1002           ') AND TOKUI.CODE <>'0007           ' ",
+                         CallPrivate(hb, "GetHbSQLCondition", 1))
 
             st.GetTokuiMstCheck = True
             st.GetTokuiLimitType1 = 0
@@ -170,6 +207,7 @@ Public Class HbOddsTests
             st.GetSyoMstCheck = False
             st.GetTokuiMstCheck = False
             HbInfo.HbSyohinDigit = 0
+            HbInfo.HbTokuiDigit = 0
         End Try
     End Sub
 

@@ -270,7 +270,7 @@ Partial Public Class HbOdds
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TokMstLastDate")
             Case MasterType.Souko
                 'マスター最終更新日時を読み込む
-                Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")
+                Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SoukoMstLastDate")
             Case MasterType.Tanto
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TanMstLastDate")
@@ -339,7 +339,7 @@ Partial Public Class HbOdds
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("Bumon5MstLastDate")
             Case MasterType.Nonyu
                 'マスター最終更新日時を読み込む
-                Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")
+                Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("NouMstLastDate")
             Case MasterType.TankRireki
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("TankRirekiMstLastDate")

@@ -15,6 +15,8 @@ Partial Public Class HbOdds
         ' reads the product settings, and any other value takes the customer path. The result
         ' is either "" or text starting with " AND ".
         Dim sqlWhere As String = ""
+        ' Exclusions of a code list, each ending in " AND "
+        Dim sqlExclude As String = ""
         Dim val As String
         Dim vals(), val2 As String
         Dim vals2() As String
@@ -522,10 +524,12 @@ Partial Public Class HbOdds
                                 If val.StartsWith("-") Then
                                     val = val.Remove(0, 1)
                                     ' Exclusions are joined with AND and single codes or
-                                    ' ranges with OR. The leading '-' is removed before
-                                    ' padding. Example with HbSyohinDigit 6: "-45" becomes
-                                    ' '000045' followed by nine spaces, 15 characters in all.
-                                    sqlWhere += "SHOHIN.CODE <>'" & val.PadLeft(Common.HbInfo.HbSyohinDigit, "0").PadRight(15, " ") & "' AND "
+                                    ' ranges with OR; after the loop the OR terms are put in
+                                    ' brackets before the exclusions. The leading '-' is
+                                    ' removed before padding. Example with HbSyohinDigit 6:
+                                    ' "-45" becomes '000045' followed by nine spaces, 15
+                                    ' characters in all.
+                                    sqlExclude += "SHOHIN.CODE <>'" & val.PadLeft(Common.HbInfo.HbSyohinDigit, "0").PadRight(15, " ") & "' AND "
                                 ElseIf val.IndexOf("-"c) >= 0 Then
                                     vals2 = val.Split("-"c)
                                     ' Range bounds are compared against the code cast to
@@ -545,6 +549,9 @@ Partial Public Class HbOdds
                                 End If
                             End If
                         Next
+                        ' "12,-15,100-200" gives (code 12 OR 100-200) AND code <> 15.
+                        If sqlWhere <> "" Then sqlWhere = "(" & sqlWhere.Remove(sqlWhere.Length - 4) & ") AND "
+                        sqlWhere += sqlExclude
                     End If
                 End If
             Else
@@ -912,7 +919,7 @@ Partial Public Class HbOdds
                                     ' to HbTokuiDigit and space-filled to 15. Example with
                                     ' HbTokuiDigit 5: "-7" excludes '00007' followed by ten
                                     ' spaces.
-                                    sqlWhere += "TOKUI.CODE <>'" & valt.PadLeft(Common.HbInfo.HbTokuiDigit, "0").PadRight(15, " ") & "' AND "
+                                    sqlExclude += "TOKUI.CODE <>'" & valt.PadLeft(Common.HbInfo.HbTokuiDigit, "0").PadRight(15, " ") & "' AND "
                                 ElseIf valt.IndexOf("-"c) >= 0 Then
                                     ' Reassigning valt2 here does not change the loop. For
                                     ' Each took the original split array once when it began,
@@ -933,6 +940,9 @@ Partial Public Class HbOdds
                                 End If
                             End If
                         Next
+                        ' As for products: the OR terms in brackets, then the exclusions.
+                        If sqlWhere <> "" Then sqlWhere = "(" & sqlWhere.Remove(sqlWhere.Length - 4) & ") AND "
+                        sqlWhere += sqlExclude
                     End If
                 End If
             Else
@@ -940,14 +950,14 @@ Partial Public Class HbOdds
             End If
         End If
 
-        ' RTrim has to run before the two EndsWith checks. Every code-list term ends in " AND
-        ' " or " OR ", so the connector only sits at the very end once the trailing space is
-        ' gone. Example: "SHOHIN.CODE ='000123         ' OR " trims to "...' OR", which then
-        ' loses its "OR".
+        ' RTrim has to run before the two EndsWith checks. A code list ends in " AND ", so the
+        ' connector only sits at the very end once the trailing space is gone. Example:
+        ' "(SHOHIN.CODE ='000123         ') AND " trims to "...') AND", which then loses its
+        ' "AND".
         sqlWhere = RTrim(sqlWhere)
-        ' Each list term appends exactly one connector, so removing one trailing "AND" or one
-        ' "OR" is enough. After an "AND" is removed the text ends in a quote and a space, so
-        ' the "OR" check below finds nothing more to strip.
+        ' A code list ends in exactly one connector, so removing one trailing "AND" is enough.
+        ' After it is removed the text ends in a quote or bracket and a space, so the "OR" check
+        ' below finds nothing more to strip.
         If sqlWhere.EndsWith("AND") Then
             sqlWhere = sqlWhere.Remove(sqlWhere.Length - 3, 3)
         End If

@@ -250,7 +250,7 @@ Partial Public Class HbOdds : Implements IDisposable
 
             Case MasterType.Zaiko
                 '在庫
-                Dim zaikoSyohinJoken As String
+                Dim zaikoSyohinJoken As String = ""
                 ' A full stock fetch has no product list and no date branch, only the product and
                 ' warehouse filters.
                 If isAllUpdate Then

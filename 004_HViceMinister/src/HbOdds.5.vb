@@ -291,7 +291,7 @@ Partial Public Class HbOdds
                     End If
 
                     bu2 = Convert.ToInt32(row("BUN2"))
-                    nm1 = RTrim(Convert.ToString(row("NM1"))).Replace("'", "''")
+                    nm1 = RTrim(Convert.ToString(row("NM1")))
                     nm2 = RTrim(Convert.ToString(row("NM2"))).Replace("'", "''")
                     Zipcode = RTrim(Convert.ToString(row("ZIP")))
                     nm3 = RTrim(Convert.ToString(row("ADD1")))
@@ -341,6 +341,7 @@ Partial Public Class HbOdds
                     End If
 
                     kensaku = kensaku.Replace("'", "''")
+                    nm1 = nm1.Replace("'", "''")
                     Zipcode = Zipcode.Replace("'", "''")
                     nm3 = nm3.Replace("'", "''")
                     nm4 = nm4.Replace("'", "''")
@@ -407,7 +408,7 @@ Partial Public Class HbOdds
                     code = RTrim(Convert.ToString(row("CODE")))
                     kensaku = RTrim(Convert.ToString(row("KCODE")))
                     bu1 = CInt(row("BUN"))
-                    nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
+                    nm1 = RTrim(Convert.ToString(row("NAME")))
                     pdate = CDate(row("DATETIME2"))
                     '文字数規制
                     If edSjbn.GetByteCount(kensaku) > 10 Then
@@ -423,6 +424,7 @@ Partial Public Class HbOdds
                     hbCode = hbCode.Replace("'", "''")
                     code = code.Replace("'", "''")
                     kensaku = kensaku.Replace("'", "''")
+                    nm1 = nm1.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_TANTO WHERE コード ='" & hbCode & "'"
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
@@ -461,12 +463,13 @@ Partial Public Class HbOdds
                                 If(master = CommonValue.MasterType.SyohinBun5, 5, 0)))))
 
                     bunrui = CInt(RTrim(row("CODE").ToString))
-                    nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
+                    nm1 = RTrim(Convert.ToString(row("NAME")))
                     '文字数規制
                     If edSjbn.GetByteCount(nm1) > 20 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 20)
                         ju = True
                     End If
+                    nm1 = nm1.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_SYOBUN" & CStr(id) & " WHERE コード =" & bunrui
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
@@ -488,12 +491,13 @@ Partial Public Class HbOdds
 
                     '得意先分類マスタ
                     bunrui = CInt(RTrim(row("CODE").ToString))
-                    nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
+                    nm1 = RTrim(Convert.ToString(row("NAME")))
                     '文字数規制
                     If edSjbn.GetByteCount(nm1) > 20 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 20)
                         ju = True
                     End If
+                    nm1 = nm1.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_TOKUIBUN" & CStr(id) & " WHERE コード =" & bunrui
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then

@@ -478,11 +478,10 @@ Partial Public Class HbOdds : Implements IDisposable
                             ' When SendRegiTokui is set, every row checks that one fixed code and
                             ' the register code is ignored.
                             If String.IsNullOrEmpty(SettingsMain.Setting.SendRegiTokui) Then
-                                ' A customer code of zero or less ends the whole customer loop, so
-                                ' no later row is checked. The staff loop below skips such codes
-                                ' instead.
+                                ' A customer code of zero or less is skipped, as the staff loop
+                                ' below skips such codes.
                                 If decTokuiCode <= 0 Then
-                                    Exit For
+                                    Continue For
                                 End If
                                 ' The code is padded to the master's customer digit count, e.g. 42
                                 ' with 6 digits becomes "000042".
@@ -669,19 +668,18 @@ Partial Public Class HbOdds : Implements IDisposable
                     intCntr += 1
                     System.Windows.Forms.Application.DoEvents()
 
-                    ' Any exception from GetNext or Delete ends the loop as if no slips were left,
-                    ' and the slips already deleted are then committed.
+                    ' An exception from GetNext ends the loop as no slips are left. One from Delete
+                    ' goes to the Catch below, which rolls back every slip deleted in this call.
                     Do
                         Try
                             .GetNext()
-                            .Delete()
-                            pf.Value = intCntr
-                            intCntr += 1
-                            System.Windows.Forms.Application.DoEvents()
-
                         Catch '残りのデータがない場合
                             Exit Do
                         End Try
+                        .Delete()
+                        pf.Value = intCntr
+                        intCntr += 1
+                        System.Windows.Forms.Application.DoEvents()
 
                         ' Cancel is polled only after a successful delete. The CancelException is
                         ' caught below, so a cancel rolls back every slip deleted in this call.
@@ -767,13 +765,13 @@ Partial Public Class HbOdds : Implements IDisposable
                     Do
                         Try
                             .GetNext()
-                            .Delete()
-                            pf.Value = intCntr
-                            intCntr += 1
-                            System.Windows.Forms.Application.DoEvents()
                         Catch '残りのデータがない場合
                             Exit Do
                         End Try
+                        .Delete()
+                        pf.Value = intCntr
+                        intCntr += 1
+                        System.Windows.Forms.Application.DoEvents()
                         If pf.Canceled Then
                             Throw New CancelException("キャンセルされました。")
                         End If

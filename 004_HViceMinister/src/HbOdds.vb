@@ -411,6 +411,11 @@ Partial Public Class HbOdds
 
             Using sdb As New SqlDbAccess(Me.HbSqlServerConnectionString)
                 limitKomoku = sdb.GetDataTable("SELECT * FROM ADMIT ORDER BY ID, ADMIT;", "")
+
+                'エラーの場合処理を抜ける
+                If sdb.myError <> "" Then
+                    Throw New Exception(sdb.myError)
+                End If
             End Using
 
             '売上伝票の伝票区分によるクレジット会社設定のチェック
@@ -446,7 +451,7 @@ Partial Public Class HbOdds
             settings.HbSyoLimitKomoku.Add("商品分類２コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=10"), "TITLE"))))
             settings.HbSyoLimitKomoku.Add("商品分類３コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=66"), "TITLE"))))
             settings.HbSyoLimitKomoku.Add("予備数値", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=13"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("予備摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=8"), "TITLE"))))
+            settings.HbSyoLimitKomoku.Add("予備摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=14"), "TITLE"))))
 
             settings.HbSyoLimitKomoku.Add("標準単価", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=28"), "TITLE"))))
             settings.HbSyoLimitKomoku.Add("原価", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=29"), "TITLE"))))
@@ -546,8 +551,8 @@ Partial Public Class HbOdds
 #End Region
     ''' <summary>
     ''' Returns the expected executable path built from ServerLongPath under the given version key.
-    ''' If the value is absent, the result is just "\BIN\HSERP.EXE". Any exception gives an empty
-    ''' string instead of propagating.
+    ''' If the value is absent, the result is just "\BIN\HSERP.EXE", and without the key it is
+    ''' Nothing. Any exception gives an empty string instead of propagating.
     ''' </summary>
     Public Function GetBasePath(ByVal version As String) As String
         Try
@@ -559,8 +564,8 @@ Partial Public Class HbOdds
             If key IsNot Nothing Then
                 retValue = key.GetValue("ServerLongPath", "").ToString()
                 baseName = retValue & "\BIN\HSERP.EXE"
+                key.Close()
             End If
-            key.Close()
             Return baseName
 
 
