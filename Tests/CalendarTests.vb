@@ -99,6 +99,12 @@ Public Class CalendarTests
                 wait.Stop()
                 Assert.False(cover.Visible)
                 Assert.True(frm.ControlBox)
+                ' もう一度 Start しても覆いは一枚
+                wait.Start()
+                Application.DoEvents()
+                Assert.Equal(1, frm.Controls.Count)
+                Assert.True(frm.Controls(0).Visible)
+                wait.Stop()
             End Using
         End Using
     End Sub

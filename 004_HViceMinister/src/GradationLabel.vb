@@ -28,8 +28,9 @@ Public Class GradationLabel
 
         Dim buf As String = Me.Text
         Dim gp As New GraphicsPath
+        Dim sf As StringFormat = GetButtonStringFormat()
         ' The path's em size comes from Font.Height (line spacing in pixels), not from Font.Size.
-        gp.AddString(buf, Me.Font.FontFamily, Me.Font.Style, Me.Font.Height, Me.ClientRectangle, GetButtonStringFormat)
+        gp.AddString(buf, Me.Font.FontFamily, Me.Font.Style, Me.Font.Height, Me.ClientRectangle, sf)
         Dim p As New Pen(Me._EdgeColor, Me._EdgeLineWidth)
         ' The outline is stroked before the fill, so the fill covers the inner half of the pen.
         ' With EdgeLineWidth 3, about 1.5 pixels of edge show outside the glyphs.
@@ -38,6 +39,8 @@ Public Class GradationLabel
         e.Graphics.FillPath(brush, gp)
         p.Dispose()
         brush.Dispose()
+        gp.Dispose()
+        sf.Dispose()
     End Sub
     ''' <summary>
     ''' Maps TextAlign to a StringFormat. Any value not listed keeps the StringFormat defaults of

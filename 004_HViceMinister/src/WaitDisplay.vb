@@ -103,6 +103,10 @@ Public Class WaitDisplay
     ''' </summary>
     Private Sub CreateWaitForm()
 
+        ' A second Start replaces the box and the capture of the first.
+        If pctbox IsNot Nothing Then pctbox.Dispose()
+        If screen IsNot Nothing Then screen.Dispose()
+
         '画面をキャプチャする
         Dim toCaptureBitmap As New Bitmap(_form.Width, _form.Height)
         ' PrintWindow with flags 0 renders the whole window, frame and caption included, into a
@@ -164,6 +168,7 @@ Public Class WaitDisplay
         pctbox.BringToFront()
 
         ''1秒間に10回PictureBoxコントロールを更新する
+        RemoveHandler timer.Tick, AddressOf Timer_Tick
         AddHandler timer.Tick, AddressOf Timer_Tick
         timer.Interval = 100
         ' The overlay stays stopped and hidden until Start.
@@ -210,6 +215,7 @@ Public Class WaitDisplay
             MatrixOrder.Append)
 
             g.Transform = myMatrix
+            myMatrix.Dispose()
             g.FillEllipse(myBrush, _
             (-radius), (-radius), _
             (radius * 2), (radius * 2))
@@ -234,6 +240,8 @@ Public Class WaitDisplay
         ' pixels wider and 10 taller than the text. The text starts 5 pixels into it.
         g.FillRectangle(Brushes.Gray, (pctbox.Width \ 2 - (fontSize.Width + paddingText) / 2), (pctbox.Height \ 2 + bandY), fontSize.Width + paddingText, fontSize.Height + bandHeight)
         g.DrawString(WaitString, drawFont, Brushes.White, pctbox.Width \ 2, pctbox.Height \ 2 + bandY + bandHeight / 2, sf)
+        drawFont.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -272,13 +280,17 @@ Public Class WaitDisplay
 
     ' IDisposable
     Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
-        ' Only the picture box and the timer are released. disposedValue is set even when
-        ' disposing is False.
+        ' The picture box, its captured bitmap and the timer are released. disposedValue is set
+        ' even when disposing is False.
         If Not Me.disposedValue Then
             If disposing Then
                 If Me.pctbox IsNot Nothing Then
                     Me.pctbox.Dispose()
                     Me.pctbox = Nothing
+                End If
+                If Me.screen IsNot Nothing Then
+                    Me.screen.Dispose()
+                    Me.screen = Nothing
                 End If
                 If Me.timer IsNot Nothing Then
                     Me.timer.Dispose()
