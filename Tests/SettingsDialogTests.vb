@@ -90,6 +90,24 @@ Public Class SettingsDialogTests
     End Sub
 
     <Fact>
+    Public Sub CustomerCodeListShowsInItsOwnBox()
+        Dim st As SettingsMain = TestEnv.NewSettings()
+        st.GetTokuiMstCheck = True
+        st.GetTokuiLimitType1 = 1
+        st.GetTokuiLimitValue = "076"
+        st.GetTokuiCodeValue = "1001,1002"
+        Try
+            Using frm As frmSettings = Open()
+                Assert.True(frm.rbtnTokuiCode.Checked)
+                Assert.Equal("1001,1002", frm.txtLimitedTokuiCode.Text)
+                Assert.NotEqual("1001,1002", frm.txtChkTokui.Text)
+            End Using
+        Finally
+            st.GetTokuiMstCheck = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CancelClosesWithoutSaving()
         TestEnv.NewSettings()
         Dim before As Byte() = File.ReadAllBytes(SettingsMain.GetSettingFilePath())
