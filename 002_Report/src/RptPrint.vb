@@ -106,6 +106,7 @@ Public Class RptPrint
                         .Viewer1.Document = rpt.Document
                         ' Blocks until the preview window is closed.
                         .ShowDialog()
+                        .Dispose()
                     End With
                 End If
                 Return True
