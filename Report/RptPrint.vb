@@ -126,7 +126,7 @@ Public Class RptPrint
 #End Region
 
 #Region "IDisposable Support"
-    Private disposedValue As Boolean = False        ' Pour détecter les appels redondants
+    Private disposedValue As Boolean = False        ' 重複する呼び出しを検出するには
 
 #End Region
 

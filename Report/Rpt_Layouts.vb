@@ -1,6 +1,6 @@
 Imports DataDynamics.ActiveReports
 
-' RptPrint の 13 レイアウト。どれも最も簡素な形で、タイトル (クラス名) と渡されたデータの行を印刷する。
+' RptPrint の 13 レイアウト。どれもタイトル (クラス名) と渡されたデータの行を印刷する。
 Public Class Rpt_Uriage
     Inherits ActiveReport
 End Class
