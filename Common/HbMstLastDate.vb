@@ -7,7 +7,7 @@ Public Class HbMstLastDate
     ''' LasDate spellings, leaves the value in existing files unread, so it falls back to the
     ''' default.
     ''' </summary>
-    Public SyoMstLastDate As Date                      '　商品削減マスタ最終更新日付
+    Public SyoMstLastDate As Date                      '　商品マスタ最終更新日付
     Public SyoBun1LastDate As Date                      '　商品１マスタ最終更新日付
     Public SyoBun2LastDate As Date                     '　商品２マスタ最終更新日付
     Public SyoBun3LastDate As Date                     '　商品３マスタ最終更新日付
@@ -34,7 +34,7 @@ Public Class HbMstLastDate
     Public Bumon5MstLastDate As Date                    '　部門５マスタ最終日付
     Public TankRirekiMstLastDate As Date          '　単価履歴マスタ最終日付
     Public NouMstLastDate As Date                        '　納入マスタ最終日付
-    Public ZaikoMstLastDate As Date                  '　削減在庫マスタ最終更新日付
+    Public ZaikoMstLastDate As Date                  '　現在庫マスタ最終更新日付
     Public SoukoMstLastDate As Date                     '　倉庫マスタ最終日付
 
     <NonSerialized()> _

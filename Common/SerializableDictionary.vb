@@ -52,8 +52,8 @@ Public Class SerializableDictionary(Of Tkey, Tvalue)
 
         Dim serializer As New XmlSerializer(GetType(KeyValue))
 
-        For Each key As Object In Me.Keys
-            serializer.Serialize(writer, New KeyValue(CType(key, Tkey), Me(CType(key, Tkey))))
+        For Each key As Tkey In Me.Keys
+            serializer.Serialize(writer, New KeyValue(key, Me(key)))
         Next
 
     End Sub

@@ -32,8 +32,7 @@ Public MustInherit Class SettingsBase(Of T As {New, Class})
                     fileStream.Position = 0
                     Dim serializer As XmlSerializer = New XmlSerializer(GetType(T))
 
-                    Dim settings As T = CType(serializer.Deserialize(fileStream), T)
-                    Return settings
+                    Return CType(serializer.Deserialize(fileStream), T)
 
                 End Using
 
