@@ -5,7 +5,7 @@ Partial Class frmSettings
     'Windows フォーム デザイナを使用して変更できます。  
     'コード エディタを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeInputsAndForm()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSettings))
         '
         'cmbRegiKana

@@ -5,7 +5,7 @@ Partial Class frmSettings
     '変更するには、Windows フォーム デザイナーを使用してください。  
     'コード エディターを使って変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializePagesGetMasterToHosyu()
         '
         'chkBumon3
         '
