@@ -2,10 +2,6 @@ Imports Common
 
 Partial Public Class HbOdds : Implements IDisposable
 
-    'プログレスクラスの members
-
-    'IDisposable が重複する呼び出しを検出するために使用されます。
-
 #Region " マスタチェック処理 "
 
 #Region " 共通 "
@@ -24,7 +20,7 @@ Partial Public Class HbOdds : Implements IDisposable
 
         '取り込み時の優先する列
 
-        Dim dblCodeTarget As Double = Nothing
+        Dim dblCodeTarget As Double = 0
 
         ' Values other than 0 to 3 act like 0 and keep the incoming code.
         Select Case SettingsMain.Setting.ReplaceSyoCode
@@ -67,14 +63,14 @@ Partial Public Class HbOdds : Implements IDisposable
                 Case 0 '0埋め
                     ' PadLeft only lengthens. With Digit 6, "123" becomes "000123", and a
                     ' 7-character code is left as it is.
-                    GetSyohinUseCode = Convert.ToString(tempCd).PadLeft(SettingsMain.Setting.Digit.Syohin, "0"c)
+                    GetSyohinUseCode = tempCd.PadLeft(SettingsMain.Setting.Digit.Syohin, "0"c)
                 Case 1 'すてる（エスQL用）
                     ' Remove(0, n) cuts the first n characters; it does not cut down to n. With
                     ' Digit 2, "001234" becomes "1234". A code shorter than n throws
                     ' ArgumentOutOfRangeException.
-                    GetSyohinUseCode = Convert.ToString(tempCd).Remove(0, SettingsMain.Setting.Digit.Syohin)
+                    GetSyohinUseCode = tempCd.Remove(0, SettingsMain.Setting.Digit.Syohin)
                 Case Else '何もしない
-                    GetSyohinUseCode = Convert.ToString(tempCd)
+                    GetSyohinUseCode = tempCd
             End Select
         Else
             GetSyohinUseCode = tempCd
@@ -92,7 +88,7 @@ Partial Public Class HbOdds : Implements IDisposable
                                      ByVal row As DataRow) As String
 
         '取り込み時の優先する列
-        Dim dblCodeTarget As Double = Nothing
+        Dim dblCodeTarget As Double = 0
         Select Case SettingsMain.Setting.ReplaceTokuiCode
             Case 0  '変換無し
                 'pass
@@ -122,13 +118,13 @@ Partial Public Class HbOdds : Implements IDisposable
         If HbInfo.TokuiCodeType = HbInfo.CodeType.Numeric Then
             Select Case SettingsMain.Setting.DigitMethod.Tokui
                 Case 0 '0埋め
-                    GetTokuiUseCode = Convert.ToString(tempCd).PadLeft(SettingsMain.Setting.Digit.Tokui, "0"c)
+                    GetTokuiUseCode = tempCd.PadLeft(SettingsMain.Setting.Digit.Tokui, "0"c)
                 Case 1 'すてる（エスQ用）
                     ' This is the same cut as for the product code: the first Digit.Tokui
                     ' characters are removed.
-                    GetTokuiUseCode = Convert.ToString(tempCd).Remove(0, SettingsMain.Setting.Digit.Tokui)
+                    GetTokuiUseCode = tempCd.Remove(0, SettingsMain.Setting.Digit.Tokui)
                 Case Else '何もしない
-                    GetTokuiUseCode = Convert.ToString(tempCd)
+                    GetTokuiUseCode = tempCd
             End Select
         Else
             GetTokuiUseCode = tempCd
@@ -177,13 +173,13 @@ Partial Public Class HbOdds : Implements IDisposable
         If HbInfo.ShiireCodeType = HbInfo.CodeType.Numeric Then
             Select Case SettingsMain.Setting.DigitMethod.Shiire
                 Case 0 '0埋め
-                    GetShiireUseCode = Convert.ToString(tempCd).PadLeft(SettingsMain.Setting.Digit.Shiire, "0"c)
+                    GetShiireUseCode = tempCd.PadLeft(SettingsMain.Setting.Digit.Shiire, "0"c)
                 Case 1 'すてる（エスQ用）
                     ' This is the same cut as for the product code: the first Digit.Shiire
                     ' characters are removed.
-                    GetShiireUseCode = Convert.ToString(tempCd).Remove(0, SettingsMain.Setting.Digit.Shiire)
+                    GetShiireUseCode = tempCd.Remove(0, SettingsMain.Setting.Digit.Shiire)
                 Case Else '何もしない
-                    GetShiireUseCode = Convert.ToString(tempCd)
+                    GetShiireUseCode = tempCd
             End Select
         Else
             GetShiireUseCode = tempCd
@@ -581,7 +577,7 @@ Partial Public Class HbOdds : Implements IDisposable
             '処理時間測定
             '------------
             Console.WriteLine("処理時間：" & (Environment.TickCount - StartTicks).ToString & _
-                "ミリ秒(" & ((Environment.TickCount - StartTicks).ToString / 1000) & "秒)" & _
+                "ミリ秒(" & ((Environment.TickCount - StartTicks) / 1000) & "秒)" & _
                 ControlChars.NewLine & "レジ売上商品マスタチェック終了")
         End Try
 
@@ -607,7 +603,6 @@ Partial Public Class HbOdds : Implements IDisposable
         Dim hbDen As HBDENLib.Denpyo = CType(HbObj.Uriden, HBDENLib.Denpyo)
         Dim hbMei As HBUJMEILib.UjmeiS = CType(hbDen.Mei, HBUJMEILib.UjmeiS)
 
-        Dim StartTicks As Integer = Environment.TickCount
         Console.WriteLine("売上伝票削除開始")
         Try
 
@@ -713,7 +708,6 @@ Partial Public Class HbOdds : Implements IDisposable
                                       ByVal value As String) As Boolean
 
         Dim hbDen As HBNHDENLib.Nhden = CType(HbObj.Nyuden, HBNHDENLib.Nhden)
-        Dim StartTicks As Integer = Environment.TickCount
         Console.WriteLine("入金伝票削除開始")
         Try
             With hbDen
@@ -791,7 +785,7 @@ Partial Public Class HbOdds : Implements IDisposable
 
 #End Region
 
-#Region "□解放（HB))"
+#Region "□解放（HB）"
 
     '--------------
     'Dispose

@@ -2,9 +2,6 @@
 Imports System.Data.OleDb
 Imports Common
 Imports Common.CommonValue
-Imports Common.CommonProcess
-Imports Common.FileIO
-Imports Common.Library
 Imports System.Configuration
 #End Region
 
@@ -12,12 +9,7 @@ Imports System.Configuration
 Partial Public Class HbOdds
     Implements IDisposable
 
-#Region "変数"
-#End Region
-
-
-
-#Region "マスタータイプ"
+#Region "マスター取得"
     ''' <summary>
     ''' マスターの更新（能登支店へ更新）
     ''' </summary>
@@ -28,9 +20,7 @@ Partial Public Class HbOdds
         Dim sql As String = ""
         Dim dtMaster As New DataTable
         Dim strTitle As String
-        Dim dicTitle As Dictionary(Of CommonValue.MasterType, String)
-        dicTitle = GetTitle()
-        strTitle = dicTitle.Item(master)
+        strTitle = GetTitle().Item(master)
         dtMaster = GetHbMastertable(master, isAllUpdate)
         If dtMaster.Rows.Count <= 0 Then
             Return -2
@@ -49,7 +39,7 @@ Partial Public Class HbOdds
 
             ' DBFolder is joined directly to the file name, so it must end with a path separator.
             ' Disposing db at the end of this block releases the connection on every exit path.
-            Using db As New JetDbAccess(Common.SettingsMain.Setting.DBFolder & "LINK.dat")
+            Using db As New JetDbAccess(Common.SettingsMain.Setting.DBFolder & CommonValue.DbLinkName)
 
                 ' Return codes are -2 when there is no data (no transaction is opened and no date
                 ' is written), -1 when cancelled (rolled back), and 1 when committed. Any other
@@ -64,15 +54,15 @@ Partial Public Class HbOdds
                     Dim i As Integer = 1
                     ' Used only for the elapsed time written to the console after the commit.
                     Dim sTime As Integer = Environment.TickCount
-                    ' GetHbMasterSql can leave exeFlg True to skip executing the current row. The
+                    ' GetHbMasterSql can leave skipRow True to skip executing the current row. The
                     ' flag is reset right away, so a skip applies to one row only.
-                    Dim exeFlg As Boolean = False
+                    Dim skipRow As Boolean = False
                     For Each dr As DataRow In dtMaster.Rows
                         '保険
                         Dim strOutput As String = ""
-                        sql = GetHbMasterSql(dr, master, exeFlg, strOutput)
-                        If exeFlg Then
-                            exeFlg = False
+                        sql = GetHbMasterSql(dr, master, skipRow, strOutput)
+                        If skipRow Then
+                            skipRow = False
                         Else
                             ' Only a negative result counts as failure. A statement that affects
                             ' zero rows is accepted.
@@ -105,7 +95,7 @@ Partial Public Class HbOdds
                     db.CommitTransaction()
                     ' The same tick difference is shown in milliseconds and in seconds. For
                     ' example, 2500 ms is printed as "2500ミリ秒(2.5秒)".
-                    Console.WriteLine("処理時間：" & (Environment.TickCount - sTime).ToString() & "ミリ秒(" & CDbl((Environment.TickCount - sTime).ToString()) / 1000 & "秒)")
+                    Console.WriteLine("処理時間：" & (Environment.TickCount - sTime).ToString() & "ミリ秒(" & (Environment.TickCount - sTime) / 1000 & "秒)")
                     '更新日時を記録する
                     WriteMasterEditDate(master)
                     Return 1
@@ -127,9 +117,8 @@ Partial Public Class HbOdds
     ''' <param name="master">マスタータイプ</param>
     ''' <remarks>更新日時を記録</remarks>
     Private Function WriteMasterEditDate(ByVal master As CommonValue.MasterType) As Boolean
-        ' The enum is compared as an Integer. A master with no matching Case writes no date.
-        Dim masetArgs As Integer = master
-        Select Case masetArgs
+        ' A master with no matching Case writes no date.
+        Select Case master
             Case MasterType.Syohin
                 'マスター最終更新日時を書き込む
                 Common.SettingsBase(Of HbMstLastDate).EditToXmlFile("SyoMstLastDate", DateTime.Now.ToString("s"))
@@ -256,9 +245,8 @@ Partial Public Class HbOdds
     ''' </summary>
     ''' <param name="master">マスタータイプ</param>
     Private Function ReadMasterEditDate(ByVal master As CommonValue.MasterType) As Boolean
-        Dim masetArgs As Integer = master
         ' A master with no matching Case reads nothing.
-        Select Case masetArgs
+        Select Case master
             Case MasterType.Syohin
                 'マスター最終更新日時を読み込む
                 Common.SettingsBase(Of HbMstLastDate).ReadToXmlFile("SyoMstLastDate")

@@ -4,7 +4,7 @@ Imports Common
 Partial Public Class HbOdds
     Implements IDisposable
 
-#Region "変数定義"
+#Region "マスタデータ作成SQL"
 
     '******************************************
     '　　経理用　マスタデータ作成 SQL文字列　定義
@@ -14,14 +14,14 @@ Partial Public Class HbOdds
         Dim hinmei As String = ""       '商品名
         Dim tokuiName As String = ""    '得意先名
         Dim Zipcode As String = ""
-        Dim ju As Boolean = False
+        Dim truncated As Boolean = False
 
         Dim strSQL As String = ""
 
         Dim hbCode As String = ""
         Dim code As String = ""
         Dim kensaku As String = ""
-        Dim yu As Integer = 0
+        Dim hasuShori As Integer = 0
         Dim bu1 As Integer = 0
         Dim bu2 As Integer = 0
         Dim shii As String = ""
@@ -47,8 +47,8 @@ Partial Public Class HbOdds
         Dim pgenka As Decimal
         Dim pzeikbn As Short = 0     '単価履歴用税区分（数値）
         Dim henko As Date = Nothing
-        Dim Snh As Integer = 1
-        Dim HacArry As New List(Of String)
+        Dim tensoFlag As Integer = 1
+        Dim addedCodes As New List(Of String)
         Dim kakuno As Boolean = False
 
         Dim tankaRireki As Boolean
@@ -58,14 +58,14 @@ Partial Public Class HbOdds
         Dim hyojunKakeritu As Boolean
 
         '文字列バイト数
-        Dim edSjbn As Encoding = Encoding.GetEncoding("Shift_JIS")
+        Dim sjisEncoding As Encoding = Encoding.GetEncoding("Shift_JIS")
 
         Dim bunrui As Integer = 0
-        Dim kurasEn As String = ""
-        Dim kurasCode As Integer = 0
+        Dim soukoName As String = ""
+        Dim soukoCode As Integer = 0
         Dim shiime As Decimal
-        Dim kRiriti As Double = 0
-        Dim SRiritu As Double = 0
+        Dim genZaiko As Double = 0
+        Dim tekiseiZaiko As Double = 0
         Dim tantoCode As Double = 0
 
         skip = False
@@ -145,29 +145,29 @@ Partial Public Class HbOdds
                     tanto = RTrim(Convert.ToString(row("TANI")))
 
                     '端数計算方法
-                    yu = Convert.ToInt32(row("KGHASUSHORI"))
+                    hasuShori = Convert.ToInt32(row("KGHASUSHORI"))
 
                     If hbCode.Length > 13 Then
                         kakuno = True
                     End If
 
-                    If edSjbn.GetByteCount(kensaku) > 30 Then
+                    If sjisEncoding.GetByteCount(kensaku) > 30 Then
                         kensaku = CommonUtil.ByteCutString(kensaku, 30)
-                        ju = True
+                        truncated = True
                     End If
 
                     kensaku = kensaku.Replace("'", "''")
                     tanto = tanto.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_SYOHIN WHERE コード ='" & hbCode & "'"
-                    If Not HacArry.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
-                        HacArry.Add(hbCode)
+                    If Not addedCodes.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
+                        addedCodes.Add(hbCode)
                         strSQL = "INSERT INTO MST_SYOHIN"
                         strSQL &= "(コード, 商品コード, 検索コード, 商品分類1コード, 商品分類2コード, 仕入先コード, 名称1, 名称2, 名称3, 名称4, 名称5, 使用単価, 標準単価, 売価1, 売価2, 売価3, 売価4, 売価5, 原価, 最新実績単価, 税区分, 更新日, 転送フラグ, 入数, 単価履歴, 最新実績, 単価表, 適用売価／原単価, 標準価格×掛率,単位,端数計算方法) "
 
                         strSQL &= "VALUES('" & hbCode & "', '" & code & "', '" & kensaku & "', " & _
                             bu1 & ", " & bu2 & ", '" & shii & "', '" & nm1 & "', '" & nm2 & "', '" & nm3 & "', '" & nm4 & "', '" & nm5 & "', " & utanka & ", " & syotan & ", " & _
-                                baika1 & ", " & baika2 & ", " & baika3 & ", " & baika4 & ", " & baika5 & ", " & genka & ", " & jissekiu & ", " & zeiKbn & ", #" & pdate & "#, " & Snh & ", " & irisu & ", " & tankaRireki & ", " & saishinJisseki & ", " & tankaHyo & ", " & tekiyoBaika & ", " & hyojunKakeritu & ",'" & tanto & "', " & yu & ");"
+                                baika1 & ", " & baika2 & ", " & baika3 & ", " & baika4 & ", " & baika5 & ", " & genka & ", " & jissekiu & ", " & zeiKbn & ", #" & pdate & "#, " & tensoFlag & ", " & irisu & ", " & tankaRireki & ", " & saishinJisseki & ", " & tankaHyo & ", " & tekiyoBaika & ", " & hyojunKakeritu & ",'" & tanto & "', " & hasuShori & ");"
                     Else
                         strSQL = "UPDATE MST_SYOHIN "
                         strSQL &= "SET コード ='" & hbCode & "', 商品コード ='" & code & "', 検索コード ='" & kensaku & _
@@ -177,9 +177,9 @@ Partial Public Class HbOdds
                             "', 使用単価 =" & utanka & ", 標準単価 =" & syotan & ", 売価1 =" & baika1 & ", 売価2 =" & baika2 & ", 売価3 =" & baika3 & _
                             ", 売価4 =" & baika4 & ", 売価5 =" & baika5 & ", 原価=" & genka & ", 最新実績単価=" & jissekiu & _
                             ", 税区分=" & zeiKbn & ", 更新日 =#" & pdate & "#" & _
-                            ", 転送フラグ=" & Snh & _
+                            ", 転送フラグ=" & tensoFlag & _
                             " , 入数=" & irisu & " , 単価履歴=" & tankaRireki & " , 最新実績=" & saishinJisseki & _
-                            " , 単価表=" & tankaHyo & " , 適用売価／原単価=" & tekiyoBaika & " , 標準価格×掛率=" & hyojunKakeritu & ",単位='" & tanto & "', 端数計算方法=" & yu & _
+                            " , 単価表=" & tankaHyo & " , 適用売価／原単価=" & tekiyoBaika & " , 標準価格×掛率=" & hyojunKakeritu & ",単位='" & tanto & "', 端数計算方法=" & hasuShori & _
                             " WHERE コード ='" & hbCode & "';"
                     End If
 
@@ -212,34 +212,34 @@ Partial Public Class HbOdds
                         kakuno = True
                     End If
 
-                    If edSjbn.GetByteCount(kensaku) > 10 Then
+                    If sjisEncoding.GetByteCount(kensaku) > 10 Then
                         kensaku = CommonUtil.ByteCutString(kensaku, 10)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(Zipcode) > 8 Then
+                    If sjisEncoding.GetByteCount(Zipcode) > 8 Then
                         Zipcode = CommonUtil.ByteCutString(Zipcode, 8)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm3) > 50 Then
+                    If sjisEncoding.GetByteCount(nm3) > 50 Then
                         nm3 = CommonUtil.ByteCutString(nm3, 50)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm4) > 50 Then
+                    If sjisEncoding.GetByteCount(nm4) > 50 Then
                         nm4 = CommonUtil.ByteCutString(nm4, 50)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm5) > 13 Then
+                    If sjisEncoding.GetByteCount(nm5) > 13 Then
                         nm5 = CommonUtil.ByteCutString(nm5, 13)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(tanto) > 13 Then
+                    If sjisEncoding.GetByteCount(tanto) > 13 Then
                         tanto = CommonUtil.ByteCutString(tanto, 13)
-                        ju = True
+                        truncated = True
                     End If
 
                     kensaku = kensaku.Replace("'", "''")
@@ -251,14 +251,14 @@ Partial Public Class HbOdds
                     tokuiName = tokuiName.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_SHIIRE WHERE コード ='" & hbCode & "' OR 仕入先コード ='" & code & "'"
-                    If Not HacArry.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
+                    If Not addedCodes.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
 
-                        HacArry.Add(hbCode)
+                        addedCodes.Add(hbCode)
 
                         strSQL = "INSERT INTO MST_SHIIRE"
                         strSQL &= "(コード, 仕入先コード, 検索コード, 名称1, 名称2, 仕入先分類1コード, 仕入先分類2コード, 郵便番号, 住所1, 住所2, 電話番号, FAX番号, アドレス, 担当者コード, 転送フラグ, 更新日) "
                         strSQL &= "VALUES('" & hbCode & "', '" & code & "', '" & kensaku & "', '" & nm1 & "', '" & nm2 & "', " & bu1 & ", " & bu2 & ", '" & Zipcode & "', '" & _
-                             nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', '" & tokuiName & "', " & tantoCode & ", " & Snh & ", #" & pdate & "#);"
+                             nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', '" & tokuiName & "', " & tantoCode & ", " & tensoFlag & ", #" & pdate & "#);"
                     Else
                         strSQL = "UPDATE MST_SHIIRE "
 
@@ -266,7 +266,7 @@ Partial Public Class HbOdds
                             "仕入先分類1コード =" & bu1 & ", 仕入先分類2コード =" & bu2 & ", "
                         strSQL &= "郵便番号='" & Zipcode & "', 住所1='" & nm3 & "', 住所2='" & nm4 & "', " & _
                             "電話番号='" & nm5 & "', FAX番号='" & tanto & _
-                            "', アドレス='" & tokuiName & "', 担当者コード='" & tantoCode & "', 転送フラグ=" & Snh & ", 更新日=#" & pdate & "# "
+                            "', アドレス='" & tokuiName & "', 担当者コード='" & tantoCode & "', 転送フラグ=" & tensoFlag & ", 更新日=#" & pdate & "# "
 
                         strSQL &= "WHERE 仕入先コード ='" & code & "';"
                     End If
@@ -305,39 +305,39 @@ Partial Public Class HbOdds
                         kakuno = True
                     End If
 
-                    If edSjbn.GetByteCount(kensaku) > 20 Then
+                    If sjisEncoding.GetByteCount(kensaku) > 20 Then
                         kensaku = CommonUtil.ByteCutString(kensaku, 20)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm1) > 40 Then
+                    If sjisEncoding.GetByteCount(nm1) > 40 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 40)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(Zipcode) > 8 Then
+                    If sjisEncoding.GetByteCount(Zipcode) > 8 Then
                         Zipcode = CommonUtil.ByteCutString(Zipcode, 8)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm3) > 50 Then
+                    If sjisEncoding.GetByteCount(nm3) > 50 Then
                         nm3 = CommonUtil.ByteCutString(nm3, 50)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm5) > 13 Then
+                    If sjisEncoding.GetByteCount(nm5) > 13 Then
                         nm5 = CommonUtil.ByteCutString(nm5, 13)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(tanto) > 13 Then
+                    If sjisEncoding.GetByteCount(tanto) > 13 Then
                         tanto = CommonUtil.ByteCutString(tanto, 13)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(tokuiName) > 100 Then
+                    If sjisEncoding.GetByteCount(tokuiName) > 100 Then
                         tokuiName = CommonUtil.ByteCutString(tokuiName, 100)
-                        ju = True
+                        truncated = True
                     End If
 
                     kensaku = kensaku.Replace("'", "''")
@@ -350,21 +350,21 @@ Partial Public Class HbOdds
                     tokuiName = tokuiName.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_TOKUI WHERE コード ='" & hbCode & "' OR 得意先コード ='" & code & "'"
-                    If Not HacArry.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
+                    If Not addedCodes.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
 
-                        HacArry.Add(hbCode)
+                        addedCodes.Add(hbCode)
 
                         strSQL = "INSERT INTO MST_TOKUI"
                         strSQL &= "(コード, 得意先コード, 検索コード, 得意先分類1コード, 得意先分類2コード, 名称1, 名称2, 郵便番号, 住所1, 住所2, 電話番号, FAX番号, アドレス,売掛現在残, 更新日, 転送フラグ) "
                         strSQL &= "VALUES('" & hbCode & "', '" & code & "', '" & kensaku & "', " & _
                                     bu1 & ", " & bu2 & ", '" & nm1 & "', '" & nm2 & "', '" & Zipcode & _
-                                        "', '" & nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', '" & tokuiName & "', " & shiime & ", #" & pdate & "#, " & Snh & ");"
+                                        "', '" & nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', '" & tokuiName & "', " & shiime & ", #" & pdate & "#, " & tensoFlag & ");"
                     Else
                         strSQL = "UPDATE MST_TOKUI "
                         strSQL &= "SET コード ='" & hbCode & "',検索コード ='" & kensaku & "', 得意先分類1コード =" & bu1 & ", 得意先分類2コード =" & bu2 & ", "
                         strSQL &= "名称1 ='" & nm1 & "', 名称2 ='" & nm2 & "', 郵便番号='" & Zipcode & "', 住所1='" & _
                             nm3 & "', 住所2='" & nm4 & "', 電話番号='" & nm5 & "', FAX番号='" & tanto & _
-                            "', アドレス='" & tokuiName & "', 売掛現在残=" & shiime & ", 更新日 =#" & pdate & "#, 転送フラグ=" & Snh & " "
+                            "', アドレス='" & tokuiName & "', 売掛現在残=" & shiime & ", 更新日 =#" & pdate & "#, 転送フラグ=" & tensoFlag & " "
                         strSQL &= "WHERE 得意先コード ='" & code & "';"
                     End If
 
@@ -385,9 +385,9 @@ Partial Public Class HbOdds
                     kensaku = kensaku.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_SOUKO WHERE コード ='" & hbCode & "'"
-                    If Not HacArry.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
+                    If Not addedCodes.Contains(hbCode) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
 
-                        HacArry.Add(hbCode)
+                        addedCodes.Add(hbCode)
 
                         strSQL = "INSERT INTO MST_SOUKO"
                         strSQL &= "(コード, 倉庫コード, 検索コード, 名称, 更新日) "
@@ -411,14 +411,14 @@ Partial Public Class HbOdds
                     nm1 = RTrim(Convert.ToString(row("NAME")))
                     pdate = CDate(row("DATETIME2"))
                     '文字数規制
-                    If edSjbn.GetByteCount(kensaku) > 10 Then
+                    If sjisEncoding.GetByteCount(kensaku) > 10 Then
                         kensaku = CommonUtil.ByteCutString(kensaku, 10)
-                        ju = True
+                        truncated = True
                     End If
 
-                    If edSjbn.GetByteCount(nm1) > 20 Then
+                    If sjisEncoding.GetByteCount(nm1) > 20 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 20)
-                        ju = True
+                        truncated = True
                     End If
 
                     hbCode = hbCode.Replace("'", "''")
@@ -442,7 +442,7 @@ Partial Public Class HbOdds
 
                 Case CommonValue.MasterType.TantoBun1
                     '担当者分類マスタ
-                    bunrui = Convert.ToInt32(RTrim(RTrim(row("CODE").ToString)))
+                    bunrui = Convert.ToInt32(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME"))).Replace("'", "''")
                     strSQL = "SELECT COUNT(*) FROM MST_TANTOBUN WHERE コード =" & bunrui
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
@@ -465,9 +465,9 @@ Partial Public Class HbOdds
                     bunrui = CInt(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME")))
                     '文字数規制
-                    If edSjbn.GetByteCount(nm1) > 20 Then
+                    If sjisEncoding.GetByteCount(nm1) > 20 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 20)
-                        ju = True
+                        truncated = True
                     End If
                     nm1 = nm1.Replace("'", "''")
 
@@ -493,9 +493,9 @@ Partial Public Class HbOdds
                     bunrui = CInt(RTrim(row("CODE").ToString))
                     nm1 = RTrim(Convert.ToString(row("NAME")))
                     '文字数規制
-                    If edSjbn.GetByteCount(nm1) > 20 Then
+                    If sjisEncoding.GetByteCount(nm1) > 20 Then
                         nm1 = CommonUtil.ByteCutString(nm1, 20)
-                        ju = True
+                        truncated = True
                     End If
                     nm1 = nm1.Replace("'", "''")
 
@@ -575,12 +575,12 @@ Partial Public Class HbOdds
                         strSQL = "INSERT INTO MST_NOUNYU"
                         strSQL &= "(コード, 検索コード, 名称1, 名称2, 郵便番号, 住所1, 住所2, 電話番号, FAX番号, 更新日, 転送フラグ) "
                         strSQL &= "VALUES('" & code & "', '" & kensaku & "', '" & nm1 & "', '" & nm2 & "', '" & Zipcode & "', '" & _
-                            nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', #" & pdate & "#, " & Snh & ");"
+                            nm3 & "', '" & nm4 & "', '" & nm5 & "', '" & tanto & "', #" & pdate & "#, " & tensoFlag & ");"
                     Else
                         strSQL = "UPDATE MST_NOUNYU "
                         strSQL &= "SET 検索コード ='" & kensaku & "', 名称1 ='" & nm1 & "', 名称2 ='" & nm2 & "', 郵便番号='" & Zipcode & "', 住所1='" & _
                             nm3 & "', 住所2='" & nm4 & "', 電話番号='" & nm5 & "', FAX番号='" & tanto & _
-                            "', 更新日 =#" & pdate & "#, 転送フラグ=" & Snh & " WHERE コード ='" & code & "';"
+                            "', 更新日 =#" & pdate & "#, 転送フラグ=" & tensoFlag & " WHERE コード ='" & code & "';"
                     End If
 
                 Case CommonValue.MasterType.TankRireki
@@ -607,16 +607,16 @@ Partial Public Class HbOdds
                     tokuiName = tokuiName.Replace("'", "''")
 
                     strSQL = "SELECT COUNT(*) FROM MST_TANKARIREKI WHERE 商品コード ='" & code & "' AND 得意先コード ='" & tokuiName & "'"
-                    If Not HacArry.Contains(code) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
-                        HacArry.Add(code)
+                    If Not addedCodes.Contains(code) AndAlso Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
+                        addedCodes.Add(code)
                         strSQL = "INSERT INTO MST_TANKARIREKI"
                         strSQL &= "(コード, 商品コード, 商品名, 得意先コード, 得意先名, 最新日付, 単価, 原単価, 税区分, 転送フラグ) "
                         strSQL &= "VALUES('" & hbCode & "', '" & code & "', '" & nm1 & "', '" & tokuiName & "', '" & nm2 & _
-                            "', #" & pdate & "#, " & CDec(ptanka) & ", " & CDec(pgenka) & ", " & pzeikbn & "," & Snh & ");"
+                            "', #" & pdate & "#, " & ptanka & ", " & pgenka & ", " & pzeikbn & "," & tensoFlag & ");"
                     Else
                         strSQL = "UPDATE MST_TANKARIREKI "
                         strSQL &= "SET コード ='" & hbCode & "', 商品コード ='" & code & "', 商品名 ='" & nm1 & "', 得意先コード ='" & tokuiName & "', 得意先名 ='" & nm2
-                        strSQL &= "', 最新日付=#" & pdate & "#, 単価 =" & CDec(ptanka) & ", 原単価 =" & CDec(pgenka) & ", 税区分=" & pzeikbn & ", 転送フラグ=" & Snh & _
+                        strSQL &= "', 最新日付=#" & pdate & "#, 単価 =" & ptanka & ", 原単価 =" & pgenka & ", 税区分=" & pzeikbn & ", 転送フラグ=" & tensoFlag & _
                              " WHERE 商品コード ='" & code & "' AND 得意先コード='" & tokuiName & "';"
                     End If
 
@@ -625,10 +625,10 @@ Partial Public Class HbOdds
                     code = RTrim(Convert.ToString(row("コード")))
                     hbCode = GetSyohinUseCode(code, row)
                     hinmei = RTrim(Convert.ToString(row("商品名"))).Replace("'", "''")
-                    kurasCode = Convert.ToInt32(row("倉庫コード"))
-                    kurasEn = RTrim(Convert.ToString(row("倉庫名"))).Replace("'", "''")
-                    kRiriti = Convert.ToDouble(row("現在庫"))
-                    SRiritu = Convert.ToDouble(row("適正在庫"))
+                    soukoCode = Convert.ToInt32(row("倉庫コード"))
+                    soukoName = RTrim(Convert.ToString(row("倉庫名"))).Replace("'", "''")
+                    genZaiko = Convert.ToDouble(row("現在庫"))
+                    tekiseiZaiko = Convert.ToDouble(row("適正在庫"))
                     henko = Now
 
                     If hbCode.Length > 13 Then
@@ -644,11 +644,11 @@ Partial Public Class HbOdds
                     If Convert.ToInt32(CommonUtil.Nz(jet.ExecuteScalar(strSQL))) = 0 Then
                         strSQL = "INSERT INTO MST_GENZAIKO"
                         strSQL &= "(コード, 商品名, 倉庫コード, 倉庫名, 現在庫, 適正在庫, レジ売上数, 転送フラグ, 更新日) "
-                        strSQL &= "VALUES('" & hbCode & "', '" & hinmei & "', " & kurasCode & ", '" & kurasEn & "', " & kRiriti & ", " & SRiritu & ", " & uriageCount & ", " & Snh & ", #" & henko & "#);"
+                        strSQL &= "VALUES('" & hbCode & "', '" & hinmei & "', " & soukoCode & ", '" & soukoName & "', " & genZaiko & ", " & tekiseiZaiko & ", " & uriageCount & ", " & tensoFlag & ", #" & henko & "#);"
                     Else
                         strSQL = "UPDATE MST_GENZAIKO "
-                        strSQL &= "SET 商品名 ='" & hinmei & "', 倉庫コード =" & kurasCode & "," & " 倉庫名 ='" & kurasEn & "', 現在庫 =" & kRiriti & _
-                             ", 適正在庫 =" & SRiritu & ", レジ売上数 =" & uriageCount & ", 転送フラグ=" & Snh & ", 更新日 =#" & henko & "# WHERE コード ='" & hbCode & "';"
+                        strSQL &= "SET 商品名 ='" & hinmei & "', 倉庫コード =" & soukoCode & "," & " 倉庫名 ='" & soukoName & "', 現在庫 =" & genZaiko & _
+                             ", 適正在庫 =" & tekiseiZaiko & ", レジ売上数 =" & uriageCount & ", 転送フラグ=" & tensoFlag & ", 更新日 =#" & henko & "# WHERE コード ='" & hbCode & "';"
                     End If
 
             End Select

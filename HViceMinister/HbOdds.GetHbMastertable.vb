@@ -5,8 +5,8 @@ Imports Common.CommonValue
 
 Partial Public Class HbOdds : Implements IDisposable
 
-#Region "九蘭データマスター関連"
-    ''' <summary>九蘭マスターの各種マスターをデータテーブルで取得します</summary>
+#Region "HBデータマスター関連"
+    ''' <summary>HBマスターの各種マスターをデータテーブルで取得します</summary>
     ''' <param name="master">マスター指定</param>
     ''' <param name="isAllUpdate">全件取得フラグ</param>
     ''' <returns></returns>

@@ -18,7 +18,7 @@ Partial Public Class HbOdds
         ' Exclusions of a code list, each ending in " AND "
         Dim sqlExclude As String = ""
         Dim val As String
-        Dim vals(), val2 As String
+        Dim vals() As String
         Dim vals2() As String
         Dim valt As String
         Dim valt2() As String

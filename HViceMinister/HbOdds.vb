@@ -8,7 +8,7 @@ Partial Public Class HbOdds
 
     Private MasterTitleDic As New Dictionary(Of CommonValue.MasterType, String)
 
-#Region "  奇数　プロパティ"
+#Region "  プロパティ"
     Public Property HbObj As HBODDSLib.Application
         Get
             Return _HbObj
@@ -32,8 +32,6 @@ Partial Public Class HbOdds
             Return _HbSqlServerIncetanceName
         End Get
     End Property
-#End Region
-#Region "  偶数　プロパティ"
     Public ReadOnly Property HbSqlServerName As String
         Get
             ' Reads through HbObj, so this throws once Connect has failed, been cancelled or Close
@@ -419,15 +417,15 @@ Partial Public Class HbOdds
             End Using
 
             '売上伝票の伝票区分によるクレジット会社設定のチェック
-            settings.UridenHakosu = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=123"), "TITLE")))
-            settings.UridenIrisuu = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=122"), "TITLE")))
-            settings.UridenSuryo = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=124"), "TITLE")))
-            settings.UridenSuuti1 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=108"), "TITLE")))
-            settings.UridenSuuti2 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=109"), "TITLE")))
-            settings.UridenSuuti3 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=110"), "TITLE")))
-            settings.UridenSuuti4 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=111"), "TITLE")))
-            settings.UridenSuuti5 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=112"), "TITLE")))
-            settings.UridenSuuti6 = RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=113"), "TITLE")))
+            settings.UridenHakosu = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=123"), "TITLE"))
+            settings.UridenIrisuu = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=122"), "TITLE"))
+            settings.UridenSuryo = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=124"), "TITLE"))
+            settings.UridenSuuti1 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=108"), "TITLE"))
+            settings.UridenSuuti2 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=109"), "TITLE"))
+            settings.UridenSuuti3 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=110"), "TITLE"))
+            settings.UridenSuuti4 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=111"), "TITLE"))
+            settings.UridenSuuti5 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=112"), "TITLE"))
+            settings.UridenSuuti6 = RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=113"), "TITLE"))
 
             ' The three lists are filled anew on every connect (saved settings already hold them).
             settings.HbUridenCredit.Clear()
@@ -435,46 +433,46 @@ Partial Public Class HbOdds
             settings.HbTokuiLimitKomoku.Clear()
             ' The "送らない" entry always maps to an empty label, so choosing it sends nothing.
             settings.HbUridenCredit.Add("送らない", "")
-            settings.HbUridenCredit.Add("摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=27"), "TITLE"))))
-            settings.HbUridenCredit.Add("予備摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=30"), "TITLE"))))
+            settings.HbUridenCredit.Add("摘要", RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=27"), "TITLE")))
+            settings.HbUridenCredit.Add("予備摘要", RTrim(RecordValue(limitKomoku.Select("ID=11 AND ADMIT=30"), "TITLE")))
             '売上伝票入力制限項目
             '商品
-            settings.HbSyoLimitKomoku.Add("商品コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=1"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品名１", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=2"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品名２", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=3"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品名３", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=4"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品名４", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=5"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品名５", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=6"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("検索用コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=7"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=8"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品分類１コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=9"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品分類２コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=10"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("商品分類３コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=66"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("予備数値", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=13"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("予備摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=14"), "TITLE"))))
+            settings.HbSyoLimitKomoku.Add("商品コード", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=1"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品名１", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=2"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品名２", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=3"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品名３", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=4"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品名４", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=5"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品名５", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=6"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("検索用コード", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=7"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("摘要", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=8"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品分類１コード", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=9"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品分類２コード", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=10"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("商品分類３コード", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=66"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("予備数値", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=13"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("予備摘要", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=14"), "TITLE")))
 
-            settings.HbSyoLimitKomoku.Add("標準単価", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=28"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("原価", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=29"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("売価１", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=30"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("売価２", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=31"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("売価３", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=32"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("売価４", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=33"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("売価５", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=34"), "TITLE"))))
-            settings.HbSyoLimitKomoku.Add("在庫管理", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=42"), "TITLE"))))
+            settings.HbSyoLimitKomoku.Add("標準単価", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=28"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("原価", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=29"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("売価１", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=30"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("売価２", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=31"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("売価３", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=32"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("売価４", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=33"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("売価５", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=34"), "TITLE")))
+            settings.HbSyoLimitKomoku.Add("在庫管理", RTrim(RecordValue(limitKomoku.Select("ID=3 AND ADMIT=42"), "TITLE")))
             '得意先
-            settings.HbTokuiLimitKomoku.Add("得意先コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=1"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("得意先名１", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=2"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("得意先名２", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=3"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("検索用コード", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=4"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("住所１", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=7"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("住所２", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=8"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("電話番号", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=9"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("FAX番号", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=10"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("得意先分類１", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=14"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("得意先分類２", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=15"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("得意先分類３", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=50"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("予備数値", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=44"), "TITLE"))))
-            settings.HbTokuiLimitKomoku.Add("予備摘要", RTrim(Convert.ToString(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=45"), "TITLE"))))
+            settings.HbTokuiLimitKomoku.Add("得意先コード", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=1"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("得意先名１", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=2"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("得意先名２", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=3"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("検索用コード", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=4"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("住所１", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=7"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("住所２", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=8"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("電話番号", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=9"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("FAX番号", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=10"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("得意先分類１", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=14"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("得意先分類２", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=15"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("得意先分類３", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=50"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("予備数値", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=44"), "TITLE")))
+            settings.HbTokuiLimitKomoku.Add("予備摘要", RTrim(RecordValue(limitKomoku.Select("ID=1 AND ADMIT=45"), "TITLE")))
 
             ' Clears only the local reference. The values written above stay in the object
             ' returned by SettingsHb.Setting().
@@ -559,11 +557,9 @@ Partial Public Class HbOdds
             Dim baseName As String
             Dim regName As String = "Software\OHKEN\" & version & "\"
             Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(regName, False)
-            Dim retValue As String
             baseName = Nothing
             If key IsNot Nothing Then
-                retValue = key.GetValue("ServerLongPath", "").ToString()
-                baseName = retValue & "\BIN\HSERP.EXE"
+                baseName = key.GetValue("ServerLongPath", "").ToString() & "\BIN\HSERP.EXE"
                 key.Close()
             End If
             Return baseName
