@@ -35,7 +35,7 @@ Public Class Regi
     Public WriteOnly Property ProgressBaseForm() As System.Windows.Forms.Form
         Set(ByVal value As System.Windows.Forms.Form)
             'MDI親がセットされた場合、進行状況を表示する
-            If value Is Nothing = False Then
+            If value IsNot Nothing Then
                 ' The flag is only ever raised, never cleared. With it off, the progress window is
                 ' still created and its Cancel state is still read, but it is not shown.
                 _ShowProgressBar = True
@@ -123,7 +123,7 @@ Public Class Regi
     ''' GetSysDateFromText.
     ''' </summary>
     Public Function GetSysDateFromDb(ByVal IsAllData As Boolean) As DataTable
-        Dim Siharai As String = ""
+        Dim dateFilter As String = ""
         Dim dt As New DataTable
         Dim Rows As New List(Of DateTime)
         Dim sql As String
@@ -131,14 +131,14 @@ Public Class Regi
         If IsAllData = False Then
             ' #...# is Jet's date literal. AddMonths clamps the day: run on the 31st of a month,
             ' the cut-off falls on the last day of the month three months back.
-            Siharai = "AND システム日付 >= #" & Now().AddMonths(-3).ToString("yyyy/MM/dd HH:mm:ss") & "# "
+            dateFilter = "AND システム日付 >= #" & Now().AddMonths(-3).ToString("yyyy/MM/dd HH:mm:ss") & "# "
         End If
 
-        sql = "SELECT Format([システム日付],'yyyy/mm/dd (aaa) HH:mm:ss') AS 表示用日付,システム日付 AS 日付,レジ番号,'' AS 状態 FROM T_システム日付 WHERE 精算フラグ=1 " & Siharai & "ORDER BY システム日付 DESC;"
+        sql = "SELECT Format([システム日付],'yyyy/mm/dd (aaa) HH:mm:ss') AS 表示用日付,システム日付 AS 日付,レジ番号,'' AS 状態 FROM T_システム日付 WHERE 精算フラグ=1 " & dateFilter & "ORDER BY システム日付 DESC;"
 
         ' The file is opened from strConnectPos plus PcSys.dat; PosDataBasePath plays no part
         ' here.
-        Using dbconn As New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcSys.dat")
+        Using dbconn As New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcSysName)
             dt = dbconn.GetDataTable(sql)
         End Using
         Return dt
@@ -179,11 +179,11 @@ Public Class Regi
                 r = dt.NewRow
 
                 '売上ファイル毎に数字のみを取り出す
-                uriBango = Convert.ToString(CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(UriFiles(i))))
+                uriBango = CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(UriFiles(i)))
 
                 'Pc_UriMeiフォルダの中身と完全一致しているか探る
                 For d = 0 To UriMeiFiles.Length - 1
-                    meiBango = Convert.ToString(CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(UriMeiFiles(d))))
+                    meiBango = CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(UriMeiFiles(d)))
 
                     ' The whole string has to match, so date, time and register number must all
                     ' agree. Only the first matching detail file counts, because of Exit For.
@@ -268,17 +268,15 @@ Public Class Regi
         Dim dtUriageMei As DataTable
 
         Dim uriBango As String
-        Dim dt As DateTime
+        Dim sysDate As DateTime
         Dim regiNo As Integer
-        Dim dbName As String
 
         Try
             ' The file name is parsed before the existence checks, so a badly formed name fails
             ' with FormatException before any "not found" message.
-            uriBango = Convert.ToString(CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(uriTextPath)))
-            dt = DateTime.ParseExact(CommonUtil.Left(uriBango, 14), "yyyyMMddHHmmss", Nothing)
+            uriBango = CommonUtil.NumericOnlyConvert(IO.Path.GetFileName(uriTextPath))
+            sysDate = DateTime.ParseExact(CommonUtil.Left(uriBango, 14), "yyyyMMddHHmmss", Nothing)
             regiNo = Convert.ToInt32(CommonUtil.Right(uriBango, 3))
-            dbName = ""
             dtUriage = New DataTable
             dtUriageMei = New DataTable
 
@@ -380,7 +378,7 @@ Public Class Regi
 
             Using DbConn As New JetDbAccess(SettingsMain.Setting.strConnectLink)
                 '指定日付指定レジの古い売上データを削除する
-                sql = "DELETE FROM t_RegiUri WHERE システム日付=#" & dt & "# AND レジ番号=" & regiNo & ";"
+                sql = "DELETE FROM t_RegiUri WHERE システム日付=#" & sysDate & "# AND レジ番号=" & regiNo & ";"
                 ' As in GetUriageDataFromDb, only a negative count is treated as failure; zero
                 ' rows deleted is normal.
                 If DbConn.Execute(sql) < 0 Then
@@ -532,7 +530,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         Dim dt As DataTable
                         Dim dt2 As DataTable
@@ -541,7 +539,7 @@ Public Class Regi
                         Dim hinCode As String
                         Dim dv As DataView
                         Dim findRegiRowNo As Integer
-                        Dim bikou As String
+                        Dim dateParamName As String
 
 
                         '現在庫は一旦置いとく
@@ -591,15 +589,15 @@ Public Class Regi
                             dbPos.Parameters.Clear()
                             ' INSERT puts 商品コード first, and UPDATE puts it last for the WHERE. The
                             ' parameters in between are added in the order common to both column
-                            ' lists. bikou only names the date parameter, so by position alone the
+                            ' lists. dateParamName only names the date parameter, so by position alone the
                             ' date fills 登録日 on INSERT and 変更日 on UPDATE.
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_商品マスタ ([商品コード], [予備コード], [商品名] , [商品名2] , [商品名3] , [フリガナ] , [部門コード] , [仕入先コード] , [単価] , [原価] , [消費税区分], [登録日], [単価1], [単価2], [単価3], [単価4], [単価5], [単位], [端数計算方法]) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?);"
                                 dbPos.Parameters.Add("@商品コード", OleDbType.VarChar).Value = hinCode
-                                bikou = "@登録日"
+                                dateParamName = "@登録日"
                             Else
                                 sql = "UPDATE T_商品マスタ SET [予備コード]=?, [商品名]=?, [商品名2]=?, [商品名3]=?, [フリガナ]=?,[部門コード]=? , [仕入先コード]=? , [単価]=? , [原価]=? , [消費税区分]=?, [変更日]=?, [単価1]=?, [単価2]=?, [単価3]=?, [単価4]=?, [単価5]=? ,[単位]=?, [端数計算方法]=? WHERE 商品コード=?;"
-                                bikou = "@変更日"
+                                dateParamName = "@変更日"
                             End If
                             ' The register's 予備コード receives the source 商品コード, while the register's
                             ' 商品コード receives the source コード.
@@ -649,7 +647,7 @@ Public Class Regi
                             ' source reaches the register as NULL.
                             dbPos.Parameters.Add("@原価", OleDbType.Decimal).Value = dt2.Rows(i)("原価")
                             dbPos.Parameters.Add("@消費税区分", OleDbType.Integer).Value = dt2.Rows(i)("税区分")
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
                             dbPos.Parameters.Add("@単価1", OleDbType.Decimal).Value = dt2.Rows(i)("売価1")
                             dbPos.Parameters.Add("@単価2", OleDbType.Decimal).Value = dt2.Rows(i)("売価2")
                             dbPos.Parameters.Add("@単価3", OleDbType.Decimal).Value = dt2.Rows(i)("売価3")
@@ -724,7 +722,7 @@ Public Class Regi
         Dim SiireCode As Double
         Dim dv As DataView
         Dim findRegiRowNo As Integer
-        Dim bikou As String
+        Dim dateParamName As String
 
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
@@ -739,7 +737,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         dt2 = New DataTable
                         dt = New DataTable
@@ -777,17 +775,17 @@ Public Class Regi
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_仕入先マスタ ([仕入先コード] , [仕入先名] , [登録日]) VALUES (?,?,?);"
                                 dbPos.Parameters.Add("@仕入先コード", OleDbType.Double).Value = SiireCode
-                                bikou = "@登録日"
+                                dateParamName = "@登録日"
                             Else
                                 ' The code is joined into the UPDATE text, so only 仕入先名 and the
                                 ' date are parameters. For example, code 12 gives WHERE 仕入先コード=12.
                                 sql = "UPDATE T_仕入先マスタ SET [仕入先名]=?, [変更日]=? WHERE 仕入先コード=" & SiireCode & ";"
                                 ' This name differs from the 変更日 column. That has no effect,
                                 ' because binding is by position.
-                                bikou = "@更新日"
+                                dateParamName = "@更新日"
                             End If
                             dbPos.Parameters.Add("@仕入先名", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("名称1")), 40)
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
 
                             If dbPos.Execute(sql) < 0 Then
                                 Throw New System.Exception(dbPos.myError)
@@ -838,7 +836,7 @@ Public Class Regi
         Dim tokuiCode As Double
         Dim dv As DataView
         Dim findRegiRowNo As Integer
-        Dim bikou As String
+        Dim dateParamName As String
 
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
@@ -853,7 +851,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
 
                         dt2 = New DataTable
@@ -892,13 +890,13 @@ Public Class Regi
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_得意先マスタ ([得意先コード] , [得意先名] , [フリガナ] , [郵便番号] , [住所1] , [住所2] , [電話番号] , [FAX番号], [得意先区分コード], [売掛現在残], [登録日]) VALUES (?,?,?,?,?,?,?,?,?,?,?);"
                                 dbPos.Parameters.Add("@得意先コード", OleDbType.Double).Value = tokuiCode
-                                bikou = "@登録日"
+                                dateParamName = "@登録日"
                             Else
                                 ' The code is joined into the text, so the UPDATE parameters start
                                 ' at 得意先名. The INSERT carries the code as its first parameter
                                 ' instead.
                                 sql = "UPDATE T_得意先マスタ SET [得意先名]=? , [フリガナ]=? , [郵便番号]=? , [住所1]=? , [住所2]=? , [電話番号]=? , [FAX番号]=? , [得意先区分コード]=? , [売掛現在残] =?, [変更日]=? WHERE 得意先コード=" & tokuiCode & ";"
-                                bikou = "@変更日"
+                                dateParamName = "@変更日"
                             End If
                             dbPos.Parameters.Add("@得意先名", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("名称1")), 40)
                             dbPos.Parameters.Add("@フリガナ", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("検索コード")), 20)
@@ -913,7 +911,7 @@ Public Class Regi
                             ' 得意先区分コード.
                             dbPos.Parameters.Add("@得意先区分コード", OleDbType.Integer).Value = Convert.ToInt32(dt2.Rows(i)("得意先分類1コード"))
                             dbPos.Parameters.Add("@売掛現在残", OleDbType.Decimal).Value = Convert.ToDecimal(dt2.Rows(i)("売掛現在残"))
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
 
                             If dbPos.Execute(sql) < 0 Then
                                 Throw New System.Exception(dbPos.myError)
@@ -963,7 +961,7 @@ Public Class Regi
         Dim tantoCode As Integer
         Dim dv As DataView
         Dim findRegiRowNo As Integer
-        Dim bikou As String
+        Dim dateParamName As String
 
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
@@ -978,7 +976,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         dt2 = New DataTable
                         dt = New DataTable
@@ -1012,15 +1010,15 @@ Public Class Regi
                                 ' in the last slot.
                                 sql = "INSERT INTO T_担当者マスタ ([担当者コード] , [担当者名], [フリガナ], [作成日時]) VALUES (?,?,?,?);"
                                 dbPos.Parameters.Add("@担当者コード", OleDbType.Integer).Value = tantoCode
-                                bikou = "@作成日時"
+                                dateParamName = "@作成日時"
                             Else
                                 sql = "UPDATE T_担当者マスタ SET [担当者名]=?, [フリガナ]=?, [更新日時]=? WHERE 担当者コード=" & tantoCode & ";"
-                                bikou = "@更新日時"
+                                dateParamName = "@更新日時"
                             End If
                             fp.Maximum = dt2.Rows.Count
                             dbPos.Parameters.Add("@担当者名", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("名称")), 20)
                             dbPos.Parameters.Add("@フリガナ", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("検索コード")), 10)
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
 
                             If dbPos.Execute(sql) < 0 Then
                                 Throw New System.Exception(dbPos.myError)
@@ -1058,10 +1056,10 @@ Public Class Regi
         Dim dt2 As DataTable
         Dim sql As String
         Dim i As Integer
-        Dim tantoCode As Integer
+        Dim bunruiCode As Integer
         Dim dv As DataView
         Dim findRegiRowNo As Integer
-        Dim bikou As String
+        Dim dateParamName As String
 
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
@@ -1076,7 +1074,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         dt2 = New DataTable
                         dt = New DataTable
@@ -1100,25 +1098,25 @@ Public Class Regi
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
-                            tantoCode = Convert.ToInt32(dt2.Rows(i)("コード"))
+                            bunruiCode = Convert.ToInt32(dt2.Rows(i)("コード"))
                             dv = New DataView(dt)
                             dv.Sort = "部門コード"
-                            findRegiRowNo = dv.Find(tantoCode)
+                            findRegiRowNo = dv.Find(bunruiCode)
 
                             dbPos.Parameters.Clear()
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_部門マスタ ([部門コード] , [部門名] , [売上課税区分] , [作成日時]) VALUES (?,?,?,?);"
-                                dbPos.Parameters.Add("@部門コード", OleDbType.Integer).Value = tantoCode
-                                bikou = "@作成日時"
+                                dbPos.Parameters.Add("@部門コード", OleDbType.Integer).Value = bunruiCode
+                                dateParamName = "@作成日時"
                             Else
-                                sql = "UPDATE T_部門マスタ SET [部門名]=?, [売上課税区分]=? , [更新日時]=? WHERE 部門コード=" & tantoCode & ";"
-                                bikou = "@更新日時"
+                                sql = "UPDATE T_部門マスタ SET [部門名]=?, [売上課税区分]=? , [更新日時]=? WHERE 部門コード=" & bunruiCode & ";"
+                                dateParamName = "@更新日時"
                             End If
                             dbPos.Parameters.Add("@部門名", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("名称")), 20)
                             ' Every department is written with 売上課税区分 2, whatever the source row
                             ' holds.
                             dbPos.Parameters.Add("@売上課税区分", OleDbType.Integer).Value = 2
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
 
                             If dbPos.Execute(sql) < 0 Then
                                 Throw New System.Exception(dbPos.myError)
@@ -1155,10 +1153,10 @@ Public Class Regi
         Dim dt2 As DataTable
         Dim sql As String
         Dim i As Integer
-        Dim tantoCode As Integer
+        Dim bunruiCode As Integer
         Dim dv As DataView
         Dim findRegiRowNo As Integer
-        Dim bikou As String
+        Dim dateParamName As String
         '処理開始時間
         Dim _utime As Integer = System.Environment.TickCount
         '開始
@@ -1172,7 +1170,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         dt2 = New DataTable
                         dt = New DataTable
@@ -1196,22 +1194,22 @@ Public Class Regi
                         fp.Maximum = dt2.Rows.Count
                         dbPos.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
-                            tantoCode = Convert.ToInt32(dt2.Rows(i)("コード"))
+                            bunruiCode = Convert.ToInt32(dt2.Rows(i)("コード"))
                             dv = New DataView(dt)
                             dv.Sort = "得意先区分コード"
-                            findRegiRowNo = dv.Find(tantoCode)
+                            findRegiRowNo = dv.Find(bunruiCode)
 
                             dbPos.Parameters.Clear()
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_得意先区分マスタ ([得意先区分コード],[得意先区分名],[作成日時]) VALUES (?,?,?);"
-                                dbPos.Parameters.Add("@得意先区分コード", OleDbType.Integer).Value = tantoCode
-                                bikou = "@作成日時"
+                                dbPos.Parameters.Add("@得意先区分コード", OleDbType.Integer).Value = bunruiCode
+                                dateParamName = "@作成日時"
                             Else
-                                sql = "UPDATE T_得意先区分マスタ SET [得意先区分名]=?, [更新日時]=? WHERE 得意先区分コード=" & tantoCode & ";"
-                                bikou = "@更新日時"
+                                sql = "UPDATE T_得意先区分マスタ SET [得意先区分名]=?, [更新日時]=? WHERE 得意先区分コード=" & bunruiCode & ";"
+                                dateParamName = "@更新日時"
                             End If
                             dbPos.Parameters.Add("@得意先区分名", OleDbType.VarChar).Value = CommonUtil.ByteCutString(Convert.ToString(dt2.Rows(i)("名称")), 20)
-                            dbPos.Parameters.Add(bikou, OleDbType.Date).Value = DateTime.Now
+                            dbPos.Parameters.Add(dateParamName, OleDbType.Date).Value = DateTime.Now
 
                             If dbPos.Execute(sql) < 0 Then
                                 Throw New System.Exception(dbPos.myError)
@@ -1269,7 +1267,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
 
                         dt2 = New DataTable
@@ -1376,7 +1374,7 @@ Public Class Regi
         Dim dt2 As DataTable
         Dim sql As String
         Dim i As Integer
-        Dim soukoCode As String
+        Dim hinCode As String
         Dim dv As DataView
         Dim findRegiRowNo As Integer
 
@@ -1393,7 +1391,7 @@ Public Class Regi
             System.Windows.Forms.Application.DoEvents()
 
             Using dbHachi As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectLink)
-                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & "PcMst.dat")
+                Using dbPos As JetDbAccess = New JetDbAccess(SettingsMain.Setting.strConnectPos & CommonValue.DbPosPcMstName)
                     Try
                         dt2 = New DataTable
                         dt = New DataTable
@@ -1425,15 +1423,15 @@ Public Class Regi
                         dbHachi.BeginTransaction()
                         For i = 0 To dt2.Rows.Count - 1
                             'コードを読み込む
-                            soukoCode = Convert.ToString(dt2.Rows(i)("コード"))
+                            hinCode = Convert.ToString(dt2.Rows(i)("コード"))
                             dv = New DataView(dt)
                             dv.Sort = "コード"
-                            findRegiRowNo = dv.Find(soukoCode)
+                            findRegiRowNo = dv.Find(hinCode)
 
                             dbPos.Parameters.Clear()
                             If findRegiRowNo = -1 Then
                                 sql = "INSERT INTO T_現在庫マスタ ([コード], [商品名], [倉庫コード], [倉庫名], [現在庫], [適正在庫], [更新日]) VALUES (?,?,?,?,?,?,?);"
-                                dbPos.Parameters.Add("@コード", OleDbType.VarChar).Value = soukoCode
+                                dbPos.Parameters.Add("@コード", OleDbType.VarChar).Value = hinCode
                             Else
                                 sql = "UPDATE T_現在庫マスタ SET [商品名]=?, [倉庫コード]=?, [倉庫名]=?, [現在庫]=?, [適正在庫]=?, [更新日]=? WHERE コード=?;"
                             End If
@@ -1445,7 +1443,7 @@ Public Class Regi
                             dbPos.Parameters.Add("@適正在庫", OleDbType.Double).Value = Convert.ToDouble(dt2.Rows(i)("適正在庫"))
                             dbPos.Parameters.Add("@更新日", OleDbType.Date).Value = DateTime.Now
                             If findRegiRowNo <> -1 Then
-                                dbPos.Parameters.Add("@コード", OleDbType.VarChar).Value = soukoCode
+                                dbPos.Parameters.Add("@コード", OleDbType.VarChar).Value = hinCode
                             End If
 
                             If dbPos.Execute(sql) < 0 Then
