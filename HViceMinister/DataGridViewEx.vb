@@ -272,7 +272,7 @@ Public Class DataGridViewEx
                         Try
                             CurrentCell = _
                              Rows(CurrentCell.RowIndex).Cells( _
-                                  Convert.ToInt32(CurrentCell.ColumnIndex - 1))
+                                  CurrentCell.ColumnIndex - 1)
                         Catch
                         End Try
                     End If

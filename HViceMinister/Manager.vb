@@ -7,7 +7,7 @@ Public Class Manager
     ''' <summary>
     ''' The file name is appended directly, so DBFolder must end with a path separator.
     ''' </summary>
-    Private dbPath As String = Common.SettingsMain.Setting.DBFolder + "LINK.dat"
+    Private dbPath As String = Common.SettingsMain.Setting.DBFolder + CommonValue.DbLinkName
 
     Protected Friend Property Code As Integer = 0
     Protected Friend Property Name1 As String = String.Empty

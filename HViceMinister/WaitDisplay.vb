@@ -231,14 +231,14 @@ Public Class WaitDisplay
         sf.Alignment = StringAlignment.Center
 
         ' Width 1000 is the wrap limit when measuring the message.
-        Dim fontSize = g.MeasureString(WaitString, drawFont, 1000, sf)
+        Dim textSize = g.MeasureString(WaitString, drawFont, 1000, sf)
         Dim paddingText = 30.0F
         Dim bandHeight = 10.0F
         Dim bandY As Single = 30.0F
 
         ' The grey band is centred horizontally, starts 30 pixels below the centre, and is 30
         ' pixels wider and 10 taller than the text. The text starts 5 pixels into it.
-        g.FillRectangle(Brushes.Gray, (pctbox.Width \ 2 - (fontSize.Width + paddingText) / 2), (pctbox.Height \ 2 + bandY), fontSize.Width + paddingText, fontSize.Height + bandHeight)
+        g.FillRectangle(Brushes.Gray, (pctbox.Width \ 2 - (textSize.Width + paddingText) / 2), (pctbox.Height \ 2 + bandY), textSize.Width + paddingText, textSize.Height + bandHeight)
         g.DrawString(WaitString, drawFont, Brushes.White, pctbox.Width \ 2, pctbox.Height \ 2 + bandY + bandHeight / 2, sf)
         drawFont.Dispose()
         sf.Dispose()

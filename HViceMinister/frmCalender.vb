@@ -76,27 +76,27 @@ Public Class frmCalender
     ''' back. Returning True keeps them from moving focus.
     ''' </summary>
     Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
-        Dim num As Integer
+        Dim months As Integer
         Select Case keyData
             Case Keys.Down
-                num = -12
+                months = -12
             Case Keys.Up
-                num = 12
+                months = 12
             Case Keys.Left
-                num = -1
+                months = -1
             Case Keys.Right
-                num = 1
+                months = 1
             Case Else
                 Return MyBase.ProcessDialogKey(keyData)
         End Select
-        ChangeMonth(num)
+        ChangeMonth(months)
         Return True
     End Function
 
-    Private Sub ChangeMonth(num As Integer)
+    Private Sub ChangeMonth(months As Integer)
         ' DateAdd clamps the day to the target month's length, so 31 January plus one month gives
         ' the last day of February. Only year and month are used afterwards.
-        Me.CurrentMonth = DateAdd("m", num, Me.CurrentMonth)
+        Me.CurrentMonth = DateAdd("m", months, Me.CurrentMonth)
     End Sub
 
     Private Sub frmCalender_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -291,19 +291,19 @@ Public Class frmMain
         Dim msg As String = ""
         Try
             Using rg As Regi = NewRegi()
-                Dim jobs As Func(Of Boolean)()
+                Dim sendMasters As Func(Of Boolean)()
                 If SettingsMain.Setting.MasterGet = SettingsMain.DataType.Database Then
-                    jobs = {Function() rg.SendRegiSyohinToDb(isAll), Function() rg.SendRegiShiireToDb(isAll), Function() rg.SendRegiTokuiToDb(isAll), Function() rg.SendRegiTantoToDb(),
+                    sendMasters = {Function() rg.SendRegiSyohinToDb(isAll), Function() rg.SendRegiShiireToDb(isAll), Function() rg.SendRegiTokuiToDb(isAll), Function() rg.SendRegiTantoToDb(),
                             Function() rg.SendRegiSyoBun1ToDb(), Function() rg.SendRegiTokuiBun1ToDb(), Function() rg.SendRegiTankaRirekiToDb(isAll), Function() rg.SendRegiGenZaikoToDb(isAll)}
                 Else
                     rg.PosCsvPath = SettingsMain.Setting.PosCsvMasterFolder
-                    jobs = {Function() rg.SendRegiSyohinToText(isAll), Function() rg.SendRegiShiireToText(isAll), Function() rg.SendRegiTokuiToText(isAll), Function() rg.SendRegiTantoToText(),
+                    sendMasters = {Function() rg.SendRegiSyohinToText(isAll), Function() rg.SendRegiShiireToText(isAll), Function() rg.SendRegiTokuiToText(isAll), Function() rg.SendRegiTantoToText(),
                             Function() rg.SendRegiSyoBun1ToText(), Function() rg.SendRegiTokuiBun1ToText(), Function() rg.SendRegiTankRirekiToText(isAll), Function() rg.SendRegiGenZaikoToText(isAll)}
                 End If
                 'データの無いマスタは知らせて次のマスタへ進む
-                For Each job As Func(Of Boolean) In jobs
+                For Each sendMaster As Func(Of Boolean) In sendMasters
                     Try
-                        job()
+                        sendMaster()
                     Catch ex As NothingDataException
                         msg &= ex.Message & vbCrLf
                     End Try

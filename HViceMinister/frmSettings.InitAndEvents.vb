@@ -164,12 +164,12 @@ Partial Friend Class frmSettings
             cmbSyoKoumoku.Items.Add(item.Key & " [" & item.Value & "]")
         Next
         ' Widens the drop-down list to fit the longest entry.
-        Common.CommonUtil.AdjustComboListWidth(CType(cmbSyoKoumoku, ComboBox))
+        Common.CommonUtil.AdjustComboListWidth(cmbSyoKoumoku)
 
         For Each item As KeyValuePair(Of String, String) In SettingsHb.Setting.HbSyoLimitKomoku
             cmbRegexSyo.Items.Add(item.Key & " [" & item.Value & "]")
         Next
-        Common.CommonUtil.AdjustComboListWidth(CType(cmbRegexSyo, ComboBox))
+        Common.CommonUtil.AdjustComboListWidth(cmbRegexSyo)
 
         ' The product and customer match and fetch combos share these arrays, so any edit applies
         ' to both.
@@ -183,12 +183,12 @@ Partial Friend Class frmSettings
         For Each item As KeyValuePair(Of String, String) In SettingsHb.Setting.HbTokuiLimitKomoku
             cmbTokuiKoumoku.Items.Add(item.Key & " [" & item.Value & "]")
         Next
-        Common.CommonUtil.AdjustComboListWidth(CType(cmbTokuiKoumoku, ComboBox))
+        Common.CommonUtil.AdjustComboListWidth(cmbTokuiKoumoku)
 
         For Each item As KeyValuePair(Of String, String) In SettingsHb.Setting.HbTokuiLimitKomoku
             cmbRegexTokui.Items.Add(item.Key & " [" & item.Value & "]")
         Next
-        Common.CommonUtil.AdjustComboListWidth(CType(cmbRegexTokui, ComboBox))
+        Common.CommonUtil.AdjustComboListWidth(cmbRegexTokui)
 
         cmbGetTokuiMst1.Items.AddRange(SyoMstList)
         cmbGetTokuiMst2.Items.AddRange(SyoMst2List)
@@ -318,7 +318,7 @@ Partial Friend Class frmSettings
         cmbSendSuryo.Items.Add("数値項目４ [" + SettingsHb.Setting.UridenSuuti4 + "]")
         cmbSendSuryo.Items.Add("数値項目５ [" + SettingsHb.Setting.UridenSuuti5 + "]")
         cmbSendSuryo.Items.Add("数値項目６ [" + SettingsHb.Setting.UridenSuuti6 + "]")
-        CommonUtil.AdjustComboListWidth(CType(cmbSendSuryo, ComboBox))
+        CommonUtil.AdjustComboListWidth(cmbSendSuryo)
 
         '乗算項目
         cmbMultiplier.Items.Add("何もしない")
@@ -329,7 +329,7 @@ Partial Friend Class frmSettings
         cmbMultiplier.Items.Add("数値項目４ [" + SettingsHb.Setting.UridenSuuti4 + "]")
         cmbMultiplier.Items.Add("数値項目５ [" + SettingsHb.Setting.UridenSuuti5 + "]")
         cmbMultiplier.Items.Add("数値項目６ [" + SettingsHb.Setting.UridenSuuti6 + "]")
-        CommonUtil.AdjustComboListWidth(CType(cmbMultiplier, ComboBox))
+        CommonUtil.AdjustComboListWidth(cmbMultiplier)
 
         cmbGetUriage.Items.Add("データベース")
         cmbGetUriage.Items.Add("テキスト")
@@ -350,7 +350,7 @@ Partial Friend Class frmSettings
         cmbHbLogin.Items.Add("起動中or最後のユーザー")
         cmbHbLogin.Items.Add("任意(起動時に入力)")
         cmbHbLogin.Items.Add("任意(指定ユーザー)")
-        CommonUtil.AdjustComboListWidth(CType(cmbHbLogin, ComboBox))
+        CommonUtil.AdjustComboListWidth(cmbHbLogin)
 
         '起動時のデータ選択方法
         cmbStartupSelectData.Items.Add("CTRLキー")
@@ -384,7 +384,7 @@ Partial Friend Class frmSettings
                 cmbCredit.Items.Add(item.Key & " [" & item.Value & "]")
             End If
         Next
-        CommonUtil.AdjustComboListWidth(CType(cmbCredit, ComboBox))
+        CommonUtil.AdjustComboListWidth(cmbCredit)
 
     End Sub
 

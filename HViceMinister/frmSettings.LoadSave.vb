@@ -262,7 +262,7 @@ Partial Friend Class frmSettings
             ' 数量を送信
             cmbSendSuryo.SelectedIndex = settings.SendSuryo
             ' 送信時値引マスタ
-            txtRegiUriTokui.Text = If(SettingsMain.Setting.SendRegiTokui = Nothing, "", SettingsMain.Setting.SendRegiTokui.ToString)
+            txtRegiUriTokui.Text = If(SettingsMain.Setting.SendRegiTokui = Nothing, "", SettingsMain.Setting.SendRegiTokui)
             ' 部門コードデータ追加
             If cmbBumonCodeAdd.Items.Count > 0 Then
                 ' Setting an index on a combo with no items would throw, so it is only set when
@@ -275,7 +275,7 @@ Partial Friend Class frmSettings
                 txtRegiUriBumon.Enabled = False
             Else
                 ' 送信時値引部門
-                txtRegiUriBumon.Text = If(SettingsMain.Setting.SendRegiBumon = Nothing, "", SettingsMain.Setting.SendRegiBumon.ToString)
+                txtRegiUriBumon.Text = If(SettingsMain.Setting.SendRegiBumon = Nothing, "", SettingsMain.Setting.SendRegiBumon)
             End If
 
             '数量（倍率）
@@ -311,10 +311,10 @@ Partial Friend Class frmSettings
             cmbNyukin.SelectedIndex = settings.CreateNyukinData
 
             '-- ユーザータブ --''
-            cmbHbLogin.SelectedIndex = CInt(settings.HbLogin)
-            ' Only login type 2 shows the stored user. The real password is never put in the box;
+            cmbHbLogin.SelectedIndex = settings.HbLogin
+            ' Only SpecifyUser shows the stored user. The real password is never put in the box;
             ' a fixed mask stands in when one is saved.
-            If cmbHbLogin.SelectedIndex = 2 Then
+            If cmbHbLogin.SelectedIndex = SettingsMain.LoginProcess.SpecifyUser Then
                 If Not String.IsNullOrEmpty(SettingsHbUser.Setting.HbLoginPassword) Then
                     txtHbPassword.Text = "*********"
                 End If
@@ -656,7 +656,7 @@ Partial Friend Class frmSettings
             '-- ユーザータブ --''
             settings.HbLogin = CType(cmbHbLogin.SelectedIndex, SettingsMain.LoginProcess)
             ' 指定ユーザーの時だけユーザーとパスワードを持つ。パスワードは入力し直した時だけ暗号化して保存する
-            If cmbHbLogin.SelectedIndex = 2 Then
+            If cmbHbLogin.SelectedIndex = SettingsMain.LoginProcess.SpecifyUser Then
                 SettingsHbUser.Setting.HbLoginUser = txtHbUserName.Text
                 If IsChangingPassword Then
                     SettingsHbUser.Setting.HbLoginDecryptPassword = txtHbPassword.Text
@@ -775,7 +775,6 @@ Partial Friend Class frmSettings
     End Sub
 
     Private Sub Sansyo_Click(sender As System.Object, e As System.EventArgs)
-        Dim btn As Button = TryCast(sender, Button)
         Using frm As New FolderBrowserDialog
 
             'フォルダ参照ダイアログのタイトル設定
@@ -896,7 +895,7 @@ Partial Friend Class frmSettings
     End Sub
 #End Region
 
-    Private Sub btnReportExe_Click(ByVal sender As System.Object, _
+    Private Sub btnBrowseFolder_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles btnHtSend.Click, btnHtRecv.Click, _
         btnHtBackUp.Click, btnDb.Click, btnDbBk.Click, btnRegiDb.Click, btnRegiTextData.Click, _
         btnRegiTextMaster.Click
@@ -914,8 +913,7 @@ Partial Friend Class frmSettings
     Private Sub ControlEnabled(ByVal flg As Boolean)
         ' Labels are skipped, and so is btnApply, so the Apply state stays as Value_Changed or a
         ' save left it. The sending flag is always set to the opposite of flg.
-        Dim ctrls As Control() = CommonUtil.GetAllControls(Me)
-        For Each ctrl As Control In ctrls
+        For Each ctrl As Control In CommonUtil.GetAllControls(Me)
             If Not TypeOf ctrl Is Label AndAlso ctrl.Name <> "btnApply" Then
                 ctrl.Enabled = flg
             End If
@@ -999,8 +997,7 @@ Partial Friend Class frmSettings
             ControlEnabled(False)
             StatusToolStrip("伝票番号ファイルを送信中....", True, Me.ParentForm, False)
 
-            ' This cast throws if HtComm is not a CommTerm.
-            CType(HtComm, CommTerm).SendFolder = SettingsMain.Setting.HtSendFolder
+            HtComm.SendFolder = SettingsMain.Setting.HtSendFolder
             ' Setting Connect starts the send sequence: OnConnected puts the file,
             ' OnProcedureCompleted asks to disconnect, and OnDisconnected restores the
             ' cursor and the controls.
