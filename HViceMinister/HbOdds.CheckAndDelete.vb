@@ -1,6 +1,6 @@
 Imports Common
 
-Partial Public Class HbOdds : Implements IDisposable
+Partial Public Class HbOdds
 
 #Region " マスタチェック処理 "
 

@@ -7,7 +7,6 @@ Imports System.Configuration
 
 #Region "HbOdds"
 Partial Public Class HbOdds
-    Implements IDisposable
 
 #Region "マスター取得"
     ''' <summary>

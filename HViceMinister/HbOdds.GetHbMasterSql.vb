@@ -2,7 +2,6 @@ Imports System.Text
 Imports Common
 
 Partial Public Class HbOdds
-    Implements IDisposable
 
 #Region "マスタデータ作成SQL"
 

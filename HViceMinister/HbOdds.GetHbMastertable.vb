@@ -3,7 +3,7 @@ Option Explicit On
 Imports Common
 Imports Common.CommonValue
 
-Partial Public Class HbOdds : Implements IDisposable
+Partial Public Class HbOdds
 
 #Region "HBデータマスター関連"
     ''' <summary>HBマスターの各種マスターをデータテーブルで取得します</summary>

@@ -1,7 +1,6 @@
 Imports Common.CommonUtil
 
 Partial Public Class HbOdds
-    Implements IDisposable
 #Region "MST GET用SQL条件作成"
     ''' <summary>
     ''' マスタ取得用のSQL条件作

@@ -1361,7 +1361,6 @@ Partial Class frmSettings
     Friend WithEvents pageOther As System.Windows.Forms.TabPage
     Friend WithEvents txtItakuTitle As HViceMinister.TextBoxEx
     Friend WithEvents Label58 As System.Windows.Forms.Label
-    Friend WithEvents gBoxAlboruzu As System.Windows.Forms.GroupBox
     Friend WithEvents cmbTanka0Mei As HViceMinister.ComboboxEx
     Friend WithEvents Label59 As System.Windows.Forms.Label
     Friend WithEvents cmbHbSendTanka As HViceMinister.ComboboxEx
